@@ -335,22 +335,22 @@ Partial Public Class clsElreria
                 Select Case MaxShaftDia.GetM()
                     Case Is <= 200
                         DepthOfGroov.SetM(5)
-                        DepthOfGroov.Seti(5)
+                        DepthOfGroov.Seti(5 / 25.4)
                     Case Is <= 300
                         DepthOfGroov.SetM(6)
-                        DepthOfGroov.Seti(6)
+                        DepthOfGroov.Seti(6 / 25.4)
                     Case Is <= 400
                         DepthOfGroov.SetM(7)
-                        DepthOfGroov.Seti(7)
+                        DepthOfGroov.Seti(7 / 25.4)
                     Case Is <= 500
                         DepthOfGroov.SetM(8)
-                        DepthOfGroov.Seti(8)
+                        DepthOfGroov.Seti(8 / 25.4)
                     Case Is <= 600
                         DepthOfGroov.SetM(9)
-                        DepthOfGroov.Seti(9)
+                        DepthOfGroov.Seti(9 / 25.4)
                     Case Is > 600
                         DepthOfGroov.SetM(10)
-                        DepthOfGroov.Seti(10)
+                        DepthOfGroov.Seti(10 / 25.4)
                 End Select
             End If
 

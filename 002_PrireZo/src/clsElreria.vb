@@ -23,21 +23,9 @@ Partial Public Class clsElreria
     'Common numerical names
     Public nMinOperTemp As Single  ' Minimum bearing operating temperature nummerically
 
-    'Project Form variables
-    Public TypeOfLube, GradOfThor, GradeOfElreriaMaterialID, TypeOfServ, TypeOfInst, _
-        TypeOfStaxl, NoOfKeep, StylOfGroov As clsNumber
-
-    ' Used for item
-    Public WidthOfKeep, StaxlMoldedThick, StaxlCordLen, StaxlLen, _
-        BondAgentThick As clsDimension
 
     Public StaxlStaveName As String
 
-    Public MachBearInDia, CalcMachBearLen, CalcMachBearLenPrint, MinInstDiaClear, _
-        MinInstDiaClearPrint, _
-        AmtOfInter, NewAmtOfInter, BoreClosAmt, DiaRunClear, DiaTherExp, _
-        DiaWatSwell, AxiTherExp, AxiWatSwell, ActuMinWallThick, DryIce, _
-        Nitrogen As clsDimension
 
     ' New value
 
@@ -48,10 +36,6 @@ Partial Public Class clsElreria
     ''' </summary>
     Private LowCompositeTherExp, HighCompositeTherExp As Single
 
-    Private TypeOfServList() As String, TypeOfInstList() As String, _
-        BondAgentList() As String, TypeOfLubeList() As String, _
-        GradOfThorList() As String, StylOfGroovList() As String, _
-        TypeOfStaxlList() As String
 
     '  Warning setting
     Public Warning As String

@@ -86,26 +86,26 @@ Module modXMLLoad
                     xmlTxtRdr.MoveToNextAttribute()
                     ' Every text field of this table uses the key name "TOS", so the file must
                     ' have been encrypted with the same name.
-                    clsTOS.tosTypeOfService = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOS")
+                    clsTOS.tosTypeOfService = objEncrypt.b(xmlTxtRdr.Value, "TOS")
 
                 Case "A3"
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    clsTOS.tosSyaccDescription = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOS")
+                    clsTOS.tosSyaccDescription = objEncrypt.b(xmlTxtRdr.Value, "TOS")
 
                 Case "A4"
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    clsTOS.tosSizingID = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOS")
+                    clsTOS.tosSizingID = objEncrypt.b(xmlTxtRdr.Value, "TOS")
 
                 Case "A5"
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
                     ' A5 closes the service record, so it is added here.
-                    clsTOS.tosIsRudder = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOS")
+                    clsTOS.tosIsRudder = objEncrypt.b(xmlTxtRdr.Value, "TOS")
 
                     ' add to collectiom
                     collTypeOfService.Add(clsTOS)
@@ -118,7 +118,7 @@ Module modXMLLoad
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    clsGOT.gotGradeOfElreria = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "GOT")
+                    clsGOT.gotGradeOfElreria = objEncrypt.b(xmlTxtRdr.Value, "GOT")
 
                 Case "B2"
 
@@ -157,7 +157,7 @@ Module modXMLLoad
                     xmlTxtRdr.MoveToNextAttribute()
                     ' Text fields of this table use the key name "TOL", while C2 is stored
                     ' unencrypted.
-                    clsTOL.tolTypeOfLubrication = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOL")
+                    clsTOL.tolTypeOfLubrication = objEncrypt.b(xmlTxtRdr.Value, "TOL")
 
                 Case "C2"
 
@@ -169,14 +169,14 @@ Module modXMLLoad
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    clsTOL.tolGradeOfElreria = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOL")
+                    clsTOL.tolGradeOfElreria = objEncrypt.b(xmlTxtRdr.Value, "TOL")
 
                 Case "C4"
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
                     ' C4 closes the lubrication record, so it is added here.
-                    clsTOL.tolTypeOfService = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOL")
+                    clsTOL.tolTypeOfService = objEncrypt.b(xmlTxtRdr.Value, "TOL")
 
                     ' add to collectiom
                     collTypeOfLubrication.Add(clsTOL)
@@ -190,7 +190,7 @@ Module modXMLLoad
                     xmlTxtRdr.MoveToNextAttribute()
                     ' Text fields of this table use the key name "TOI", while D2 is stored
                     ' unencrypted.
-                    clsTOI.toiTypeOfInstallation = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOI")
+                    clsTOI.toiTypeOfInstallation = objEncrypt.b(xmlTxtRdr.Value, "TOI")
 
                 Case "D2"
 
@@ -203,7 +203,7 @@ Module modXMLLoad
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
                     ' D3 closes the installation record, so it is added here.
-                    clsTOI.toiGradeOfElreria = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TOI")
+                    clsTOI.toiGradeOfElreria = objEncrypt.b(xmlTxtRdr.Value, "TOI")
 
                     ' add to collectiom
                     collTypeOfInstallation.Add(clsTOI)
@@ -217,13 +217,13 @@ Module modXMLLoad
                     xmlTxtRdr.MoveToNextAttribute()
                     ' Text fields of this table use the key name "GBS", while E3 is stored
                     ' unencrypted.
-                    clsGBS.gbsGroovedBearingStyle = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "GBS")
+                    clsGBS.gbsGroovedBearingStyle = objEncrypt.b(xmlTxtRdr.Value, "GBS")
 
                 Case "E2"
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    clsGBS.gbsGradeOfElreria = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "GBS")
+                    clsGBS.gbsGradeOfElreria = objEncrypt.b(xmlTxtRdr.Value, "GBS")
 
                 Case "E3"
 
@@ -236,7 +236,7 @@ Module modXMLLoad
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
                     ' E4 closes the groove style record, so it is added here.
-                    clsGBS.gbsTypeOfService = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "GBS")
+                    clsGBS.gbsTypeOfService = objEncrypt.b(xmlTxtRdr.Value, "GBS")
 
                     ' add to collectiom
                     collGroovedBearingStyle.Add(clsGBS)
@@ -250,7 +250,7 @@ Module modXMLLoad
                     xmlTxtRdr.MoveToNextAttribute()
                     ' The thermal table uses the key name "TCGOT" for every encrypted field, while
                     ' F2 is stored unencrypted.
-                    clsTC.tcoGradeOfElreria = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TCGOT")
+                    clsTC.tcoGradeOfElreria = objEncrypt.b(xmlTxtRdr.Value, "TCGOT")
 
                 Case "F2"
 
@@ -264,19 +264,19 @@ Module modXMLLoad
                     xmlTxtRdr.MoveToNextAttribute()
                     ' The minimum and maximum are later compared with a Double temperature, so the
                     ' decrypted text must convert to a number.
-                    clsTC.tcoMinimumTemp = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TCGOT")
+                    clsTC.tcoMinimumTemp = objEncrypt.b(xmlTxtRdr.Value, "TCGOT")
 
                 Case "F4"
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    clsTC.tcoMaximumTemperature = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TCGOT")
+                    clsTC.tcoMaximumTemperature = objEncrypt.b(xmlTxtRdr.Value, "TCGOT")
 
                 Case "F5"
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    clsTC.tcoThermalCoefficient = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TCGOT")
+                    clsTC.tcoThermalCoefficient = objEncrypt.b(xmlTxtRdr.Value, "TCGOT")
 
                 Case "F6"
 
@@ -285,7 +285,7 @@ Module modXMLLoad
 
                     ' UCase makes the match case-insensitive, so "cold", "Cold" and "COLD" all map
                     ' to Cold.
-                    Select Case UCase(objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TCGOT"))
+                    Select Case UCase(objEncrypt.b(xmlTxtRdr.Value, "TCGOT"))
                         Case Is = "COLD"
                             clsTC.tcoTemperatureType = e_TemperatureType.Cold
                         Case Is = "LOW"
@@ -307,7 +307,7 @@ Module modXMLLoad
 
                     ' populate new class
                     xmlTxtRdr.MoveToNextAttribute()
-                    dblThorplasMaxOD = objEncrypt.DecryptString128Bit(xmlTxtRdr.Value, "TPMOD")
+                    dblThorplasMaxOD = objEncrypt.b(xmlTxtRdr.Value, "TPMOD")
 
             End Select
 
