@@ -120,10 +120,11 @@ Partial Public Class frmMain
 
     End If
 
-    ' GoodToGo is asked again, so the state after the registration dialog decides whether the form
-    ' closes.
+    ' GoodToGo is asked again, so the state after the registration dialog decides whether the
+    ' program ends. The form is hidden here, and a hidden form ignores Close under Mono.
     If ProgramStarter.GoodToGo() = False Then
-      Me.Close()
+      Application.Exit()
+      Exit Sub
     Else
       Me.Visible = True
     End If
@@ -147,6 +148,7 @@ Partial Public Class frmMain
     ' Results are shown only if sizing succeeds and bRunMaterialMatch is still False. Any other
     ' outcome returns to Input Data.
     If RunSizing(False, bRunMaterialMatch, strRunMaterialMatchProductName) = True And bRunMaterialMatch = False Then
+      tsbR.Checked = True
       lblHeader.Text = "Results"
       lblHeader.ForeColor = Color.DarkGreen
       scrInputData.Visible = False
@@ -185,6 +187,7 @@ Partial Public Class frmMain
     If cboTypeOfInstallation.Text = "Bonded" Then frmOrderOfMBRun.ShowDialog()
 
     If RunSizing(False, bRunMaterialMatch, strRunMaterialMatchProductName) = True And bRunMaterialMatch = False Then
+      tsbT.Checked = True
       lblHeader.Text = "Temperature Chart"
       lblHeader.ForeColor = Color.Red
       scrInputData.Visible = False
@@ -476,10 +479,38 @@ Partial Public Class frmMain
     tsbSave_Click(Nothing, Nothing)
   End Sub
 
+  ''' <summary>
+  ''' Keeps the chosen data file in My.Settings.DataFile for the next start and loads it; a cancel
+  ''' keeps the current one.
+  ''' </summary>
+  Private Sub tsmDataFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmDataFile.Click
+    With ofdDataFile
+      .Title = "Data File"
+      .Filter = "Elreria Data File (*.thormat)|*.thormat"
+      If .ShowDialog() = DialogResult.OK Then
+        My.Settings.DataFile = .FileName
+        My.Settings.Save()
+        LoadDataFile(Me)
+      End If
+    End With
+  End Sub
+
+  ''' <summary>
+  ''' The dialog is the default instance, whose custom option the installation handler enables.
+  ''' </summary>
+  Private Sub CustomizeTemperatureChartToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CustomizeTemperatureChartToolStripMenuItem.Click
+    frmTempChartRange.DimScale = GetLinearScale(cboLinearUnits.Text)
+    frmTempChartRange.ShowDialog()
+  End Sub
+
   Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveAsToolStripMenuItem.Click
     ' Clearing Saved forces tsbSave_Click to show the Save dialog for a new name.
     Saved = False
     tsbSave_Click(Nothing, Nothing)
+  End Sub
+
+  Private Sub PrintToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintToolStripMenuItem.Click
+    tsbPrint_Click(Nothing, Nothing)
   End Sub
 
 End Class

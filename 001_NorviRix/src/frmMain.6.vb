@@ -411,12 +411,6 @@ Partial Public Class frmMain
         Dim bMetricTemperature As Boolean = isMetricTemperature(cboTempUnits.Text)
 
 
-        If (intGradeOfElreriaID = 6 Or intGradeOfElreriaID = 4) Then
-            cboTypeOfInstallation.Text = "Bonded"
-        Else
-            cboTypeOfInstallation.Text = "Machine Shop" & vbLf & "Ambient Temperature"
-        End If
-
         If intTypeOfInstallationID = 4 Then
 
             txtMaxHousingDia.Enabled = False
@@ -652,6 +646,9 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub cboGroovedBearingStyle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboGroovedBearingStyle.SelectedIndexChanged
+    End Sub
+
 
     Friend Sub cboBondingAgent_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBondingAgent.SelectedIndexChanged
 
@@ -741,6 +738,10 @@ Partial Public Class frmMain
             e.KeyChar = Chr(0)
             cboTempUnits.Focus()
             cboTempUnits.DroppedDown = True
+        ElseIf GetLinearScale(cboLinearUnits.Text) = 1 Then
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtBondAgentFilmThk, 2))
+        Else
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtBondAgentFilmThk, 3))
         End If
     End Sub
 
@@ -755,17 +756,39 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The film thickness is reformatted to 3 decimals when focus leaves, in either unit.
+    ''' The film thickness is reformatted when focus leaves: 2 decimals in millimetres, 3 in inches.
     ''' </summary>
     Private Sub txtBondAgentFilmThk_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBondAgentFilmThk.LostFocus
 
         If Interactive Then
             If GetLinearScale(cboLinearUnits.Text) = 1 Then
-                txtBondAgentFilmThk.Text = UserFormatNumber(txtBondAgentFilmThk.Text, 3)
+                txtBondAgentFilmThk.Text = UserFormatNumber(txtBondAgentFilmThk.Text, 2)
             Else
                 txtBondAgentFilmThk.Text = UserFormatNumber(txtBondAgentFilmThk.Text, 3)
             End If
         End If
+
+    End Sub
+
+    Private Sub txtBondAgentFilmThk_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBondAgentFilmThk.KeyUp
+
+        If e.KeyCode <> Keys.Return Then
+            If txtBondAgentFilmThk.Text <> "." And Trim(txtBondAgentFilmThk.Text) <> "" Then
+                dblEnteredBondAgentFilmThk = txtBondAgentFilmThk.Text
+                dblEnteredBondAgentFilmThkScale = modPublic.GetLinearScale(cboLinearUnits.Text)
+            Else
+                dblEnteredBondAgentFilmThk = 0
+                dblEnteredBondAgentFilmThkScale = modPublic.GetLinearScale(cboLinearUnits.Text)
+            End If
+        End If
+
+    End Sub
+
+    Private Sub txtBondAgentFilmThk_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBondAgentFilmThk.TextChanged
+
+        If Not Interactive Then Exit Sub
+
+        Dim dblFilmThk As Double = Val(txtBondAgentFilmThk.Text)
 
     End Sub
 
@@ -821,8 +844,10 @@ Partial Public Class frmMain
         If Asc(e.KeyChar) = 13 Then 'CONVERT/ENTER key
             e.KeyChar = Chr(0)
             cboTempUnits.Focus()
+        ElseIf modPublic.GetLinearScale(cboLinearUnits.Text) = 1 Then
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtTotalWidthOfKeepers, 2))
         Else
-            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtTotalWidthOfKeepers, 1))
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtTotalWidthOfKeepers, 3))
         End If
 
     End Sub
@@ -855,6 +880,170 @@ Partial Public Class frmMain
                 txtTotalWidthOfKeepers.Text = UserFormatNumber(txtTotalWidthOfKeepers.Text, 3)
             End If
         End If
+
+    End Sub
+
+    Private Sub txtTotalWidthOfKeepers_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTotalWidthOfKeepers.TextChanged
+
+        If Not Interactive Then Exit Sub
+
+        Dim dblWidth As Double = Val(txtTotalWidthOfKeepers.Text)
+
+    End Sub
+
+    Private Sub txtGM2401Thk_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGM2401Thk.GotFocus
+
+        Me.BeginInvoke(New Action(Sub() txtGM2401Thk.SelectAll()))
+
+    End Sub
+
+    Private Sub txtGM2401Thk_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGM2401Thk.KeyPress
+
+        If Asc(e.KeyChar) = 13 Then 'CONVERT/ENTER key
+            e.KeyChar = Chr(0)
+            Me.SelectNextControl(txtGM2401Thk, True, True, True, True)
+        ElseIf modPublic.GetLinearScale(cboLinearUnits.Text) = 1 Then
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtGM2401Thk, 2))
+        Else
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtGM2401Thk, 3))
+        End If
+
+    End Sub
+
+    Private Sub txtGM2401Thk_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGM2401Thk.KeyUp
+
+        If e.KeyCode <> Keys.Return Then
+            If txtGM2401Thk.Text <> "." And Trim(txtGM2401Thk.Text) <> "" Then
+                dblEnteredGM2401Thk = txtGM2401Thk.Text
+                dblEnteredGM2401ThkScale = modPublic.GetLinearScale(cboLinearUnits.Text)
+            Else
+                dblEnteredGM2401Thk = 0
+                dblEnteredGM2401ThkScale = modPublic.GetLinearScale(cboLinearUnits.Text)
+            End If
+        End If
+
+    End Sub
+
+    Private Sub txtGM2401Thk_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGM2401Thk.LostFocus
+
+        If Interactive Then
+            If modPublic.GetLinearScale(cboLinearUnits.Text) = 1 Then
+                txtGM2401Thk.Text = UserFormatNumber(txtGM2401Thk.Text, 2)
+            Else
+                txtGM2401Thk.Text = UserFormatNumber(txtGM2401Thk.Text, 3)
+            End If
+        End If
+
+    End Sub
+
+    Private Sub txtGM2401Thk_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGM2401Thk.TextChanged
+
+        If Not Interactive Then Exit Sub
+
+        Dim dblGM2401Thk As Double = Val(txtGM2401Thk.Text)
+
+    End Sub
+
+    Private Sub txtLoadOnBearing_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoadOnBearing.GotFocus
+
+        Me.BeginInvoke(New Action(Sub() txtLoadOnBearing.SelectAll()))
+
+    End Sub
+
+    Private Sub txtLoadOnBearing_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLoadOnBearing.KeyPress
+
+        If Asc(e.KeyChar) = 13 Then 'CONVERT/ENTER key
+            e.KeyChar = Chr(0)
+            txtShaftSpeed.Focus()
+        Else
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtLoadOnBearing, 1))
+        End If
+
+    End Sub
+
+    Private Sub txtLoadOnBearing_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoadOnBearing.LostFocus
+
+        If Interactive Then
+            txtLoadOnBearing.Text = UserFormatNumber(txtLoadOnBearing.Text, 1)
+        End If
+
+    End Sub
+
+    Private Sub txtLoadOnBearing_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoadOnBearing.TextChanged
+
+        If Not Interactive Then Exit Sub
+
+        Dim dblLoad As Double = Val(txtLoadOnBearing.Text)
+
+    End Sub
+
+    Private Sub txtShaftSpeed_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtShaftSpeed.GotFocus
+
+        Me.BeginInvoke(New Action(Sub() txtShaftSpeed.SelectAll()))
+
+    End Sub
+
+    ''' <summary>
+    ''' The dry start time is open only for service 6, so Enter goes to the next enabled control in
+    ''' tab order.
+    ''' </summary>
+    Private Sub txtShaftSpeed_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtShaftSpeed.KeyPress
+
+        If Asc(e.KeyChar) = 13 Then 'CONVERT/ENTER key
+            e.KeyChar = Chr(0)
+            Me.SelectNextControl(txtShaftSpeed, True, True, True, True)
+        Else
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtShaftSpeed, 1))
+        End If
+
+    End Sub
+
+    Private Sub txtShaftSpeed_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtShaftSpeed.LostFocus
+
+        If Interactive Then
+            txtShaftSpeed.Text = UserFormatNumber(txtShaftSpeed.Text, 1)
+        End If
+
+    End Sub
+
+    Private Sub txtShaftSpeed_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtShaftSpeed.TextChanged
+
+        If Not Interactive Then Exit Sub
+
+        Dim dblSpeed As Double = Val(txtShaftSpeed.Text)
+
+    End Sub
+
+    Private Sub txtRequiredDryStartTime_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRequiredDryStartTime.GotFocus
+
+        Me.BeginInvoke(New Action(Sub() txtRequiredDryStartTime.SelectAll()))
+
+    End Sub
+
+    Private Sub txtRequiredDryStartTime_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRequiredDryStartTime.KeyPress
+
+        If Asc(e.KeyChar) = 13 Then 'CONVERT/ENTER key
+            e.KeyChar = Chr(0)
+            Me.SelectNextControl(txtRequiredDryStartTime, True, True, True, True)
+        Else
+            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtRequiredDryStartTime, 1))
+        End If
+
+    End Sub
+
+    Private Sub txtRequiredDryStartTime_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRequiredDryStartTime.LostFocus
+
+        If Interactive Then
+            txtRequiredDryStartTime.Text = UserFormatNumber(txtRequiredDryStartTime.Text, 1)
+        End If
+
+    End Sub
+
+    Private Sub txtRequiredDryStartTime_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRequiredDryStartTime.TextChanged
+
+        If Not Interactive Then Exit Sub
+
+        Dim dblDryStartTime As Double = Val(txtRequiredDryStartTime.Text)
 
     End Sub
 

@@ -64,6 +64,11 @@ Partial Public Class frmMain
             txtMaximumOperatingTemperature.Focus()
         End If
     End Sub
+    Private Sub txtMaximumOperatingTemperature_TextChanged(sender As Object, e As EventArgs) Handles txtMaximumOperatingTemperature.TextChanged
+        If Not Interactive Then Exit Sub
+
+        Dim dblTemperature As Double = Val(txtMaximumOperatingTemperature.Text)
+    End Sub
 
     Private Sub txtMinimumOperatingTemperature_GotFocus(sender As Object, e As EventArgs) Handles txtMinimumOperatingTemperature.GotFocus
         Me.BeginInvoke(New System.Action(Sub() txtMinimumOperatingTemperature.SelectAll()))
@@ -87,6 +92,11 @@ Partial Public Class frmMain
             txtMinimumOperatingTemperature.Focus()
         End If
     End Sub
+    Private Sub txtMinimumOperatingTemperature_TextChanged(sender As Object, e As EventArgs) Handles txtMinimumOperatingTemperature.TextChanged
+        If Not Interactive Then Exit Sub
+
+        Dim dblTemperature As Double = Val(txtMinimumOperatingTemperature.Text)
+    End Sub
 
     Private Sub txtMachineShopAmbientTemperature_GotFocus(sender As Object, e As EventArgs) Handles txtMachineShopAmbientTemperature.GotFocus
         Me.BeginInvoke(New System.Action(Sub() txtMachineShopAmbientTemperature.SelectAll()))
@@ -106,6 +116,14 @@ Partial Public Class frmMain
             MsgBox("Please enter a numeric number for Machine Shop Ambient Temperature.", vbInformation, "Design Tip")
             txtMachineShopAmbientTemperature.Focus()
         End If
+    End Sub
+    Private Sub txtMachineShopAmbientTemperature_TextChanged(sender As Object, e As EventArgs) Handles txtMachineShopAmbientTemperature.TextChanged
+        If Not Interactive Then Exit Sub
+
+        Dim dblTemperature As Double = Val(txtMachineShopAmbientTemperature.Text)
+    End Sub
+
+    Private Sub lblUnit10_Click(sender As Object, e As EventArgs) Handles lblUnit10.Click
     End Sub
 
 
@@ -145,6 +163,36 @@ Partial Public Class frmMain
             End If
         End If
         SettingTempChartDefaults = False
+    End Sub
+
+    ''' <summary>
+    ''' With automatic temperature on and a rudder service (3 or 4), the rudder choice sets the
+    ''' default minimum temperature: -25 °C (-13 °F) for the stock bearing, -2 °C (28.4 °F) for
+    ''' the pintle bearing. Both buttons apply the same rule.
+    ''' </summary>
+    Private Sub rbRudderPintleBearing_CheckedChanged(sender As Object, e As EventArgs) Handles rbRudderPintleBearing.CheckedChanged
+        If Interactive Then
+            Dim intTypeOfServiceID As Integer = GetTypeOfServiceID2(cboTypeOfService.Text)
+            If (intTypeOfServiceID = 3 And chkAutomaticTemperature.Checked) Or (intTypeOfServiceID = 4 And chkAutomaticTemperature.Checked) Then
+                If isMetricTemperature(cboTempUnits.Text) Then
+                    txtMinimumOperatingTemperature.Text = IIf(rbRudderStockBearing.Checked = True, "-25", "-2")
+                Else
+                    txtMinimumOperatingTemperature.Text = IIf(rbRudderStockBearing.Checked = True, "-13", "28.4")
+                End If
+            End If
+        End If
+    End Sub
+    Private Sub rbRudderStockBearing_CheckedChanged(sender As Object, e As EventArgs) Handles rbRudderStockBearing.CheckedChanged
+        If Interactive Then
+            Dim intTypeOfServiceID As Integer = GetTypeOfServiceID2(cboTypeOfService.Text)
+            If (intTypeOfServiceID = 3 And chkAutomaticTemperature.Checked) Or (intTypeOfServiceID = 4 And chkAutomaticTemperature.Checked) Then
+                If isMetricTemperature(cboTempUnits.Text) Then
+                    txtMinimumOperatingTemperature.Text = IIf(rbRudderStockBearing.Checked = True, "-25", "-2")
+                Else
+                    txtMinimumOperatingTemperature.Text = IIf(rbRudderStockBearing.Checked = True, "-13", "28.4")
+                End If
+            End If
+        End If
     End Sub
 
     Private Sub cboLinearUnits_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboLinearUnits.KeyPress
@@ -446,6 +494,58 @@ Partial Public Class frmMain
 
     Private Sub txtMinHousingDia_GotFocus(sender As Object, e As EventArgs) Handles txtMinHousingDia.GotFocus
         Me.BeginInvoke(New System.Action(Sub() txtMinHousingDia.SelectAll()))
+    End Sub
+    Private Sub txtMinHousingDia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMinHousingDia.KeyPress
+        If Asc(e.KeyChar) = 13 Then
+            e.KeyChar = ""
+            txtHousingLength.Focus()
+        Else
+            If GetLinearScale(cboLinearUnits.Text) = 1 Then
+                e.KeyChar = Chr(MaskInput(Asc(e.KeyChar), txtMinHousingDia, 2))
+            Else
+                e.KeyChar = Chr(MaskInput(Asc(e.KeyChar), txtMinHousingDia, 3))
+            End If
+        End If
+    End Sub
+    Private Sub txtMinHousingDia_LostFocus(sender As Object, e As EventArgs) Handles txtMinHousingDia.LostFocus
+        If GetLinearScale(cboLinearUnits.Text) = 1 Then
+            txtMinHousingDia.Text = UserFormatNumber(txtMinHousingDia.Text, 2)
+        Else
+            txtMinHousingDia.Text = UserFormatNumber(txtMinHousingDia.Text, 3)
+        End If
+    End Sub
+    Private Sub txtMinHousingDia_TextChanged(sender As Object, e As EventArgs) Handles txtMinHousingDia.TextChanged
+        If Not Interactive Then Exit Sub
+
+        Dim dblHousingDia As Double = Val(txtMinHousingDia.Text)
+    End Sub
+
+    Private Sub txtHousingLength_GotFocus(sender As Object, e As EventArgs) Handles txtHousingLength.GotFocus
+        Me.BeginInvoke(New System.Action(Sub() txtHousingLength.SelectAll()))
+    End Sub
+    Private Sub txtHousingLength_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtHousingLength.KeyPress
+        If Asc(e.KeyChar) = 13 Then
+            e.KeyChar = ""
+            txtLoadOnBearing.Focus()
+        Else
+            If GetLinearScale(cboLinearUnits.Text) = 1 Then
+                e.KeyChar = Chr(MaskInput(Asc(e.KeyChar), txtHousingLength, 2))
+            Else
+                e.KeyChar = Chr(MaskInput(Asc(e.KeyChar), txtHousingLength, 3))
+            End If
+        End If
+    End Sub
+    Private Sub txtHousingLength_LostFocus(sender As Object, e As EventArgs) Handles txtHousingLength.LostFocus
+        If GetLinearScale(cboLinearUnits.Text) = 1 Then
+            txtHousingLength.Text = UserFormatNumber(txtHousingLength.Text, 2)
+        Else
+            txtHousingLength.Text = UserFormatNumber(txtHousingLength.Text, 3)
+        End If
+    End Sub
+    Private Sub txtHousingLength_TextChanged(sender As Object, e As EventArgs) Handles txtHousingLength.TextChanged
+        If Not Interactive Then Exit Sub
+
+        Dim dblHousingLength As Double = Val(txtHousingLength.Text)
     End Sub
 
 End Class

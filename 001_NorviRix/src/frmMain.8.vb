@@ -53,6 +53,49 @@ Partial Public Class frmMain
 
 
     End Sub
+    ''' <summary>
+    ''' Customized opens the GM2401 thickness box and Standard closes it; Standard unchecks this
+    ''' button, so one handler serves both.
+    ''' </summary>
+    Private Sub rbCompositeCustom_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbCompositeCustom.CheckedChanged
+
+        If Interactive = True Then
+
+            txtGM2401Thk.Enabled = rbCompositeCustom.Checked
+            lblUnit07.Enabled = rbCompositeCustom.Checked
+            Label36.Enabled = rbCompositeCustom.Checked
+            If rbCompositeCustom.Checked = True Then
+                txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
+            Else
+                txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
+            End If
+
+        End If
+
+    End Sub
+    Private Sub rbCompositeStandard_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbCompositeStandard.CheckedChanged
+
+        If Interactive = True Then
+
+            If rbCompositeCustom.Checked = True Then
+
+                txtGM2401Thk.Enabled = True
+                txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
+                lblUnit07.Enabled = True
+                Label36.Enabled = True
+
+            Else
+
+                txtGM2401Thk.Enabled = False
+                txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
+                lblUnit07.Enabled = False
+                Label36.Enabled = False
+
+            End If
+
+        End If
+
+    End Sub
     Private Sub txtAllowanceForStackUpTolerance_GotFocus(sender As System.Object, e As System.EventArgs) Handles txtAllowanceForStackUpTolerance.GotFocus
 
         ' Deferred so the selection is applied after the focus change finishes; selecting

@@ -82,19 +82,19 @@ Module modXML
 
                     Case "A2"
                         XRTXML.MoveToNextAttribute()
-                        TypeOfServiceClass.tosTypeOfService = EncryptClass.decrypt(XRTXML.Value, "TOS")
+                        TypeOfServiceClass.tosTypeOfService = EncryptClass.b(XRTXML.Value, "TOS")
 
                     Case "A3"
                         XRTXML.MoveToNextAttribute()
-                        TypeOfServiceClass.tosSyaccDescription = EncryptClass.decrypt(XRTXML.Value, "TOS")
+                        TypeOfServiceClass.tosSyaccDescription = EncryptClass.b(XRTXML.Value, "TOS")
 
                     Case "A4"
                         XRTXML.MoveToNextAttribute()
-                        TypeOfServiceClass.tosSizingID = CInt(EncryptClass.decrypt(XRTXML.Value, "TOS"))
+                        TypeOfServiceClass.tosSizingID = CInt(EncryptClass.b(XRTXML.Value, "TOS"))
 
                     Case "A5"
                         XRTXML.MoveToNextAttribute()
-                        TypeOfServiceClass.tosIsRudder = CBool(EncryptClass.decrypt(XRTXML.Value, "TOS"))
+                        TypeOfServiceClass.tosIsRudder = CBool(EncryptClass.b(XRTXML.Value, "TOS"))
                         ' A service type is stored only once A5 is read. A record without A5 is
                         ' never added and is replaced by the next A1.
                         collTypeOfService.Add(TypeOfServiceClass)
@@ -102,7 +102,7 @@ Module modXML
                     Case "B1"
                         GradeOfElreriaClass = New clsGradeOfElreria
                         XRTXML.MoveToNextAttribute()
-                        GradeOfElreriaClass.gotGradeOfElreria = EncryptClass.decrypt(XRTXML.Value, "GOT")
+                        GradeOfElreriaClass.gotGradeOfElreria = EncryptClass.b(XRTXML.Value, "GOT")
 
                     Case "B2"
                         XRTXML.MoveToNextAttribute()
@@ -124,7 +124,7 @@ Module modXML
                     Case "C1"
                         TypeOfLubricationClass = New clsTypeOfLubrication
                         XRTXML.MoveToNextAttribute()
-                        TypeOfLubricationClass.tolTypeOfLubrication = EncryptClass.decrypt(XRTXML.Value, "TOL")
+                        TypeOfLubricationClass.tolTypeOfLubrication = EncryptClass.b(XRTXML.Value, "TOL")
 
                     Case "C2"
                         XRTXML.MoveToNextAttribute()
@@ -132,17 +132,17 @@ Module modXML
 
                     Case "C3"
                         XRTXML.MoveToNextAttribute()
-                        TypeOfLubricationClass.tolGradeOfElreria = EncryptClass.decrypt(XRTXML.Value, "TOL")
+                        TypeOfLubricationClass.tolGradeOfElreria = EncryptClass.b(XRTXML.Value, "TOL")
 
                     Case "C4"
                         XRTXML.MoveToNextAttribute()
-                        TypeOfLubricationClass.tolTypeOfService = EncryptClass.decrypt(XRTXML.Value, "TOL")
+                        TypeOfLubricationClass.tolTypeOfService = EncryptClass.b(XRTXML.Value, "TOL")
                         collTypeOfLubrication.Add(TypeOfLubricationClass)
 
                     Case "D1"
                         TypeOfInstallationClass = New clsTypeOfInstallation
                         XRTXML.MoveToNextAttribute()
-                        TypeOfInstallationClass.toiTypeOfInstallation = EncryptClass.decrypt(XRTXML.Value, "TOI")
+                        TypeOfInstallationClass.toiTypeOfInstallation = EncryptClass.b(XRTXML.Value, "TOI")
 
                     Case "D2"
                         XRTXML.MoveToNextAttribute()
@@ -150,17 +150,17 @@ Module modXML
 
                     Case "D3"
                         XRTXML.MoveToNextAttribute()
-                        TypeOfInstallationClass.toiGradeOfElreria = EncryptClass.decrypt(XRTXML.Value, "TOI")
+                        TypeOfInstallationClass.toiGradeOfElreria = EncryptClass.b(XRTXML.Value, "TOI")
                         collTypeOfInstallation.Add(TypeOfInstallationClass)
 
                     Case "E1"
                         GroovedBearingStyleClass = New clsGroovedBearingStyle
                         XRTXML.MoveToNextAttribute()
-                        GroovedBearingStyleClass.gbsGroovedBearingStyle = EncryptClass.decrypt(XRTXML.Value, "GBS")
+                        GroovedBearingStyleClass.gbsGroovedBearingStyle = EncryptClass.b(XRTXML.Value, "GBS")
 
                     Case "E2"
                         XRTXML.MoveToNextAttribute()
-                        GroovedBearingStyleClass.gbsGradeOfElreria = EncryptClass.decrypt(XRTXML.Value, "GBS")
+                        GroovedBearingStyleClass.gbsGradeOfElreria = EncryptClass.b(XRTXML.Value, "GBS")
 
                     Case "E3"
                         XRTXML.MoveToNextAttribute()
@@ -168,14 +168,14 @@ Module modXML
 
                     Case "E4"
                         XRTXML.MoveToNextAttribute()
-                        GroovedBearingStyleClass.gbsTypeOfService = EncryptClass.decrypt(XRTXML.Value, "GBS")
+                        GroovedBearingStyleClass.gbsTypeOfService = EncryptClass.b(XRTXML.Value, "GBS")
                         collGroovedBearingStyle.Add(GroovedBearingStyleClass)
 
 
                     Case "F1"
                         ThermalCoeffConst = New clsThermalCoefficients
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoGradeOfElreria = EncryptClass.decrypt(XRTXML.Value, "TCGOT")
+                        ThermalCoeffConst.tcoGradeOfElreria = EncryptClass.b(XRTXML.Value, "TCGOT")
 
                     Case "F2"
                         XRTXML.MoveToNextAttribute()
@@ -184,20 +184,20 @@ Module modXML
 
                     Case "F3"
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoMinimumTemp = CDbl(EncryptClass.decrypt(XRTXML.Value, "TCGOT"))
+                        ThermalCoeffConst.tcoMinimumTemp = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
 
                     Case "F4"
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoMaximumTemperature = CDbl(EncryptClass.decrypt(XRTXML.Value, "TCGOT"))
+                        ThermalCoeffConst.tcoMaximumTemperature = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
 
                     Case "F5"
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoThermalCoefficient = CDbl(EncryptClass.decrypt(XRTXML.Value, "TCGOT"))
+                        ThermalCoeffConst.tcoThermalCoefficient = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
 
                     Case "F6"
                         XRTXML.MoveToNextAttribute()
                         ' UCase makes the temperature type match regardless of case.
-                        Select Case UCase(EncryptClass.decrypt(XRTXML.Value, "TCGOT"))
+                        Select Case UCase(EncryptClass.b(XRTXML.Value, "TCGOT"))
                             Case "COLD"
                                 ThermalCoeffConst.tcoTemperatureType = NorviRix.modXML.e_TemperatureType.Cold
                             Case "LOW"
@@ -215,7 +215,7 @@ Module modXML
                         XRTXML.MoveToNextAttribute()
                         ' The value is assigned, not collected, so if G1 appears more than once
                         ' the last one wins.
-                        dblThorplasMaxOD = CDbl(EncryptClass.decrypt(XRTXML.Value, "TPMOD"))
+                        dblThorplasMaxOD = CDbl(EncryptClass.b(XRTXML.Value, "TPMOD"))
 
                 End Select
 
