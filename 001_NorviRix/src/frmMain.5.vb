@@ -399,9 +399,11 @@ Err_Open_Assumption_File:
 
         PrintLine(iSavedFile, txtRequiredDryStartTime.Text)
         PrintLine(iSavedFile, GetTypeOfSTAXLID(cboTypeOfStaxl.Text) & "," & GetGroovedBearingStyleID2(cboGroovedBearingStyle.Text))
+        ' A line is written even when neither rudder bearing is checked, so the fields after it
+        ' keep their places.
         If rbRudderStockBearing.Checked Then
             PrintLine(iSavedFile, "2")
-        ElseIf rbRudderPintleBearing.Checked Then
+        Else
             PrintLine(iSavedFile, "1")
         End If
 

@@ -411,6 +411,10 @@ Partial Public Class frmMain
         Dim bMetricTemperature As Boolean = isMetricTemperature(cboTempUnits.Text)
 
 
+        If (intGradeOfElreriaID = 6 Or intGradeOfElreriaID = 4) Then
+            cboTypeOfInstallation.Text = "Bonded"
+        End If
+
         If intTypeOfInstallationID = 4 Then
 
             txtMaxHousingDia.Enabled = False

@@ -58,7 +58,13 @@ Public Class clsDimension
         mvarM = 0
     End Sub
 
+    ''' <summary>
+    ''' 2 decimals in millimetres and 3 in inches, as the engine gives its dimensions, unless set
+    ''' (the custom temperature chart's values are never set).
+    ''' </summary>
     Public Sub New()
+        mvarMLen = 2
+        mvarILen = 3
         mvarAutoConvert = True
     End Sub
 

@@ -2,9 +2,6 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports NorviRix
 
-' The program's forms and the engine's shared data are one per process, so tests take turns.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The program's jobs on frmMain itself, started behind the registration check: the default frmMain
 ''' as the application framework creates it, without its Shown handler (the check), and then what
@@ -54,6 +51,7 @@ Public Class ProgramTests
         For Each f As Form In Application.OpenForms
             If f IsNot frm AndAlso f.Modal AndAlso f.Visible AndAlso Not Handled.Contains(f) Then
                 Handled.Add(f)
+                AddHandler f.FormClosed, Sub() Handled.Remove(f)
                 Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Seen.Add(f.Text & ": " & If(message Is Nothing, "", CStr(message.GetValue(f))))
                 Dim answer = Answers.FindIndex(Function(a) a.Key = f.Text)
@@ -294,11 +292,15 @@ Public Class ProgramTests
         Assert.InRange(minHousing, 300.01, 790)
         Assert.InRange(maxHousing, minHousing, minHousing + 1)
 
-        frm.cboTypeOfStaxl.SelectedIndex = frm.cboTypeOfStaxl.Items.Count - 1
+        ' Leaving the shaft box unticks it; then a housing with a 22.5 mm gap for the staves.
+        frm.chkMinHousingDiameter.Checked = False
+        Type(frm.txtMaxHousingDia, "345")
+        Type(frm.txtMinHousingDia, "344.9")
+        frm.cboTypeOfStaxl.SelectedIndex = 0
         frm.tsbR.PerformClick()
         Assert.Empty(Seen)
         Assert.True(frm.rtbResults.Visible)
-        Assert.NotEqual(frm.cboTypeOfStaxl.Items(frm.cboTypeOfStaxl.Items.Count - 1), frm.cboTypeOfStaxl.Text)
+        Assert.NotEqual(frm.cboTypeOfStaxl.Items(0), frm.cboTypeOfStaxl.Text)
         Assert.Contains("Type of STAXL:" & vbTab & vbTab & vbTab & vbTab & frm.cboTypeOfStaxl.Text & vbLf, frm.rtbResults.Text)
     End Sub
 
@@ -370,7 +372,8 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub RadioButtonsOpenTheirBoxes()
+    Public Sub CustomizedCompositeOpensTheGM2401Box()
+        Choose(frm.cboGradeOfElreria, AddressOf GetGradeOfElreriaSizingID2, 5)
         frm.rbCompositeCustom.Checked = True
         Assert.True(frm.txtGM2401Thk.Enabled)
         frm.rbCompositeStandard.Checked = True
