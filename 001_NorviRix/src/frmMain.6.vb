@@ -742,8 +742,6 @@ Partial Public Class frmMain
             e.KeyChar = Chr(0)
             cboTempUnits.Focus()
             cboTempUnits.DroppedDown = True
-        ElseIf GetLinearScale(cboLinearUnits.Text) = 1 Then
-            e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtBondAgentFilmThk, 2))
         Else
             e.KeyChar = ChrW(MaskInput(Asc(e.KeyChar), txtBondAgentFilmThk, 3))
         End If
@@ -760,13 +758,13 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The film thickness is reformatted when focus leaves: 2 decimals in millimetres, 3 in inches.
+    ''' The film thickness is reformatted to 3 decimals when focus leaves, in either unit.
     ''' </summary>
     Private Sub txtBondAgentFilmThk_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBondAgentFilmThk.LostFocus
 
         If Interactive Then
             If GetLinearScale(cboLinearUnits.Text) = 1 Then
-                txtBondAgentFilmThk.Text = UserFormatNumber(txtBondAgentFilmThk.Text, 2)
+                txtBondAgentFilmThk.Text = UserFormatNumber(txtBondAgentFilmThk.Text, 3)
             Else
                 txtBondAgentFilmThk.Text = UserFormatNumber(txtBondAgentFilmThk.Text, 3)
             End If
