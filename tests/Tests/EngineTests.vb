@@ -1,5 +1,8 @@
 Imports PrireZo
 
+' The engine keeps its data in shared modules and the forms share the settings: test classes run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The engine's jobs through PrireZo.clsBearingSizing with the shipped data file, then the rules
 ''' and error paths they rest on.
