@@ -183,16 +183,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub rbRudderStockBearing_CheckedChanged(sender As Object, e As EventArgs) Handles rbRudderStockBearing.CheckedChanged
-        If Interactive Then
-            Dim intTypeOfServiceID As Integer = GetTypeOfServiceID2(cboTypeOfService.Text)
-            If (intTypeOfServiceID = 3 And chkAutomaticTemperature.Checked) Or (intTypeOfServiceID = 4 And chkAutomaticTemperature.Checked) Then
-                If isMetricTemperature(cboTempUnits.Text) Then
-                    txtMinimumOperatingTemperature.Text = IIf(rbRudderStockBearing.Checked = True, "-25", "-2")
-                Else
-                    txtMinimumOperatingTemperature.Text = IIf(rbRudderStockBearing.Checked = True, "-13", "28.4")
-                End If
-            End If
-        End If
+        rbRudderPintleBearing_CheckedChanged(sender, e)
     End Sub
 
     Private Sub cboLinearUnits_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboLinearUnits.KeyPress

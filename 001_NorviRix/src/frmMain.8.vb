@@ -54,8 +54,7 @@ Partial Public Class frmMain
 
     End Sub
     ''' <summary>
-    ''' Customized opens the GM2401 thickness box and Standard closes it; Standard unchecks this
-    ''' button, so one handler serves both.
+    ''' Customized opens the GM2401 thickness box and Standard closes it.
     ''' </summary>
     Private Sub rbCompositeCustom_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbCompositeCustom.CheckedChanged
 
@@ -74,27 +73,7 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub rbCompositeStandard_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbCompositeStandard.CheckedChanged
-
-        If Interactive = True Then
-
-            If rbCompositeCustom.Checked = True Then
-
-                txtGM2401Thk.Enabled = True
-                txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
-                lblUnit07.Enabled = True
-                Label36.Enabled = True
-
-            Else
-
-                txtGM2401Thk.Enabled = False
-                txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
-                lblUnit07.Enabled = False
-                Label36.Enabled = False
-
-            End If
-
-        End If
-
+        rbCompositeCustom_CheckedChanged(sender, e)
     End Sub
     Private Sub txtAllowanceForStackUpTolerance_GotFocus(sender As System.Object, e As System.EventArgs) Handles txtAllowanceForStackUpTolerance.GotFocus
 
