@@ -81,9 +81,9 @@ Public Class clsDimension
     ''' </summary>
     Public Function FormatNumber(ByVal DimScale As Object) As String
         If DimScale = 1 Then
-            FormatNumber = Format(Math.Round(mvarM, mvarMLen), "0." & New String("0"c, mvarMLen)).TrimEnd("."c)
+            FormatNumber = FormatDecimals(mvarM, mvarMLen)
         Else
-            FormatNumber = Format(Math.Round(mvarI, mvarILen), "0." & New String("0"c, mvarILen)).TrimEnd("."c)
+            FormatNumber = FormatDecimals(mvarI, mvarILen)
         End If
     End Function
 

@@ -27,6 +27,6 @@ Public Class clsNumber
     End Sub
 
     Public Function DoScreenPrint() As String
-        DoScreenPrint = Format(Math.Round(mvarValue, mvarLen), "0." & New String("0"c, mvarLen)).TrimEnd("."c)
+        DoScreenPrint = FormatDecimals(mvarValue, mvarLen)
     End Function
 End Class

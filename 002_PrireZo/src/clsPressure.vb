@@ -45,9 +45,9 @@ Public Class clsPressure
     ''' </summary>
     Public Function DoScreenPrint(ByVal DimScale As Integer) As String
         If DimScale = 1 Then
-            DoScreenPrint = Format(Math.Round(mvarM, mvarMLen), "0." & New String("0"c, mvarMLen)).TrimEnd("."c) & " MPa"
+            DoScreenPrint = FormatDecimals(mvarM, mvarMLen) & " MPa"
         Else
-            DoScreenPrint = Format(Math.Round(mvarP, mvarPLen), "0." & New String("0"c, mvarPLen)).TrimEnd("."c) & " psi"
+            DoScreenPrint = FormatDecimals(mvarP, mvarPLen) & " psi"
         End If
     End Function
 End Class

@@ -181,6 +181,14 @@ Public Module modPublic
     Public intTemperatureChartType As Integer
 #End Region
 
+    ''' <summary>
+    ''' The value rounded and padded to nDecimals places, without a point when there are none: 12.5
+    ''' with 2 gives "12.50", with 0 gives "12".
+    ''' </summary>
+    Friend Function FormatDecimals(ByVal dblValue As Double, ByVal nDecimals As Integer) As String
+        Return Format(Math.Round(dblValue, nDecimals), "0." & New String("0"c, nDecimals)).TrimEnd("."c)
+    End Function
+
 #Region "Declarations"
     Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Long, ByVal hWndInsertAfter As Long, ByVal x As Long, ByVal y As Long, ByVal cx As Long, ByVal cy As Long, ByVal wFlags As Long) As Long
 #End Region
