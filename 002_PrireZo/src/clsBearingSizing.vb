@@ -70,13 +70,29 @@ Public Class clsBearingSizing
 
     ''' <summary>
     ''' The smallest housing that gives the entered shaft the engine's minimum wall, and a maximum
-    ''' a third of the last running clearance above it (the widest band the sizing accepts), in mm
-    ''' rounded to 0.01 mm.
+    ''' a third of that bearing's running clearance above it (the widest band the sizing accepts),
+    ''' in mm rounded to 0.01 mm. For STAXL the wall is that of the type the matcher takes for the
+    ''' housing; for standard dovetail staves both are the table's width across flats.
     ''' </summary>
     Public Sub GetPreferredHousingDiameters(ByRef dblMaxHousDia As Double, ByRef dblMinHousDia As Double)
+        Dim intTypeOfStaxl As Integer
+        Dim HasError As Boolean
+        Dim strMessage As String = ""
         With BearingData
-            dblMinHousDia = Math.Ceiling((.MaxShaftDia.GetM + 2 * .MiniWall() * 25.4) * 100) / 100
-            dblMaxHousDia = dblMinHousDia + Int(.DiaRunClear.GetM / 3 * 100) / 100
+            Do
+                intTypeOfStaxl = .TypeOfStaxl.GetValue
+                ' MiniWall is a Single in inches: the rounding drops its noise (360.00, not 360.01).
+                dblMinHousDia = Math.Ceiling(Math.Round((.MaxShaftDia.GetM + 2 * .MiniWall() * 25.4) * 100, 2)) / 100
+                .Calc02a()
+                dblMaxHousDia = dblMinHousDia + Int(.DiaRunClear.GetM / 3 * 100) / 100
+                .MaxHousDia.SetM(dblMaxHousDia)
+                If .TypeOfInst.GetValue = 4 Then StaxlMatcher(HasError, False, strMessage)
+            Loop Until .TypeOfStaxl.GetValue = intTypeOfStaxl
+            If .TypeOfInst.GetValue = 5 AndAlso .MaxShaftDia.Geti >= 6.75 AndAlso .MaxShaftDia.Geti <= 36 Then
+                .DovetailDataStandard()
+                dblMinHousDia = Math.Round(.DovetailWidthAcrossFlats.GetM, 2)
+                dblMaxHousDia = dblMinHousDia
+            End If
         End With
     End Sub
 End Class

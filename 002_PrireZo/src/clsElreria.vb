@@ -446,7 +446,7 @@ Partial Public Class clsElreria
     End Sub
 
     '  Diametral running clearance
-    Private Function Calc02a() As Single
+    Friend Function Calc02a() As Single
 
         DiaRunClear.Clear()
 

@@ -80,6 +80,7 @@ Module modResults
                     HasError = True
                     Exit Sub
                 End If
+                If .TypeOfInst.GetValue = 5 Then .DovetailDataStandard()
 
                 If .TypeOfInst.GetValue = 6 Then
                     .DovetailDataCustom()

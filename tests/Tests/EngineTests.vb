@@ -93,17 +93,61 @@ Public Class EngineTests
         Assert.True(HasError)
     End Sub
 
-    <Fact>
-    Public Sub PreferredHousingGivesTheMinimumWallAndAnAcceptedBand()
-        Dim objSizing = Sizing(1, 100, 125, 124.95)
-        Dim msg As String = "", x, y As Double
+    ' As the program suggests a housing: with the boxes still empty (as after New), Main, then
+    ' GetPreferredHousingDiameters.
+    Private Shared Sub Suggest(ByVal Installation As Integer, ByVal Shaft As Double, ByRef MaxHousing As Double, ByRef MinHousing As Double)
+        Dim objSizing = Sizing(Installation, Shaft, 0, 0)
+        Dim msg As String = ""
         Run(objSizing, msg)
-        Dim clearance = CDbl(objSizing.GetOutValue(23))
-        objSizing.GetPreferredHousingDiameters(x, y)
-        Assert.True(y > 100 AndAlso x >= y)
-        Assert.True(x - y <= clearance / 3 + 0.000001)
-        ' The suggested housing sizes without the housing tolerance tip.
+        objSizing.GetPreferredHousingDiameters(MaxHousing, MinHousing)
+    End Sub
+
+    <Fact>
+    Public Sub PreferredHousingCarriesItsOwnBearingsBand()
+        Dim msg As String = "", x, y As Double
+        Assert.False(Run(Sizing(1, 300, 340, 339.9), msg), msg)   ' an earlier, larger bearing
+        Suggest(1, 100, x, y)
+        ' Wall 0.0625 x (3.937 - 1) + 0.02 in each side; clearance 0.3162 mm, a third 0.10.
+        Assert.Equal(110.35, y, 6)
+        Assert.Equal(110.45, x, 6)
         Assert.False(Run(Sizing(1, 100, x, y), msg), msg)
+    End Sub
+
+    <Fact>
+    Public Sub PreferredStaxlHousingIsOneTheMatcherAccepts()
+        Dim msg As String = "", x, y As Double, HasError As Boolean
+        ' Shaft 300 takes type F (10), wall 1.2 x 18 mm, with no rounding noise; shaft 500 takes B35 (4).
+        For Each c In {New Double() {300, 343.2, 343.55, 10}, New Double() {500, 560, 560.51, 4}}
+            Suggest(4, c(0), x, y)
+            Assert.Equal(c(1), y, 6)
+            Assert.Equal(c(2), x, 6)
+            Dim objSizing = Sizing(4, c(0), x, y)
+            Assert.Equal(CInt(c(3)), objSizing.RunSTAXLMatcher(HasError, False, msg))
+            Assert.False(HasError)
+            Assert.False(Run(objSizing, msg), msg)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StandardDovetailTakesTheTablesFlatsAndItsOwnFigures()
+        Dim msg As String = "", x, y As Double
+        Assert.False(Run(Sizing(6, 300, 350, 349.9), msg), msg)    ' a custom bearing first
+        Suggest(5, 300, x, y)
+        Assert.Equal(340.28, y, 6)
+        Assert.Equal(y, x, 6)
+        Dim objSizing = Sizing(5, 300, x, y)
+        Assert.False(Run(objSizing, msg), msg)
+        Assert.EndsWith("(Standard)", objSizing.GetOutValue(40))
+        ' The row 11.75 < shaft <= 11.875 in: flats 13.397, series 4, 16 slots, bore 12.625, slot 2.062 in.
+        Assert.Equal({"340.28", "4", "16", "320.67", "52.37"}, {objSizing.GetOutValue(43), objSizing.GetOutValue(41), objSizing.GetOutValue(42), objSizing.GetOutValue(44), objSizing.GetOutValue(45)})
+    End Sub
+
+    <Fact>
+    Public Sub StandardDovetailOutsideTheTableKeepsTheEnginesMessage()
+        Dim msg As String = "", x, y As Double
+        Suggest(5, 150, x, y)
+        Assert.True(Run(Sizing(5, 150, x, y), msg))
+        Assert.StartsWith("Standard Dovetail Staves suit for shaft from 172 mm", msg)
     End Sub
 
     <Fact>
