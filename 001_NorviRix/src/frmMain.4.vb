@@ -39,8 +39,8 @@ Partial Public Class frmMain
       tbi7DrawingNumber = objdiaGeneralInfo.TextBox7.Text
       tbi8MRPNumber = objdiaGeneralInfo.TextBox8.Text
 
-      ' Checking tsbI clears tsbG through tsbI's handler and leaves the view on Input Data.
-      tsbI.Checked = True
+      ' tsbI_Click checks tsbI, which clears tsbG through tsbI's handler, and shows Input Data.
+      tsbI_Click(Nothing, Nothing)
     End If
     objdiaGeneralInfo = Nothing
   End Sub
@@ -100,6 +100,7 @@ Partial Public Class frmMain
         If My.Computer.FileSystem.FileExists(CleanPath(My.Application.Info.DirectoryPath) & "Elreria Data File.thormat") Then
           My.Settings.DataFile = CleanPath(My.Application.Info.DirectoryPath) & "Elreria Data File.thormat"
           My.Settings.Save()
+          Call LoadDataFile(Me)
         Else
           tsmDataFile_Click(Nothing, Nothing)
         End If
@@ -426,6 +427,15 @@ Partial Public Class frmMain
       objdiaGeneralInfo.TextBox7.Text = ""
       objdiaGeneralInfo.TextBox8.Text = ""
       objdiaGeneralInfo.ShowDialog()
+
+      tbi1ElreriaDistributor = objdiaGeneralInfo.TextBox1.Text
+      tbi2Customer = objdiaGeneralInfo.TextBox2.Text
+      tbi3ProjectReference = objdiaGeneralInfo.TextBox3.Text
+      tbi4CalculatedBy = objdiaGeneralInfo.TextBox4.Text
+      tbi5CheckedBy = objdiaGeneralInfo.TextBox5.Text
+      tbi6Comments = objdiaGeneralInfo.TextBox6.Text
+      tbi7DrawingNumber = objdiaGeneralInfo.TextBox7.Text
+      tbi8MRPNumber = objdiaGeneralInfo.TextBox8.Text
     End If
   End Sub
 
@@ -460,6 +470,8 @@ Partial Public Class frmMain
         Else
           SavedName = .FileName
           Me.Text = "Elreria Bearings - " & .FileName
+          ' FileName is cleared so that cancelling a later Save leaves it empty and writes nothing.
+          .FileName = ""
         End If
       End With
     End If

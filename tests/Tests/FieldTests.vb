@@ -103,6 +103,17 @@ Public Class FieldTests
     End Sub
 
     <Fact>
+    Public Sub TemperaturesRefuseLettersAndLetBackspaceThrough()
+        For Each txt In {frm.txtMaximumOperatingTemperature, frm.txtMinimumOperatingTemperature, frm.txtMachineShopAmbientTemperature}
+            Type(txt, "1a2")
+            Assert.Equal("12", txt.Text)
+            Dim e As New KeyPressEventArgs(ChrW(8))
+            Handler(txt.Name & "_KeyPress", e)
+            Assert.Equal(ChrW(8), e.KeyChar)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub LeavingAFieldFormatsItAndABlankOneBecomesZero()
         For Each txt In LengthFields()
             Type(txt, "7.5")

@@ -196,6 +196,24 @@ Public Class ProgramTests
                         End Sub)
         frm.tsmGeneralInformation.PerformClick()
         Assert.Equal("MRP-2", shown)
+
+        ' Opened from Results, it goes back to the Input Data view.
+        EnterBearing(1)
+        frm.tsbR.PerformClick()
+        Answer("General Information", Sub(f) Press(f, "OK"))
+        frm.tsbG.Checked = True
+        Assert.True(frm.scrInputData.Visible)
+        Assert.False(frm.rtbResults.Visible)
+
+        ' New asks for it blank and keeps what is typed there.
+        Answer("New Input Data", Sub(f) Press(f, "Yes"))
+        Answer("General Information", Sub(f)
+                            f.Controls("TextBox2").Text = "New customer"
+                            Press(f, "OK")
+                        End Sub)
+        frm.tsbNew.PerformClick()
+        Assert.Equal({"", "New customer", ""}, {tbi1ElreriaDistributor, tbi2Customer, tbi8MRPNumber})
+        Assert.Empty(Seen.Where(Function(s) s.StartsWith("Design Tip")))
     End Sub
 
     <Fact>
@@ -334,6 +352,13 @@ Public Class ProgramTests
         IO.File.Delete(bng)
         frm.tsbSave.PerformClick()
         Assert.True(IO.File.Exists(bng))
+
+        ' Save As, then Cancel, writes nothing, not even to the last file saved.
+        Dim saved = IO.File.ReadAllText(bng)
+        Type(frm.txtShaftSpeed, "300")
+        Answer("Save", Sub(f) Press(f, "Cancel"))
+        frm.SaveAsToolStripMenuItem.PerformClick()
+        Assert.Equal(saved, IO.File.ReadAllText(bng))
         Assert.Empty(Answers)
     End Sub
 
