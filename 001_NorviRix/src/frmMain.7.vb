@@ -79,8 +79,8 @@ Partial Public Class frmMain
             txtMachineShopAmbientTemperature.Focus()
         Else
             ' This field filters keys here instead of through MaskInput, letting only digits, the
-            ' minus sign, the period and Backspace through. Keys are checked one at a time, so text such as
-            ' "1-2" can still be built up, and the LostFocus check catches it.
+            ' minus sign, the period and Backspace through. Keys are checked one at a time, so text
+            ' such as "1-2" can still be built up, and the LostFocus check catches it.
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) And Asc(e.KeyChar) <> 45 And Asc(e.KeyChar) <> 46 And Asc(e.KeyChar) <> 8 Then
                 e.KeyChar = ""
             End If
