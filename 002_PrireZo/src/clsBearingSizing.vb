@@ -83,10 +83,14 @@ Public Class clsBearingSizing
                 intTypeOfStaxl = .TypeOfStaxl.GetValue
                 ' MiniWall is a Single in inches: the rounding drops its noise (360.00, not 360.01).
                 dblMinHousDia = Math.Ceiling(Math.Round((.MaxShaftDia.GetM + 2 * .MiniWall() * 25.4) * 100, 2)) / 100
+                ' After MiniWall, which fills the grade 7 clearance that Calc02a reads.
                 .Calc02a()
                 dblMaxHousDia = dblMinHousDia + Int(.DiaRunClear.GetM / 3 * 100) / 100
-                .MaxHousDia.SetM(dblMaxHousDia)
-                If .TypeOfInst.GetValue = 4 Then StaxlMatcher(HasError, False, strMessage)
+                If .TypeOfInst.GetValue = 4 Then
+                    ' The matcher reads the housing from the engine.
+                    .MaxHousDia.SetM(dblMaxHousDia)
+                    StaxlMatcher(HasError, False, strMessage)
+                End If
             Loop Until .TypeOfStaxl.GetValue = intTypeOfStaxl
             If .TypeOfInst.GetValue = 5 AndAlso .MaxShaftDia.Geti >= 6.75 AndAlso .MaxShaftDia.Geti <= 36 Then
                 .DovetailDataStandard()
