@@ -195,6 +195,9 @@ Partial Public Class frmMain
 
         Call objBearingSizing.SetInputValue(27, intTemperatureChartType)
 
+        ' The results show the type chosen in the combo unless the matcher below picks another.
+        ah = modPublic.GetTypeOfSTAXLID(cboTypeOfStaxl.Text)
+
         ' If we're sizing a bearing installed with STAXL staves, then run the matcher.
 
         If GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 4 And
@@ -254,7 +257,9 @@ Partial Public Class frmMain
 
             ' Check wall thickness
 
-            If Val(txtMaxHousingDia.Text) - Val(txtMinHousingDia.Text) > objBearingSizing.GetOutValue(23) / z / 3 Then
+            If HasError Then
+                ' The matcher or Main reported an error, so the outputs are not this bearing's: none show.
+            ElseIf Val(txtMaxHousingDia.Text) - Val(txtMinHousingDia.Text) > objBearingSizing.GetOutValue(23) / z / 3 Then
                 tsbI.Checked = True
                 RunSizing = False
 

@@ -42,6 +42,7 @@ Partial Public Class frmMain
       ' tsbI_Click checks tsbI, which clears tsbG through tsbI's handler, and shows Input Data.
       tsbI_Click(Nothing, Nothing)
     End If
+    objdiaGeneralInfo.Dispose()
     objdiaGeneralInfo = Nothing
   End Sub
 
@@ -93,7 +94,9 @@ Partial Public Class frmMain
     If ProgramStarter.GoodToGo() = False Then
       Me.Visible = False
       objfrmUR.ShowDialog()
-    Else
+    End If
+    ' The data file is loaded once the check passes, also when it passed in the dialog above.
+    If ProgramStarter.GoodToGo() Then
       ' With no stored path, a data file next to the executable is adopted and saved to settings.
       ' Otherwise the user is asked through tsmDataFile_Click.
       If My.Settings.DataFile = "" Then
@@ -257,7 +260,7 @@ Partial Public Class frmMain
         ' replace it.
         If MyData = 46 And InStr(1, MyObject.SelectedText, ".", vbTextCompare) = 0 Then
           MaskInput = 0
-        ElseIf InStr(1, MyObject.Text, ".", vbTextCompare) >= MyObject.SelectionStart Then
+        ElseIf InStr(1, MyObject.Text, ".", vbTextCompare) > MyObject.SelectionStart Then
           MaskInput = MyData
         ElseIf Len(MyObject.Text) - DotLoc >= nDecimals And MyObject.SelectionLength = 0 Then
           MaskInput = 0
@@ -437,6 +440,7 @@ Partial Public Class frmMain
       tbi7DrawingNumber = objdiaGeneralInfo.TextBox7.Text
       tbi8MRPNumber = objdiaGeneralInfo.TextBox8.Text
     End If
+    objdiaGeneralInfo.Dispose()
   End Sub
 
   Private Sub tsbOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbOpen.Click

@@ -7,7 +7,8 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub LoadAssumptions(ByVal strPathName As String)
         ' Any failure jumps to the close step: a missing file, a short file, or CDbl on an empty
-        ' box. Fields read before the failure stay in the form; the rest keep their old values.
+        ' box. Fields read before the failure stay in the form; the rest keep their old values, and
+        ' a message says so.
         On Error GoTo Err_Open_Assumption_File
 
         Dim sTemperature As String = ""
@@ -261,10 +262,13 @@ Partial Public Class frmMain
         End If
         dblAllowanceForStackUpTolerance = CDbl(txtAllowanceForStackUpTolerance.Text)
         dblAllowanceForStackUpToleranceScale = GetLinearScale(cboLinearUnits.Text)
+        ' Errors that called handlers ignored are not this load's.
+        Err.Clear()
 
 ' Reached after the last field or after an error. The file is closed and Interactive ends True on
-' both paths.
+' both paths; after an error the user is told that the file was not read to its end.
 Err_Open_Assumption_File:
+        If Err.Number <> 0 Then MsgBox("The input data file could not be read completely: " & Err.Description, MsgBoxStyle.Exclamation, "Warning")
 
         FileClose(iFile)
 
@@ -364,7 +368,7 @@ Err_Open_Assumption_File:
             ' Written as metric first, then imperial, to 2 and 3 places.
             PrintLine(iSavedFile, Math.Round(Val(txtLoadOnBearing.Text), 2) & "," & Math.Round(Val(txtLoadOnBearing.Text) * 2.205, 3))
         Else
-            PrintLine(iSavedFile, Math.Round(Val(txtLoadOnBearing.Text) / 2.2, 2) & "," & Math.Round(Val(txtLoadOnBearing.Text), 3))
+            PrintLine(iSavedFile, Math.Round(Val(txtLoadOnBearing.Text) / 2.205, 2) & "," & Math.Round(Val(txtLoadOnBearing.Text), 3))
         End If
         PrintLine(iSavedFile, txtShaftSpeed.Text)
 

@@ -148,7 +148,7 @@ Partial Public Class frmMain
     ''' the call throws.
     ''' </summary>
     Private Sub ContentsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ContentsToolStripMenuItem.Click
-        OSWinHelp(Me.Handle.ToInt64, CleanPath(My.Application.Info.DirectoryPath) & My.Application.Info.AssemblyName & ".hlp", HELP_CONTENTS, 0)
+        OSWinHelp(Me.Handle, CleanPath(My.Application.Info.DirectoryPath) & My.Application.Info.AssemblyName & ".hlp", HELP_CONTENTS, IntPtr.Zero)
     End Sub
 
 End Class

@@ -93,7 +93,7 @@ Partial Public Class frmMain
     ''' alias at the wide entry point while keeping Ansi, the help file path reaches Windows in the
     ''' wrong encoding.
     ''' </summary>
-    Private Declare Ansi Function OSWinHelp Lib "user32" Alias "WinHelpA" (ByVal hwnd As Long, ByVal HelpFile As String, ByVal wCommand As Integer, ByVal dwData As Object) As Integer
+    Private Declare Ansi Function OSWinHelp Lib "user32" Alias "WinHelpA" (ByVal hwnd As IntPtr, ByVal HelpFile As String, ByVal wCommand As Integer, ByVal dwData As IntPtr) As Integer
 
     ''' <summary>
     ''' InitializeComponent must run before any code touches the controls declared below. Until it

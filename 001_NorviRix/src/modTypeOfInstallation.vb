@@ -53,8 +53,8 @@ Module modTypeOfInstallation
         frmIn.cboTypeOfInstallation.Text = strTempTypeOfInstallation
         On Error Resume Next
         If frmIn.cboTypeOfInstallation.Text = "" Then frmIn.cboTypeOfInstallation.Text = CStr(frmIn.cboTypeOfInstallation.Items(0))
-        ' Every reload resets the bonding agent to TG-75, replacing any earlier choice.
-        frmIn.cboBondingAgent.Text = "TG-75"
+        ' An empty bonding agent becomes TG-75; a chosen one is kept.
+        If frmIn.cboBondingAgent.Text = "" Then frmIn.cboBondingAgent.Text = "TG-75"
         obj = Nothing
     End Sub
 

@@ -1861,7 +1861,7 @@ Partial Public Class clsElreria
 
         If MaxShaftDia.Geti > 28.375 And MaxShaftDia.Geti <= 28.5 Then
 
-            DovetailWidthAcrossFlats.Seti(30.543)
+            DovetailWidthAcrossFlats.Seti(30.548)
             DovetailWidthOfSlot.Seti(3.062)
             DovetailStaveCarrierInsideDia.Seti(29.5)
             DovetailSizeNoOfStave.SetValue(9)

@@ -318,7 +318,7 @@ Partial Public Class clsElreria
         ChordWidth(6) = 3.071
         ChordWidth(7) = 2.953
         ChordWidth(8) = 2.953
-        ChordWidth(9) = 2.588
+        ChordWidth(9) = 2.598
         ChordWidth(10) = 2.283
         ChordWidth(11) = 1.969
         ChordWidth(12) = 1.654

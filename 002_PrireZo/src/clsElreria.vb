@@ -223,10 +223,9 @@ Partial Public Class clsElreria
             HighCompositeTherExp = (GM2401ThickNess.Geti * GetThermalCoefficientByTemperatureType(6, 2) + _
                 (ActuMinWallThick.Geti - GM2401ThickNess.Geti) * GetThermalCoefficientByTemperatureType(8, 2)) / ActuMinWallThick.Geti
 
-            ' This text has no WarningsSet flag, so it is appended again on every pass of the
-            ' loop.
+            ' This text has no WarningsSet flag, so it is appended only while Warning lacks it.
             If GradOfThor.GetValue = 7 And MaxOperTemp.GetC < 70 Then
-                Warning &= "Method of axial retention must be considered." & vbCrLf
+                If InStr(Warning, "Method of axial retention must be considered.") = 0 Then Warning &= "Method of axial retention must be considered." & vbCrLf
             ElseIf Not WarningsSet(13) Then
                 Warning &= Warnings(13)
                 WarningsSet(13) = True
@@ -372,7 +371,7 @@ Partial Public Class clsElreria
                     NormalInter.Seti(0.0025 + (MaxHousDia.Geti - 1) ^ (0.53 - 0.13 / MaxHousDia.Geti) / 250 _
                         + 0.0008 * MaxHousDia.Geti)
                 Case Else
-                    NormalInter.Seti(0.001 + (MaxHousDia.Geti - 1) ^ (0.55 + 1.75 / MaxHousDia.Geti) / 220)
+                    NormalInter.Seti(0.0025 + (MaxHousDia.Geti - 1) ^ (0.53 - 0.13 / MaxHousDia.Geti) / 250)
             End Select
         End If
 

@@ -406,7 +406,7 @@ Public Class clsThorPlas
     ''' <summary>
     ''' Order matters. The interference bands and wall limits feed DiaInterference. Clearance,
     ''' thermal expansion and swell feed the groove depth, which feeds ActualWall, which in turn
-    ''' feeds DiaInterference.
+    ''' feeds DiaInterference, whose interference the bore closure takes.
     ''' </summary>
     Public Sub ThorPlasCalc()
         ThorPlasDefaultPress()
@@ -420,12 +420,12 @@ Public Class clsThorPlas
         DiaThermalExpansion()
         DiaWaterSwell()
         BoreClosureFactor()
-        tplDiaBoreClosure.SetM(tplBoreCloseFactor.GetValue() * tplInterference.GetM)
 
         CalcGrooveRadiusDepth()
 
         ActualWall()
         DiaInterference()
+        tplDiaBoreClosure.SetM(tplBoreCloseFactor.GetValue() * tplInterference.GetM)
         AxialThermalExpansion()
         AxialWaterSwell()
 

@@ -93,6 +93,20 @@ Public Class EngineTests
         Assert.True(HasError)
     End Sub
 
+    <Fact>
+    Public Sub PressFitInterferenceGrowsFromTheNormalFitBelowTheInstallationTemperature()
+        ' Grade 5 pressed in: at a minimum of 21 °C (the installation temperature) the normal fit,
+        ' a tenth of a degree colder the cold fit, which only adds the shrinkage of that tenth.
+        Dim msg As String = "", interference(1) As Double
+        For Each c In {New Double() {0, 21}, New Double() {1, 20.9}}
+            Dim objSizing = Sizing(2, 100, 125, 124.95, Grade:=5)
+            objSizing.SetInputValue(14, c(1))
+            Assert.False(Run(objSizing, msg), msg)
+            interference(CInt(c(0))) = CDbl(objSizing.GetOutValue(10))
+        Next
+        Assert.InRange(interference(1) - interference(0), 0, 0.01)
+    End Sub
+
     ' As the program suggests a housing: with the boxes still empty (as after New), Main, then
     ' GetPreferredHousingDiameters.
     Private Shared Sub Suggest(ByVal Installation As Integer, ByVal Shaft As Double, ByRef MaxHousing As Double, ByRef MinHousing As Double)

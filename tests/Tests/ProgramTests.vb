@@ -155,6 +155,11 @@ Public Class ProgramTests
             installationLists.Add(String.Join("|", installations))
         Next
         Assert.True(installationLists.Count > 1)
+        ' A chosen bonding agent stays through a grade change.
+        frm.cboBondingAgent.SelectedIndex = 1
+        Dim agent = frm.cboBondingAgent.Text
+        frm.cboGradeOfElreria.SelectedIndex = 0
+        Assert.Equal(agent, frm.cboBondingAgent.Text)
     End Sub
 
     <Fact>
@@ -320,6 +325,18 @@ Public Class ProgramTests
         Assert.True(frm.rtbResults.Visible)
         Assert.NotEqual(frm.cboTypeOfStaxl.Items(0), frm.cboTypeOfStaxl.Text)
         Assert.Contains("Type of STAXL:" & vbTab & vbTab & vbTab & vbTab & frm.cboTypeOfStaxl.Text & vbLf, frm.rtbResults.Text)
+        ' Ticking the box sizes again without the matcher: the results keep the type shown.
+        frm.chkMinHousingDiameter.Checked = True
+        Assert.Contains("Type of STAXL:" & vbTab & vbTab & vbTab & vbTab & frm.cboTypeOfStaxl.Text & vbLf, frm.rtbResults.Text)
+
+        ' A gap too wide for its module: the matcher's tip, and no results of the bearing before.
+        frm.chkMinHousingDiameter.Checked = False
+        Type(frm.txtMaxShaftDia, "240")
+        Type(frm.txtMaxHousingDia, "300")
+        Type(frm.txtMinHousingDia, "299.95")
+        frm.tsbR.PerformClick()
+        Assert.Equal({"Design Tip: Reduce Housing to suit Stave Thickness"}, Seen)
+        Assert.DoesNotContain("Inside Diameter", frm.rtbResults.Text)
     End Sub
 
     <Fact>
@@ -394,6 +411,16 @@ Public Class ProgramTests
             Assert.False(ProgramStarter.GoodToGo())
         Next
         Settings.RegCode = kept
+
+        ' Closing the registration form with the check still failing ends the program, with no
+        ' General Information after it.
+        GetType(frmMain).GetMethod("frmMain_Shown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm, EventArgs.Empty})
+        Assert.Equal({"User Registration: "}, Seen)
+        Assert.True(frm.IsDisposed)
+        ' The quit that Application.Exit posts ends this dialog's loop, not a later test's.
+        Using f As New Form
+            f.ShowDialog()
+        End Using
     End Sub
 
     <Fact>
