@@ -15,15 +15,15 @@ Partial Public Class frmMain
 
         Dim objBearingSizing As New PrireZo.clsBearingSizing
 
-        Dim x, y As Double
-        Dim z As Double
-        Dim aa, ab As Double
-        Dim ac As String
-        Dim ad As Double
-        Dim ae As String
-        Dim af As String
-        Dim ag As Integer
-        Dim ah As Integer
+        Dim dblPreferredMaxHousingDia, dblPreferredMinHousingDia As Double
+        Dim dblLinearScale As Double
+        Dim dblTempScale, dblTempOffset As Double
+        Dim strInput As String
+        Dim dblLoadScale As Double
+        Dim strLinearUnit As String
+        Dim strTempUnit As String
+        Dim intDecimals As Integer
+        Dim intTypeOfStaxl As Integer
 
         ' The return value reports only the housing tolerance check. Engine and matcher failures
         ' come back through HasError and strErrorMessage.
@@ -31,65 +31,65 @@ Partial Public Class frmMain
         HasError = False
 
         If cboLinearUnits.Text = "Metric (mm)" Then
-            z = 1
-            ae = " mm"
-            ag = 2
-            ad = 1
+            dblLinearScale = 1
+            strLinearUnit = " mm"
+            intDecimals = 2
+            dblLoadScale = 1
         Else
             ' Engine inputs and outputs are in mm. Inch entries are multiplied by 25.4 (2 in
-            ' becomes 50.8 mm), and outputs are divided by z for display. Any text other than
-            ' "Metric (mm)" takes this branch.
-            z = 25.4
-            ae = " in"
-            ag = 3
-            ' The load is divided by ad before it is sent: 1000 lb / 2.205 gives about 453.5 kg.
-            ' Imperial values also use 3 decimals instead of 2.
-            ad = 2.205
+            ' becomes 50.8 mm), and outputs are divided by dblLinearScale for display. Any text
+            ' other than "Metric (mm)" takes this branch.
+            dblLinearScale = 25.4
+            strLinearUnit = " in"
+            intDecimals = 3
+            ' The load is divided by dblLoadScale before it is sent: 1000 lb / 2.205 gives about
+            ' 453.5 kg. Imperial values also use 3 decimals instead of 2.
+            dblLoadScale = 2.205
         End If
 
         If cboTempUnits.Text = "Celsius" Then
-            aa = 1
-            ab = 0
-            af = " °C"
+            dblTempScale = 1
+            dblTempOffset = 0
+            strTempUnit = " °C"
         Else
             ' Any text other than "Celsius" is treated as Fahrenheit.
-            aa = 1.8
-            ab = 32
-            af = " °F"
+            dblTempScale = 1.8
+            dblTempOffset = 32
+            strTempUnit = " °F"
         End If
 
         Call objBearingSizing.UnlockSizing("YOUR_UNLOCK_KEY")
 
         ' The data file is loaded on every call because a new sizing object is created each time.
         Call objBearingSizing.LoadData(My.Settings.DataFile) ' The location of the datafile has been saved by the user in the Settings
-        Call objBearingSizing.SetInputValue(1, 1)
-        Call objBearingSizing.SetInputValue(25, My.Settings.TempChartRangeStartValue) ' User has entered the start value of the temp chart
-        Call objBearingSizing.SetInputValue(26, My.Settings.OptionTempAuto)
+        Call objBearingSizing.SetInputValue(in1DimScale, 1)
+        Call objBearingSizing.SetInputValue(in25TempChartRangeStartValue, My.Settings.TempChartRangeStartValue) ' User has entered the start value of the temp chart
+        Call objBearingSizing.SetInputValue(in26OptionTempAuto, My.Settings.OptionTempAuto)
         ' The following function modTypeOfService to retrieve the Type of Service from the
         ' Type of Service dropdown list box on the main screen.
-        Call objBearingSizing.SetInputValue(2, GetTypeOfServiceID2(cboTypeOfService.Text))
+        Call objBearingSizing.SetInputValue(in2TypeOfService, GetTypeOfServiceID2(cboTypeOfService.Text))
         ' The following function modGradeOfElreria to retrieve the Grade of Elreria from the
         ' Grade of Elreria dropdown list box on the main screen.
-        Call objBearingSizing.SetInputValue(3, GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text))
+        Call objBearingSizing.SetInputValue(in3GradeOfElreria, GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text))
         ' The following function modGradeOfElreria to retrieve the material of Elreria from the
         ' Grade of Elreria dropdown list box on the main screen.
-        Call objBearingSizing.SetInputValue(28, GetGradeOfElreriaMaterialID2(cboGradeOfElreria.Text))
+        Call objBearingSizing.SetInputValue(in28GradeOfElreriaMaterialID, GetGradeOfElreriaMaterialID2(cboGradeOfElreria.Text))
         ' The following function modTypeOfLubrication to retrieve the Type of Lubrication from the
         ' Type of Lubrication dropdown list box on the main screen.
-        Call objBearingSizing.SetInputValue(4, GetTypeOfLubricationID2(cboTypeOfLubrication.Text))
+        Call objBearingSizing.SetInputValue(in4TypeOfLubrication, GetTypeOfLubricationID2(cboTypeOfLubrication.Text))
         ' The following function modTypeOfInstallation to retrieve the Type of Installation from the
         ' Type of Installation dropdown list box on the main screen.
-        Call objBearingSizing.SetInputValue(5, GetTypeOfInstallationID2(cboTypeOfInstallation.Text))
+        Call objBearingSizing.SetInputValue(in5TypeOfInstallation, GetTypeOfInstallationID2(cboTypeOfInstallation.Text))
         ' The following function modGoovedBearingStyle to retrieve the Groove Bearing Style from the
         ' Groove Bearing Style dropdown list box on the main screen.
-        Call objBearingSizing.SetInputValue(6, GetGroovedBearingStyleID2(cboGroovedBearingStyle.Text))
+        Call objBearingSizing.SetInputValue(in6GroovedBearingStyle, GetGroovedBearingStyleID2(cboGroovedBearingStyle.Text))
         ' Bonding Agent Film Thickness (From main screen)
-        ac = CStr(txtBondAgentFilmThk.Text * z)
+        strInput = CStr(txtBondAgentFilmThk.Text * dblLinearScale)
         ' Film thickness is scaled to mm; non-numeric text raises in the multiplication above.
-        Call objBearingSizing.SetInputValue(8, ac)
+        Call objBearingSizing.SetInputValue(in8BondingAgentThickness, strInput)
         ' GetBondingAgentID is function located in modPublic
-        ac = CStr(GetBondingAgentID(cboBondingAgent.Text))
-        Call objBearingSizing.SetInputValue(7, ac)
+        strInput = CStr(GetBondingAgentID(cboBondingAgent.Text))
+        Call objBearingSizing.SetInputValue(in7BondingAgent, strInput)
 
         ' Maximum Shaft Diameter
         If Not IsNumeric(txtMaxShaftDia.Text) Then
@@ -110,106 +110,106 @@ Partial Public Class frmMain
             ' the shaft diameter in display units before scaling to mm. The same allowance is
             ' added back to MIC and running clearance when they are displayed, so those figures
             ' stay consistent with this input.
-            ac = CStr((CDbl(txtMaxShaftDia.Text) + CDbl(txtAllowanceForStackUpTolerance.Text)) * z)
-            If Not IsNumeric(ac) Then
-                ac = 0
+            strInput = CStr((CDbl(txtMaxShaftDia.Text) + CDbl(txtAllowanceForStackUpTolerance.Text)) * dblLinearScale)
+            If Not IsNumeric(strInput) Then
+                strInput = 0
             End If
         Else
-            ac = CStr(CDbl(txtMaxShaftDia.Text) * z)
-            If Not IsNumeric(ac) Then
-                ac = 0
+            strInput = CStr(CDbl(txtMaxShaftDia.Text) * dblLinearScale)
+            If Not IsNumeric(strInput) Then
+                strInput = 0
             End If
         End If
-        Call objBearingSizing.SetInputValue(9, ac)
+        Call objBearingSizing.SetInputValue(in9MaxShaftDia, strInput)
 
         ' Max housing diameter
-        ac = CStr(dblEnteredMaxHousingDiameter * dblEnteredMaxHousingDiameterScale)
-        If Not IsNumeric(ac) Then
-            ac = 0
+        strInput = CStr(dblEnteredMaxHousingDiameter * dblEnteredMaxHousingDiameterScale)
+        If Not IsNumeric(strInput) Then
+            strInput = 0
         End If
-        Call objBearingSizing.SetInputValue(10, ac)
+        Call objBearingSizing.SetInputValue(in10MaxHousDia, strInput)
         ' Min housing diameter
-        ac = CStr(dblEnteredMinHousingDiameter * dblEnteredMinHousingDiameterScale)
-        If Not IsNumeric(ac) Then
-            ac = 0
+        strInput = CStr(dblEnteredMinHousingDiameter * dblEnteredMinHousingDiameterScale)
+        If Not IsNumeric(strInput) Then
+            strInput = 0
         End If
-        Call objBearingSizing.SetInputValue(11, ac)
+        Call objBearingSizing.SetInputValue(in11MinHousDia, strInput)
         ' Housing length
-        ac = CStr(dblEnteredHousingLength * dblEnteredHousingLengthScale)
-        If Not IsNumeric(ac) Then
-            ac = 0
+        strInput = CStr(dblEnteredHousingLength * dblEnteredHousingLengthScale)
+        If Not IsNumeric(strInput) Then
+            strInput = 0
         End If
-        Call objBearingSizing.SetInputValue(12, ac)
+        Call objBearingSizing.SetInputValue(in12HousLen, strInput)
         ' Maximum operating temperature
-        ac = CStr((CDbl(txtMaximumOperatingTemperature.Text) - ab) / aa)
-        Call objBearingSizing.SetInputValue(13, ac)
+        strInput = CStr((CDbl(txtMaximumOperatingTemperature.Text) - dblTempOffset) / dblTempScale)
+        Call objBearingSizing.SetInputValue(in13MaxOperTemp, strInput)
         ' Minimum operating temperature
-        ac = CStr((CDbl(txtMinimumOperatingTemperature.Text) - ab) / aa)
-        Call objBearingSizing.SetInputValue(14, ac)
+        strInput = CStr((CDbl(txtMinimumOperatingTemperature.Text) - dblTempOffset) / dblTempScale)
+        Call objBearingSizing.SetInputValue(in14MinOperTemp, strInput)
         ' Machine shop ambient temperature
-        ac = CStr((CDbl(txtMachineShopAmbientTemperature.Text) - ab) / aa)
-        Call objBearingSizing.SetInputValue(15, ac)
+        strInput = CStr((CDbl(txtMachineShopAmbientTemperature.Text) - dblTempOffset) / dblTempScale)
+        Call objBearingSizing.SetInputValue(in15MachShopAmbTemp, strInput)
         ' Required dry start time
-        Call objBearingSizing.SetInputValue(16, txtRequiredDryStartTime.Text)
+        Call objBearingSizing.SetInputValue(in16DryStartTime, txtRequiredDryStartTime.Text)
         ' Shaft speed
-        Call objBearingSizing.SetInputValue(17, txtShaftSpeed.Text)
+        Call objBearingSizing.SetInputValue(in17BearRPM, txtShaftSpeed.Text)
         ' Load on bearing
-        ac = txtLoadOnBearing.Text
-        ' ac holds the load text here. The division converts it implicitly, so non-numeric text
-        ' raises at this point.
-        Call objBearingSizing.SetInputValue(18, ac / ad)
+        strInput = txtLoadOnBearing.Text
+        ' strInput holds the load text here. The division converts it implicitly, so non-numeric
+        ' text raises at this point.
+        Call objBearingSizing.SetInputValue(in18BearLoad, strInput / dblLoadScale)
         ' Type of STAXL
-        Call objBearingSizing.SetInputValue(19, modPublic.GetTypeOfSTAXLID(cboTypeOfStaxl.Text))
+        Call objBearingSizing.SetInputValue(in19TypeOfSTAXL, modPublic.GetTypeOfSTAXLID(cboTypeOfStaxl.Text))
         ' Number of keepers
-        ac = txtNumberOfKeepers.Text
-        If Not IsNumeric(ac) Then
-            ac = 0
+        strInput = txtNumberOfKeepers.Text
+        If Not IsNumeric(strInput) Then
+            strInput = 0
         End If
-        Call objBearingSizing.SetInputValue(20, ac)
+        Call objBearingSizing.SetInputValue(in20NoOfKeep, strInput)
         ' Total width of keepers
-        ac = CStr(txtTotalWidthOfKeepers.Text * z)
-        If Not IsNumeric(ac) Then
-            ac = 0
+        strInput = CStr(txtTotalWidthOfKeepers.Text * dblLinearScale)
+        If Not IsNumeric(strInput) Then
+            strInput = 0
         End If
-        Call objBearingSizing.SetInputValue(21, ac)
+        Call objBearingSizing.SetInputValue(in21WidthOfKeep, strInput)
         ' Composite standard specified
-        Call objBearingSizing.SetInputValue(22, rbCompositeStandard.Checked)
+        Call objBearingSizing.SetInputValue(in22GM2401Standard, rbCompositeStandard.Checked)
         ' Thickness of GM2401
-        ac = CStr(dblEnteredGM2401Thk * dblEnteredGM2401ThkScale)
-        If Not IsNumeric(ac) Then
-            ac = 0
+        strInput = CStr(dblEnteredGM2401Thk * dblEnteredGM2401ThkScale)
+        If Not IsNumeric(strInput) Then
+            strInput = 0
         End If
-        Call objBearingSizing.SetInputValue(23, ac)
+        Call objBearingSizing.SetInputValue(in23GM2401CustomThickness, strInput)
         ' Rudder
         ' 1 = Pintle bearing
         ' 2 = Stock bearing
         ' 0 = no bearing
 
         If rbRudderStockBearing.Checked = True And rbRudderStockBearing.Enabled = True Then
-            Call objBearingSizing.SetInputValue(24, 2)
+            Call objBearingSizing.SetInputValue(in24RudderBearingValue, 2)
         ElseIf rbRudderPintleBearing.Checked = True And rbRudderPintleBearing.Enabled = True Then
-            Call objBearingSizing.SetInputValue(24, 1)
+            Call objBearingSizing.SetInputValue(in24RudderBearingValue, 1)
         Else
-            Call objBearingSizing.SetInputValue(24, 0)
+            Call objBearingSizing.SetInputValue(in24RudderBearingValue, 0)
         End If
 
-        Call objBearingSizing.SetInputValue(27, intTemperatureChartType)
+        Call objBearingSizing.SetInputValue(in27TemperatureChartType, intTemperatureChartType)
 
         ' The results show the type chosen in the combo unless the matcher below picks another.
-        ah = modPublic.GetTypeOfSTAXLID(cboTypeOfStaxl.Text)
+        intTypeOfStaxl = modPublic.GetTypeOfSTAXLID(cboTypeOfStaxl.Text)
 
         ' If we're sizing a bearing installed with STAXL staves, then run the matcher.
 
         If GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 4 And
             RunSTAXLMatcher = True Then
             ' Run the STAXL matcher to find a STAXL to suit the bearing as entered
-            ah = objBearingSizing.RunSTAXLMatcher(HasError,
+            intTypeOfStaxl = objBearingSizing.RunSTAXLMatcher(HasError,
                                                   Not IsGetPreferredHousingDiameter,
                                                   strErrorMessage)
 
             ' The matched STAXL type is written back into the combo so later runs and the results
             ' use it. Input 19 was already set from the combo before the matcher ran.
-            cboTypeOfStaxl.Text = GetTypeOfSTAXLString(ah)
+            cboTypeOfStaxl.Text = GetTypeOfSTAXLString(intTypeOfStaxl)
             ' Clearing the flag makes the matcher run once, until RunSTAXLMatcher is set again
             ' elsewhere.
             RunSTAXLMatcher = False
@@ -237,11 +237,6 @@ Partial Public Class frmMain
         ' line partly written while the rest still appear.
         On Error Resume Next
 
-        Dim m_intForeachIndexCounter As Integer
-
-        For m_intForeachIndexCounter = 1 To 55
-        Next
-
         ' Have the results found at this point, display them.
 
         With rtbResults
@@ -259,11 +254,11 @@ Partial Public Class frmMain
 
             If HasError Then
                 ' The matcher or Main reported an error, so the outputs are not this bearing's: none show.
-            ElseIf Val(txtMaxHousingDia.Text) - Val(txtMinHousingDia.Text) > objBearingSizing.GetOutValue(23) / z / 3 Then
+            ElseIf Val(txtMaxHousingDia.Text) - Val(txtMinHousingDia.Text) > objBearingSizing.GetOutValue(out23DiametricRunningClearance) / dblLinearScale / 3 Then
                 tsbI.Checked = True
                 RunSizing = False
 
-            ElseIf objBearingSizing.GetOutValue(31) = "False" Then
+            ElseIf objBearingSizing.GetOutValue(out31IsWallOk) = "False" Then
 
                 If GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 1 Or
                     GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 2 Then
@@ -291,11 +286,11 @@ Partial Public Class frmMain
 
                 .Text = vbTab & vbTab & "-= ATTENTION =-" & vbLf
 
-                .Text = .Text & objBearingSizing.GetOutValue(39)
+                .Text = .Text & objBearingSizing.GetOutValue(out39ResultsNotes)
 
                 ' If the engine's attention text reports a thin wall (case-insensitive via UCase),
                 ' all dimensions are skipped and the whole attention text is bolded instead.
-                If InStr(UCase(objBearingSizing.GetOutValue(39)), "WALL TOO THIN") = 0 Then
+                If InStr(UCase(objBearingSizing.GetOutValue(out39ResultsNotes)), "WALL TOO THIN") = 0 Then
 
                     ' Add temperature and note on optional user added clearance.
 
@@ -306,7 +301,7 @@ Partial Public Class frmMain
                     .Text = .Text & vbLf
 
                     ' The design temperature is fixed: 21 °C, or 69.8 °F (21 × 1.8 + 32).
-                    .Text = .Text & vbTab & vbTab & vbTab & vbTab & vbTab & "Designed at " & If(aa = 1, "21", "69.8") & af & vbTab & If(GetTypeOfInstallationID2(cboTypeOfInstallation.Text) <> 3, "Machined at ", "Bonded at ") & txtMachineShopAmbientTemperature.Text & af & vbLf
+                    .Text = .Text & vbTab & vbTab & vbTab & vbTab & vbTab & "Designed at " & If(dblTempScale = 1, "21", "69.8") & strTempUnit & vbTab & If(GetTypeOfInstallationID2(cboTypeOfInstallation.Text) <> 3, "Machined at ", "Bonded at ") & txtMachineShopAmbientTemperature.Text & strTempUnit & vbLf
 
                     .SelectionFont = New Font(fntStart.FontFamily,
                                               8.25, FontStyle.Regular)
@@ -317,17 +312,17 @@ Partial Public Class frmMain
                         Case 1, 2
                             ' This section necessary to deal with mm/inches values
                             .Text = .Text & "Machined Bearing Outside Diameter:" & vbTab & vbTab & _
-                                    UserFormatNumber(objBearingSizing.GetOutValue(3) / z, ag) & vbTab & vbTab & vbTab & _
-                                    UserFormatNumber(Val(objBearingSizing.GetOutValue(20)) / z, ag) & _
-                                    ae & " " & If(z = 25.4, vbTab, "") & vbTab & _
-                                    GetAdjustedTolerance(objBearingSizing.GetOutValue(4), z, ag) & vbLf
+                                    UserFormatNumber(objBearingSizing.GetOutValue(out3BearOD) / dblLinearScale, intDecimals) & vbTab & vbTab & vbTab & _
+                                    UserFormatNumber(Val(objBearingSizing.GetOutValue(out20BearOD2)) / dblLinearScale, intDecimals) & _
+                                    strLinearUnit & " " & If(dblLinearScale = 25.4, vbTab, "") & vbTab & _
+                                    GetAdjustedTolerance(objBearingSizing.GetOutValue(out4BearODTol), dblLinearScale, intDecimals) & vbLf
                         Case 3
                             ' This section necessary to deal with mm/inches values
                             .Text = .Text & "Finished Bearing Outside Diameter:" & vbTab & vbTab & _
-                                    UserFormatNumber(objBearingSizing.GetOutValue(3) / z, ag) & vbTab & vbTab & vbTab & _
-                                    UserFormatNumber(Val(objBearingSizing.GetOutValue(20)) / z, ag) & _
-                                    ae & " " & If(z = 25.4, vbTab, "") & vbTab & _
-                                    GetAdjustedTolerance(objBearingSizing.GetOutValue(4), z, ag) & vbLf
+                                    UserFormatNumber(objBearingSizing.GetOutValue(out3BearOD) / dblLinearScale, intDecimals) & vbTab & vbTab & vbTab & _
+                                    UserFormatNumber(Val(objBearingSizing.GetOutValue(out20BearOD2)) / dblLinearScale, intDecimals) & _
+                                    strLinearUnit & " " & If(dblLinearScale = 25.4, vbTab, "") & vbTab & _
+                                    GetAdjustedTolerance(objBearingSizing.GetOutValue(out4BearODTol), dblLinearScale, intDecimals) & vbLf
                         ' Stave installations (IDs 4 to 6) print no outside-diameter line.
                         Case 4
                         Case 5
@@ -335,44 +330,44 @@ Partial Public Class frmMain
                     End Select
 
                     .Text = .Text & IIf(GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 3, "Finished", "Machined") & " Bearing Inside Diameter:" & vbTab & vbTab & _
-                            UserFormatNumber(objBearingSizing.GetOutValue(1) / z, ag) & vbTab & vbTab & vbTab & _
-                            UserFormatNumber(Val(objBearingSizing.GetOutValue(19)) / z, ag) & _
-                            ae & " " & If(z = 25.4, vbTab, "") & vbTab
+                            UserFormatNumber(objBearingSizing.GetOutValue(out1MachBearID) / dblLinearScale, intDecimals) & vbTab & vbTab & vbTab & _
+                            UserFormatNumber(Val(objBearingSizing.GetOutValue(out19MachBearID2)) / dblLinearScale, intDecimals) & _
+                            strLinearUnit & " " & If(dblLinearScale = 25.4, vbTab, "") & vbTab
 
                     Select Case GetTypeOfInstallationID2(cboTypeOfInstallation.Text)
 
                         ' Check to see if bearing inside diameter is less than 13 inch, if so buffer must be added
                         Case 1, 2
                             ' 330.2 mm is 13 in (13 × 25.4). Output 1 is compared before dividing
-                            ' by z, so the limit holds in either unit setting. For installation
-                            ' IDs 1 and 2 with grade other than 7, a bore up to this size gets an
-                            ' ID tolerance and a reference-only wall thickness. Larger bores, or
-                            ' grade 7, get the reverse at the matching check below.
-                            If objBearingSizing.GetOutValue(1) <= 330.2 And Not GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 7 Then
-                                .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(2), z, ag) & vbLf
+                            ' by dblLinearScale, so the limit holds in either unit setting. For
+                            ' installation IDs 1 and 2 with grade other than 7, a bore up to this
+                            ' size gets an ID tolerance and a reference-only wall thickness. Larger
+                            ' bores, or grade 7, get the reverse at the matching check below.
+                            If objBearingSizing.GetOutValue(out1MachBearID) <= 330.2 And Not GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 7 Then
+                                .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(out2MachBearIDTol), dblLinearScale, intDecimals) & vbLf
                             Else
                                 .Text = .Text & "(For reference only)" & vbLf
 
                             End If
 
                         Case 3
-                            .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(2), z, ag) & vbLf
+                            .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(out2MachBearIDTol), dblLinearScale, intDecimals) & vbLf
                         Case 4, 5, 6
-                            .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(2), z, ag) & vbLf
+                            .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(out2MachBearIDTol), dblLinearScale, intDecimals) & vbLf
                     End Select
 
                     ' This section necessary to deal with mm/inches values
                     .Text = .Text & "Calculated Machined Bearing Length:" & vbTab & vbTab & _
-                            UserFormatNumber(objBearingSizing.GetOutValue(6) / z, ag) & vbTab & vbTab & vbTab & _
-                            UserFormatNumber(Val(objBearingSizing.GetOutValue(21)) / z, ag) & _
-                            ae & " " & If(z = 25.4, vbTab, "") & vbTab & _
-                            GetAdjustedTolerance(objBearingSizing.GetOutValue(7), z, ag) & vbLf
+                            UserFormatNumber(objBearingSizing.GetOutValue(out6CalcMachBearLen) / dblLinearScale, intDecimals) & vbTab & vbTab & vbTab & _
+                            UserFormatNumber(Val(objBearingSizing.GetOutValue(out21CalcMachBearLen2)) / dblLinearScale, intDecimals) & _
+                            strLinearUnit & " " & If(dblLinearScale = 25.4, vbTab, "") & vbTab & _
+                            GetAdjustedTolerance(objBearingSizing.GetOutValue(out7MachLenBearTol), dblLinearScale, intDecimals) & vbLf
 
                     ' This section necessary to deal with mm/inches values
                     .Text = .Text & "Bearing Wall Thickness:" & vbTab & vbTab & vbTab & _
-                    UserFormatNumber(objBearingSizing.GetOutValue(8) / z, ag) & vbTab & vbTab & vbTab & _
-                   UserFormatNumber(objBearingSizing.GetOutValue(22) / z, ag) & _
-                   ae & vbTab & vbTab
+                    UserFormatNumber(objBearingSizing.GetOutValue(out8BearWallthick) / dblLinearScale, intDecimals) & vbTab & vbTab & vbTab & _
+                   UserFormatNumber(objBearingSizing.GetOutValue(out22BearWallthick2) / dblLinearScale, intDecimals) & _
+                   strLinearUnit & vbTab & vbTab
 
                     Select Case GetTypeOfInstallationID2(cboTypeOfInstallation.Text)
 
@@ -381,15 +376,15 @@ Partial Public Class frmMain
 
                             ' For IDs 1 and 2 this test is the reverse of the ID tolerance choice
                             ' above.
-                            If objBearingSizing.GetOutValue(1) <= 330.2 And Not GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 7 Then
+                            If objBearingSizing.GetOutValue(out1MachBearID) <= 330.2 And Not GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 7 Then
                                 .Text = .Text & "(For reference only)" & vbLf
                             Else
-                                .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(9), z, ag) & vbLf
+                                .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(out9BearWallThickTol), dblLinearScale, intDecimals) & vbLf
                             End If
 
                         Case 3
 
-                            .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(9), z, ag) & vbLf
+                            .Text = .Text & GetAdjustedTolerance(objBearingSizing.GetOutValue(out9BearWallThickTol), dblLinearScale, intDecimals) & vbLf
                         Case 4, 5, 6
                             .Text = .Text & "(For reference only)" & vbLf
                     End Select
@@ -397,16 +392,16 @@ Partial Public Class frmMain
                     ' The regular layer ID is the bearing ID plus twice the GM2401 thickness, one
                     ' layer per wall. Example: 100 mm ID with 3 mm GM2401 gives 106 mm. The first
                     ' column adds the entered text in display units; the second uses engine output
-                    ' 55 converted by z.
+                    ' 55 converted by dblLinearScale.
                     If rbCompositeCustom.Checked = True Then
                         .Text = .Text & "Inside Diameter of Regular (yellow):" & vbTab & vbTab & _
-                                 UserFormatNumber(Val(objBearingSizing.GetOutValue(1)) / z + (CDbl(txtGM2401Thk.Text)) * 2, ag) & vbTab & vbTab & vbTab & _
-                               UserFormatNumber(Val(objBearingSizing.GetOutValue(19)) / z + ((Val(objBearingSizing.GetOutValue(55))) / z * 2), ag) & ae & If(z = 25.4, vbTab, "") & vbTab & "(For reference only)" & vbLf
+                                 UserFormatNumber(Val(objBearingSizing.GetOutValue(out1MachBearID)) / dblLinearScale + (CDbl(txtGM2401Thk.Text)) * 2, intDecimals) & vbTab & vbTab & vbTab & _
+                               UserFormatNumber(Val(objBearingSizing.GetOutValue(out19MachBearID2)) / dblLinearScale + ((Val(objBearingSizing.GetOutValue(out55GM2401Thickness2))) / dblLinearScale * 2), intDecimals) & strLinearUnit & If(dblLinearScale = 25.4, vbTab, "") & vbTab & "(For reference only)" & vbLf
 
 
                         .Text = .Text & "Thickness of GM2401 (black):" & vbTab & vbTab & vbTab & _
-                        UserFormatNumber(txtGM2401Thk.Text, ag) & vbTab & vbTab & vbTab & _
-                       UserFormatNumber(Val(objBearingSizing.GetOutValue(55)) / z, ag) & ae & vbTab & vbTab & "(For reference only)" & vbLf
+                        UserFormatNumber(txtGM2401Thk.Text, intDecimals) & vbTab & vbTab & vbTab & _
+                       UserFormatNumber(Val(objBearingSizing.GetOutValue(out55GM2401Thickness2)) / dblLinearScale, intDecimals) & strLinearUnit & vbTab & vbTab & "(For reference only)" & vbLf
 
                     End If
 
@@ -418,9 +413,9 @@ Partial Public Class frmMain
                     If GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 1 Or
                         GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 2 Then
                         .Text = .Text & "Amount of Interference:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(10) / z, ag) & ae & vbLf
-                        .Text = .Text & "Bore Closure Factor:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(11) & vbLf
-                        .Text = .Text & "Bore Closure Amount:" & vbTab & vbTab & vbTab & UserFormatNumber(objBearingSizing.GetOutValue(12) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out10AmtOfInter) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
+                        .Text = .Text & "Bore Closure Factor:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(out11BorClosFact) & vbLf
+                        .Text = .Text & "Bore Closure Amount:" & vbTab & vbTab & vbTab & UserFormatNumber(objBearingSizing.GetOutValue(out12BoreClosAmt) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                         .Text = .Text & vbLf
                     End If
 
@@ -428,78 +423,79 @@ Partial Public Class frmMain
 
                     If GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 4 Then
                         .Text = .Text & "Circumferential Interference:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(38) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out38CircInter) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                     End If
 
                     'Add and display the user entered clearance to all the values displayed above.
                     If grpPumpClearance.Enabled = True And rbPumpUserDefindedClearance.Checked = True Then
 
-                        ' The allowance is added after dividing by z, so both terms are in display
-                        ' units. Example: engine MIC 0.40 mm plus an entered 0.10 gives 0.50 mm.
+                        ' The allowance is added after dividing by dblLinearScale, so both terms are
+                        ' in display units. Example: engine MIC 0.40 mm plus an entered 0.10 gives
+                        ' 0.50 mm.
                         .Text = .Text & "Minimum Installed Diametrical Clearance (MIC):" & vbTab & _
-                                UserFormatNumber((objBearingSizing.GetOutValue(5) / z) + txtAllowanceForStackUpTolerance.Text, ag) & ae & vbLf
+                                UserFormatNumber((objBearingSizing.GetOutValue(out5MinInstDiaClear) / dblLinearScale) + txtAllowanceForStackUpTolerance.Text, intDecimals) & strLinearUnit & vbLf
                     Else
                         ' MIC with no adjustment.
                         .Text = .Text & "Minimum Installed Diametrical Clearance (MIC):" & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(5) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out5MinInstDiaClear) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                     End If
 
                     'Add and display the user entered clear to all the values displayed above.
                     If grpPumpClearance.Enabled = True And rbPumpUserDefindedClearance.Checked = True Then
                         .Text = .Text & "Diametric Running Clearance:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber((objBearingSizing.GetOutValue(23) / z) + ((txtAllowanceForStackUpTolerance.Text)), ag) & ae & vbLf
+                                UserFormatNumber((objBearingSizing.GetOutValue(out23DiametricRunningClearance) / dblLinearScale) + ((txtAllowanceForStackUpTolerance.Text)), intDecimals) & strLinearUnit & vbLf
                     Else
                         'Running clearance with no adjustment.
                         .Text = .Text & "Diametric Running Clearance:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(23) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out23DiametricRunningClearance) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                     End If
 
                     'Thermal expansion not changed since the maximum installed diameters has not changed
                     .Text = .Text & "Diametric Thermal Expansion:" & vbTab & vbTab & vbTab & _
-                            UserFormatNumber(objBearingSizing.GetOutValue(24) / z, ag) & ae & vbLf
+                            UserFormatNumber(objBearingSizing.GetOutValue(out24DiametricThermalExpansion) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                     ' Absorption allowance rows, diametric and axial, are omitted for lubrication
                     ' ID 2.
                     If GetTypeOfLubricationID2(cboTypeOfLubrication.Text) <> 2 Then
 
                         'Calculated Absorption allowance not changed.
                         .Text = .Text & "Diametric Absorption Allowance:" & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(25) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out25DiametricAbsorptionAllowance) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                     End If
                     .Text = .Text & vbLf
 
                     .Text = .Text & "Axial Thermal Expansion:" & vbTab & vbTab & vbTab & _
-                            UserFormatNumber(objBearingSizing.GetOutValue(26) / z, ag) & ae & vbLf
+                            UserFormatNumber(objBearingSizing.GetOutValue(out26AxialThermalExpansion) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                     If GetTypeOfLubricationID2(cboTypeOfLubrication.Text) <> 2 Then
                         .Text = .Text & "Axial Absorption Allowance:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(27) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out27AxialAbsorptionAllowance) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                     End If
 
                     If (GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 2) Then
                         ' Insert press force here
-                        .Text = .Text & "Press Force:" & vbTab & vbTab & vbTab & vbTab & UserFormatNumber(objBearingSizing.GetOutValue(28) * (If(z = 1, 1, 2.205)), ag) & (If(z = 1, " kg", " lb")) & vbLf
+                        .Text = .Text & "Press Force:" & vbTab & vbTab & vbTab & vbTab & UserFormatNumber(objBearingSizing.GetOutValue(out28PressFitForce) * dblLoadScale, intDecimals) & (If(dblLinearScale = 1, " kg", " lb")) & vbLf
                     End If
 
                     If GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 3 Then
-                        .Text = .Text & "Recommended Quantity of Adhesive:" & vbTab & vbTab & objBearingSizing.GetOutValue(46) & vbLf
+                        .Text = .Text & "Recommended Quantity of Adhesive:" & vbTab & vbTab & objBearingSizing.GetOutValue(out46RecommendedQuantityOfAdhesive) & vbLf
                     End If
 
                     .Text = .Text & vbLf
 
                     If GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 4 Then
                         ' Type of STAXL
-                        .Text = .Text & "Type of STAXL:" & vbTab & vbTab & vbTab & vbTab & GetTypeOfSTAXLString(ah) & vbLf
+                        .Text = .Text & "Type of STAXL:" & vbTab & vbTab & vbTab & vbTab & GetTypeOfSTAXLString(intTypeOfStaxl) & vbLf
 
                         ' Number of staves required
-                        .Text = .Text & "No. of Staves Required for Full Circle:" & vbTab & vbTab & objBearingSizing.GetOutValue(35) & vbLf
+                        .Text = .Text & "No. of Staves Required for Full Circle:" & vbTab & vbTab & objBearingSizing.GetOutValue(out35NoOfSTAXL) & vbLf
 
                         ' Molded thickness of staves
                         .Text = .Text & "Molded Thickness of Staves:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(36) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out36MoldedThicknesOfStaves) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                         ' Outside cord length
                         .Text = .Text & "Outside Cord Length of Staves:" & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(37) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out37OutsideCordLengthOfStaves) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                         .Text = .Text & vbLf
                     End If
@@ -508,25 +504,25 @@ Partial Public Class frmMain
                        GetTypeOfInstallationID2(cboTypeOfInstallation.Text) = 6 Then
 
                         ' Name of stave
-                        .Text = .Text & "Name of Dovetail Stave:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(40) & vbLf
+                        .Text = .Text & "Name of Dovetail Stave:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(out40NameOfDovetailStave) & vbLf
 
                         ' Series number of stave
-                        .Text = .Text & "Dovetail Stave Series Number:" & vbTab & vbTab & objBearingSizing.GetOutValue(41) & vbLf
+                        .Text = .Text & "Dovetail Stave Series Number:" & vbTab & vbTab & objBearingSizing.GetOutValue(out41DovetailStaveSeriesNumber) & vbLf
 
                         ' Number of staves
-                        .Text = .Text & "Number of Staves Required:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(42) & vbLf
+                        .Text = .Text & "Number of Staves Required:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(out42NumberOfStavesRequired) & vbLf
 
                         ' Width across flats
                         .Text = .Text & "Width Across Flats:" & vbTab & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(43) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out43WidthAcrossFlats) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                         ' Inside diameter of carrier
                         .Text = .Text & "Inside Diameter of Carrier:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(44) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out44InsideDiameterOfCarrier) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                         ' Width of slots on carrier
                         .Text = .Text & "Width of Slot on Carrier:" & vbTab & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(45) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out45WidthOfSlotInCarrier) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                         .Text = .Text & vbLf
                     End If
@@ -552,60 +548,60 @@ Partial Public Class frmMain
 
                             ' Groove data
 
-                            If z = 1 Then
+                            If dblLinearScale = 1 Then
 
                                 ' Display metric dimensions for grooves.
 
                                 .Text = .Text & "Number of Grooves:" & vbTab & vbTab & vbTab & _
-                                        vbTab & objBearingSizing.GetOutValue(13) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
+                                        vbTab & objBearingSizing.GetOutValue(out13NoOfGroov) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
 
                                 .Text = .Text & "Width of Grooves:" & vbTab & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(17) / z, ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out17WidthOfGroov) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                                 .Text = .Text & "Depth of Grooves:" & vbTab & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(18) / z, ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out18DepthOfGroov) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                                 ' For inch values
                             Else
 
                                 ' Display the groove dimensions in INCHES.
 
                                 .Text = .Text & "Number of Grooves:" & vbTab & vbTab & vbTab & vbTab & _
-                                        objBearingSizing.GetOutValue(13) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
+                                        objBearingSizing.GetOutValue(out13NoOfGroov) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
 
                                 ' In inch mode groove sizes come from their own outputs (52, 53
-                                ' here; 49 to 51 below) and are not divided by z. They are already
-                                ' in inches.
+                                ' here; 49 to 51 below) and are not divided by dblLinearScale. They
+                                ' are already in inches.
                                 .Text = .Text & "Width of Grooves:" & vbTab & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(52), ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out52WidthOfGroovIn), intDecimals) & strLinearUnit & vbLf
 
                                 .Text = .Text & "Depth of Grooves:" & vbTab & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(53), ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out53DepthOfGroovIn), intDecimals) & strLinearUnit & vbLf
                             End If
                         Else
 
-                            If z = 1 Then
+                            If dblLinearScale = 1 Then
 
                                 ' Show metric dimensions for grooves.
 
-                                .Text = .Text & "Number of Grooves:" & vbTab & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(13) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
+                                .Text = .Text & "Number of Grooves:" & vbTab & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(out13NoOfGroov) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
 
                                 .Text = .Text & "Groove Depth:" & vbTab & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(14) / z, ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out14tplGrooveDepth) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                                 .Text = .Text & "Bottom Radius of Groove:" & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(15) / z, ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out15tplGrooveRadius) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                                 .Text = .Text & "Edge Radius of Groove:" & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(16) / z, ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out16tplRadiusEdgeGroove) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
                             Else
 
                                 ' Show dimensions in inches for grooves.
 
-                                .Text = .Text & "Number of Grooves:" & vbTab & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(13) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
+                                .Text = .Text & "Number of Grooves:" & vbTab & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(out13NoOfGroov) & If(GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 2, " (Grooves are on top half only.)", "") & vbLf
 
                                 .Text = .Text & "Groove Depth:" & vbTab & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(49), ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out49tplGrooveDepthIn), intDecimals) & strLinearUnit & vbLf
                                 .Text = .Text & "Bottom Radius of Groove:" & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(50), ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out50tplGrooveRadiusIn), intDecimals) & strLinearUnit & vbLf
                                 .Text = .Text & "Edge Radius of Groove:" & vbTab & vbTab & vbTab & _
-                                        UserFormatNumber(objBearingSizing.GetOutValue(51), ag) & ae & vbLf
+                                        UserFormatNumber(objBearingSizing.GetOutValue(out51tplRadiusEdgeGrooveIn), intDecimals) & strLinearUnit & vbLf
                             End If
                         End If
 
@@ -638,23 +634,23 @@ Partial Public Class frmMain
                         ' Pressure and velocity are preformatted engine strings. Metric and
                         ' imperial come from separate outputs (32/33 and 47/48) and are printed
                         ' without conversion.
-                        If z = 1 Then
-                            .Text = .Text & "Pressure on Bearing:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(32) & vbLf
+                        If dblLinearScale = 1 Then
+                            .Text = .Text & "Pressure on Bearing:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(out32PressureOnBearing) & vbLf
 
                         Else
-                            .Text = .Text & "Pressure on Bearing:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(47) & vbLf
+                            .Text = .Text & "Pressure on Bearing:" & vbTab & vbTab & vbTab & objBearingSizing.GetOutValue(out47PressureOnBearingPSI) & vbLf
 
                         End If
                     End If
 
                     ' Insert peripheral velocity if shaft speed specified.
                     If IsNumeric(txtShaftSpeed.Text) And CDbl(txtShaftSpeed.Text) > 0 Then
-                        If z = 1 Then
+                        If dblLinearScale = 1 Then
                             .Text = .Text & "Peripheral Velocity:" & vbTab & vbTab & vbTab & vbTab & _
-                                                     objBearingSizing.GetOutValue(33) & vbLf
+                                                     objBearingSizing.GetOutValue(out33PeripheralVelocity) & vbLf
                         Else
                             .Text = .Text & "Peripheral Velocity:" & vbTab & vbTab & vbTab & vbTab & _
-                                                     objBearingSizing.GetOutValue(48) & vbLf
+                                                     objBearingSizing.GetOutValue(out48PeripheralVelocityFTpMin) & vbLf
                         End If
                     End If
 
@@ -669,14 +665,14 @@ Partial Public Class frmMain
                         ' Insert cooled bearing diameter.
 
                         .Text = .Text & "Outside Diameter after dry ice cooling:" & vbTab & vbTab & _
-                                UserFormatNumber(objBearingSizing.GetOutValue(29) / z, ag) & ae & vbLf
+                                UserFormatNumber(objBearingSizing.GetOutValue(out29OutsideDiameterAfterDryIce) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                         ' Grade 7 gets a press note in place of the nitrogen-cooled diameter.
                         If GetGradeOfElreriaSizingID2(cboGradeOfElreria.Text) = 7 Then
                             .Text = .Text & "Note:   Forced press required after dry ice cooling; Never immerse a " & cboGradeOfElreria.Text & " bearing in liquid nitrogen" & vbLf
                         Else
                             .Text = .Text & "Outside Diameter after nitrogen cooling:" & vbTab & vbTab & _
-                                    UserFormatNumber(objBearingSizing.GetOutValue(30) / z, ag) & ae & vbLf
+                                    UserFormatNumber(objBearingSizing.GetOutValue(out30OutsideDiameterAfterNitrogen) / dblLinearScale, intDecimals) & strLinearUnit & vbLf
 
                         End If
                     End If
@@ -693,7 +689,7 @@ Partial Public Class frmMain
                     ' feed, which ends the "Designed at … Machined at" line. The +3 covers the
                     ' unit text and leaves out the line feed. If no such text is found, IndexOf
                     ' returns −1 and only the first two characters (the leading tabs) are bolded.
-                    .Select(0, str.IndexOf(af & vbLf) + 3)
+                    .Select(0, str.IndexOf(strTempUnit & vbLf) + 3)
                     .SelectionFont = New Font(.SelectionFont, FontStyle.Bold)
                     .Select(0, 0)
                 Else
@@ -715,20 +711,20 @@ Partial Public Class frmMain
         ' housing inputs used in this call, and the new preferred diameters take effect on the
         ' next run.
         If IsGetPreferredHousingDiameter Then
-            Call objBearingSizing.SetInputValue(5, GetTypeOfInstallationID2(cboTypeOfInstallation.Text))
+            Call objBearingSizing.SetInputValue(in5TypeOfInstallation, GetTypeOfInstallationID2(cboTypeOfInstallation.Text))
 
-            objBearingSizing.GetPreferredHousingDiameters(x, y)
+            objBearingSizing.GetPreferredHousingDiameters(dblPreferredMaxHousingDia, dblPreferredMinHousingDia)
 
             ' Display preferred housing diameters
-            txtMaxHousingDia.Text = Math.Round(x / z, 3)
+            txtMaxHousingDia.Text = Math.Round(dblPreferredMaxHousingDia / dblLinearScale, 3)
             ' The unrounded mm value from the engine is stored with scale 1, so the next run sends
             ' it unchanged to inputs 10 and 11. The textbox shows only a value rounded to 3 places
             ' in display units.
-            dblEnteredMaxHousingDiameter = x
+            dblEnteredMaxHousingDiameter = dblPreferredMaxHousingDia
             dblEnteredMaxHousingDiameterScale = 1
 
-            txtMinHousingDia.Text = Math.Round(y / z, 3)
-            dblEnteredMinHousingDiameter = y
+            txtMinHousingDia.Text = Math.Round(dblPreferredMinHousingDia / dblLinearScale, 3)
+            dblEnteredMinHousingDiameter = dblPreferredMinHousingDia
             dblEnteredMinHousingDiameterScale = 1
         End If
 
