@@ -127,17 +127,6 @@ Partial Public Class frmMain
         End If
 
     End Sub
-    Private Sub txtAllowanceForStackUpTolerance_TextChanged(sender As Object, e As System.EventArgs) Handles txtAllowanceForStackUpTolerance.TextChanged
-
-        If Interactive Then
-
-            Dim dblValue As Double
-
-            dblValue = Val(txtAllowanceForStackUpTolerance.Text)
-
-        End If
-
-    End Sub
     Private Sub tsiASizePaper_Click(sender As System.Object, e As System.EventArgs) Handles tsiASizePaper.Click
 
         ' Saved immediately so the choice persists into later sessions.

@@ -53,7 +53,7 @@ Partial Public Class frmMain
             Me.lblRequiredDryStartTime.Enabled = True
             Me.txtRequiredDryStartTime.Enabled = True
             Me.Label35.Enabled = True
-            Me.txtRequiredDryStartTime.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+            Me.txtRequiredDryStartTime.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
 
             If Me.txtShaftSpeed.Text = "" Or Me.txtShaftSpeed.Text = "0" Then
                 Me.txtShaftSpeed.Text = "1800"
@@ -63,7 +63,7 @@ Partial Public Class frmMain
             Me.lblRequiredDryStartTime.Enabled = False
             Me.txtRequiredDryStartTime.Enabled = False
             Me.Label35.Enabled = False
-            Me.txtRequiredDryStartTime.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+            Me.txtRequiredDryStartTime.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
         End If
 
@@ -329,7 +329,7 @@ Partial Public Class frmMain
                 Me.txtGM2401Thk.Enabled = False
                 Me.lblUnit07.Enabled = False
                 Me.Label36.Enabled = False
-                Me.txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                Me.txtGM2401Thk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
             End If
 
             ' Grades 4 and 6 force bonding agent TG-75. Setting Text to a listed item selects it,
@@ -443,25 +443,25 @@ Partial Public Class frmMain
                 txtMinHousingDia.Enabled = True
 
                 txtNumberOfKeepers.Enabled = False
-                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label19.Enabled = False
                 txtTotalWidthOfKeepers.Enabled = False
-                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
                 lblBondingAgent.Enabled = False
                 cboTypeOfStaxl.Enabled = False
-                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
                 lblBondingAgentFilmThickness.Enabled = False
                 cboBondingAgent.Enabled = False
-                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 txtBondAgentFilmThk.Enabled = False
-                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 lblBondingAgentFilmThickness.Enabled = False
 
 
                 cboGroovedBearingStyle.Enabled = True
-                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
                 Label3.Enabled = True
                 Label20.Enabled = False
 
@@ -478,31 +478,31 @@ Partial Public Class frmMain
                 txtMinHousingDia.Enabled = True
 
                 txtNumberOfKeepers.Enabled = False
-                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label19.Enabled = False
                 txtTotalWidthOfKeepers.Enabled = False
-                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label20.Enabled = False
 
                 cboTypeOfStaxl.Enabled = False
-                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 lblBondingAgentFilmThickness.Enabled = False
 
                 lblBondingAgent.Enabled = True
                 cboBondingAgent.Enabled = True
-                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
 
                 If bondingAgentID = 1 Then
 
                     lblBondingAgentFilmThickness.Enabled = False
                     txtBondAgentFilmThk.Enabled = False
-                    txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                    txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
                 Else
 
                     lblBondingAgentFilmThickness.Enabled = True
                     txtBondAgentFilmThk.Enabled = True
-                    txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                    txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
 
 
                 End If
@@ -510,7 +510,7 @@ Partial Public Class frmMain
                 lblBondingAgentFilmThickness.Enabled = True
 
                 cboGroovedBearingStyle.Enabled = True
-                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
                 Label3.Enabled = True
 
                 ' frmTempChartRange is used through its default form instance. Its state changes
@@ -526,25 +526,25 @@ Partial Public Class frmMain
                 txtMinHousingDia.Enabled = True
 
                 txtNumberOfKeepers.Enabled = True
-                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
                 Label19.Enabled = True
                 txtTotalWidthOfKeepers.Enabled = True
-                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
                 Label20.Enabled = True
 
                 lblBondingAgent.Enabled = True
                 cboTypeOfStaxl.Enabled = True
-                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
 
                 lblBondingAgentFilmThickness.Enabled = True
                 cboBondingAgent.Enabled = False
-                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 txtBondAgentFilmThk.Enabled = False
-                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 lblBondingAgentFilmThickness.Enabled = False
 
                 cboGroovedBearingStyle.Enabled = False
-                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label3.Enabled = False
 
                 cboGroovedBearingStyle.Text = ""
@@ -560,24 +560,24 @@ Partial Public Class frmMain
                 txtMinHousingDia.Enabled = False
 
                 txtNumberOfKeepers.Enabled = False
-                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label19.Enabled = False
                 txtTotalWidthOfKeepers.Enabled = False
-                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
                 lblBondingAgent.Enabled = False
                 cboTypeOfStaxl.Enabled = False
-                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
                 lblBondingAgentFilmThickness.Enabled = False
                 cboBondingAgent.Enabled = False
-                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 txtBondAgentFilmThk.Enabled = False
-                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 lblBondingAgentFilmThickness.Enabled = False
 
                 cboGroovedBearingStyle.Enabled = False
-                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label3.Enabled = False
                 Label20.Enabled = False
 
@@ -596,24 +596,24 @@ Partial Public Class frmMain
                 txtMinHousingDia.Enabled = True
 
                 txtNumberOfKeepers.Enabled = False
-                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtNumberOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label19.Enabled = False
                 txtTotalWidthOfKeepers.Enabled = False
-                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtTotalWidthOfKeepers.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
                 lblBondingAgent.Enabled = False
                 cboTypeOfStaxl.Enabled = False
-                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboTypeOfStaxl.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
 
                 lblBondingAgentFilmThickness.Enabled = False
                 cboBondingAgent.Enabled = False
-                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboBondingAgent.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 txtBondAgentFilmThk.Enabled = False
-                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 lblBondingAgentFilmThickness.Enabled = False
 
                 cboGroovedBearingStyle.Enabled = False
-                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                cboGroovedBearingStyle.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 Label3.Enabled = False
                 Label20.Enabled = False
 
@@ -683,7 +683,7 @@ Partial Public Class frmMain
 
                 txtBondAgentFilmThk.Enabled = False
                 lblBondingAgentFilmThickness.Enabled = False
-                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
                 lblUnit01.Enabled = False
 
 
@@ -705,7 +705,7 @@ Partial Public Class frmMain
 
                 txtBondAgentFilmThk.Enabled = True
                 lblBondingAgentFilmThickness.Enabled = True
-                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+                txtBondAgentFilmThk.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
                 lblUnit01.Enabled = False
 
             End If
@@ -783,14 +783,6 @@ Partial Public Class frmMain
                 dblEnteredBondAgentFilmThkScale = modPublic.GetLinearScale(cboLinearUnits.Text)
             End If
         End If
-
-    End Sub
-
-    Private Sub txtBondAgentFilmThk_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBondAgentFilmThk.TextChanged
-
-        If Not Interactive Then Exit Sub
-
-        Dim dblFilmThk As Double = Val(txtBondAgentFilmThk.Text)
 
     End Sub
 
@@ -885,14 +877,6 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtTotalWidthOfKeepers_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTotalWidthOfKeepers.TextChanged
-
-        If Not Interactive Then Exit Sub
-
-        Dim dblWidth As Double = Val(txtTotalWidthOfKeepers.Text)
-
-    End Sub
-
     Private Sub txtGM2401Thk_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGM2401Thk.GotFocus
 
         Me.BeginInvoke(New Action(Sub() txtGM2401Thk.SelectAll()))
@@ -938,14 +922,6 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtGM2401Thk_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGM2401Thk.TextChanged
-
-        If Not Interactive Then Exit Sub
-
-        Dim dblGM2401Thk As Double = Val(txtGM2401Thk.Text)
-
-    End Sub
-
     Private Sub txtLoadOnBearing_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoadOnBearing.GotFocus
 
         Me.BeginInvoke(New Action(Sub() txtLoadOnBearing.SelectAll()))
@@ -968,14 +944,6 @@ Partial Public Class frmMain
         If Interactive Then
             txtLoadOnBearing.Text = UserFormatNumber(txtLoadOnBearing.Text, 1)
         End If
-
-    End Sub
-
-    Private Sub txtLoadOnBearing_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoadOnBearing.TextChanged
-
-        If Not Interactive Then Exit Sub
-
-        Dim dblLoad As Double = Val(txtLoadOnBearing.Text)
 
     End Sub
 
@@ -1008,14 +976,6 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtShaftSpeed_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtShaftSpeed.TextChanged
-
-        If Not Interactive Then Exit Sub
-
-        Dim dblSpeed As Double = Val(txtShaftSpeed.Text)
-
-    End Sub
-
     Private Sub txtRequiredDryStartTime_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRequiredDryStartTime.GotFocus
 
         Me.BeginInvoke(New Action(Sub() txtRequiredDryStartTime.SelectAll()))
@@ -1038,14 +998,6 @@ Partial Public Class frmMain
         If Interactive Then
             txtRequiredDryStartTime.Text = UserFormatNumber(txtRequiredDryStartTime.Text, 1)
         End If
-
-    End Sub
-
-    Private Sub txtRequiredDryStartTime_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRequiredDryStartTime.TextChanged
-
-        If Not Interactive Then Exit Sub
-
-        Dim dblDryStartTime As Double = Val(txtRequiredDryStartTime.Text)
 
     End Sub
 

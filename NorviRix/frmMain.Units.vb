@@ -64,11 +64,6 @@ Partial Public Class frmMain
             txtMaximumOperatingTemperature.Focus()
         End If
     End Sub
-    Private Sub txtMaximumOperatingTemperature_TextChanged(sender As Object, e As EventArgs) Handles txtMaximumOperatingTemperature.TextChanged
-        If Not Interactive Then Exit Sub
-
-        Dim dblTemperature As Double = Val(txtMaximumOperatingTemperature.Text)
-    End Sub
 
     Private Sub txtMinimumOperatingTemperature_GotFocus(sender As Object, e As EventArgs) Handles txtMinimumOperatingTemperature.GotFocus
         Me.BeginInvoke(New System.Action(Sub() txtMinimumOperatingTemperature.SelectAll()))
@@ -92,11 +87,6 @@ Partial Public Class frmMain
             txtMinimumOperatingTemperature.Focus()
         End If
     End Sub
-    Private Sub txtMinimumOperatingTemperature_TextChanged(sender As Object, e As EventArgs) Handles txtMinimumOperatingTemperature.TextChanged
-        If Not Interactive Then Exit Sub
-
-        Dim dblTemperature As Double = Val(txtMinimumOperatingTemperature.Text)
-    End Sub
 
     Private Sub txtMachineShopAmbientTemperature_GotFocus(sender As Object, e As EventArgs) Handles txtMachineShopAmbientTemperature.GotFocus
         Me.BeginInvoke(New System.Action(Sub() txtMachineShopAmbientTemperature.SelectAll()))
@@ -116,11 +106,6 @@ Partial Public Class frmMain
             MsgBox("Please enter a numeric number for Machine Shop Ambient Temperature.", vbInformation, "Design Tip")
             txtMachineShopAmbientTemperature.Focus()
         End If
-    End Sub
-    Private Sub txtMachineShopAmbientTemperature_TextChanged(sender As Object, e As EventArgs) Handles txtMachineShopAmbientTemperature.TextChanged
-        If Not Interactive Then Exit Sub
-
-        Dim dblTemperature As Double = Val(txtMachineShopAmbientTemperature.Text)
     End Sub
 
     Private Sub lblUnit10_Click(sender As Object, e As EventArgs) Handles lblUnit10.Click
@@ -444,7 +429,6 @@ Partial Public Class frmMain
         If Not Interactive Then Exit Sub
 
         Dim intTypeOfInstallationID As Integer = GetTypeOfInstallationID2(cboTypeOfInstallation.Text)
-        Dim sngShaftDia As Single = Val(txtMaxShaftDia.Text)
 
         ' Sizing follows every edit only when the minimum housing diameter box is checked or the
         ' installation type is 5.
@@ -477,11 +461,6 @@ Partial Public Class frmMain
             txtMaxHousingDia.Text = UserFormatNumber(txtMaxHousingDia.Text, 3)
         End If
     End Sub
-    Private Sub txtMaxHousingDia_TextChanged(sender As Object, e As EventArgs) Handles txtMaxHousingDia.TextChanged
-        If Not Interactive Then Exit Sub
-
-        Dim dblHousingDia As Double = Val(txtMaxHousingDia.Text)
-    End Sub
 
     Private Sub txtMinHousingDia_GotFocus(sender As Object, e As EventArgs) Handles txtMinHousingDia.GotFocus
         Me.BeginInvoke(New System.Action(Sub() txtMinHousingDia.SelectAll()))
@@ -505,11 +484,6 @@ Partial Public Class frmMain
             txtMinHousingDia.Text = UserFormatNumber(txtMinHousingDia.Text, 3)
         End If
     End Sub
-    Private Sub txtMinHousingDia_TextChanged(sender As Object, e As EventArgs) Handles txtMinHousingDia.TextChanged
-        If Not Interactive Then Exit Sub
-
-        Dim dblHousingDia As Double = Val(txtMinHousingDia.Text)
-    End Sub
 
     Private Sub txtHousingLength_GotFocus(sender As Object, e As EventArgs) Handles txtHousingLength.GotFocus
         Me.BeginInvoke(New System.Action(Sub() txtHousingLength.SelectAll()))
@@ -532,11 +506,6 @@ Partial Public Class frmMain
         Else
             txtHousingLength.Text = UserFormatNumber(txtHousingLength.Text, 3)
         End If
-    End Sub
-    Private Sub txtHousingLength_TextChanged(sender As Object, e As EventArgs) Handles txtHousingLength.TextChanged
-        If Not Interactive Then Exit Sub
-
-        Dim dblHousingLength As Double = Val(txtHousingLength.Text)
     End Sub
 
 End Class
