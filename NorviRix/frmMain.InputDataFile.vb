@@ -11,8 +11,8 @@ Partial Public Class frmMain
         ' a message says so.
         On Error GoTo Err_Open_Assumption_File
 
-        Dim sTemperature As String = ""
-        Dim sLength As String = ""
+        Dim sValue As String = ""
+        Dim sOtherValue As String = ""
         Dim sGradeOfElreria As String = ""
         Dim sTypeOfLubrication As String = ""
         Dim sTypeOfService As String = ""
@@ -31,15 +31,15 @@ Partial Public Class frmMain
 
         ' The first line holds two comma-separated fields, linear units then temperature units.
         ' Any value other than 1 selects the imperial or Fahrenheit choice.
-        Input(iFile, sTemperature)
-        If Val(sTemperature) = 1 Then
+        Input(iFile, sValue)
+        If Val(sValue) = 1 Then
             cboLinearUnits.Text = "Metric (mm)"
         Else
             cboLinearUnits.Text = "Imperial (in)"
         End If
 
-        Input(iFile, sTemperature)
-        If Val(sTemperature) = 1 Then
+        Input(iFile, sValue)
+        If Val(sValue) = 1 Then
             cboTempUnits.Text = "Celsius"
         Else
             cboTempUnits.Text = "Fahrenheit"
@@ -48,72 +48,71 @@ Partial Public Class frmMain
         Interactive = False
 
         ' Each temperature line holds Celsius first, then Fahrenheit. Both are read, and the one
-        ' matching the current unit is kept. Whatever the variable names say, the first Input of a
-        ' pair holds the metric or Celsius field.
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        ' matching the current unit is kept.
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
         If cboTempUnits.Text = "Celsius" Then
-            txtMaximumOperatingTemperature.Text = sTemperature
+            txtMaximumOperatingTemperature.Text = sValue
         Else
-            txtMaximumOperatingTemperature.Text = sLength
+            txtMaximumOperatingTemperature.Text = sOtherValue
         End If
 
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
         If cboTempUnits.Text = "Celsius" Then
-            txtMinimumOperatingTemperature.Text = sTemperature
+            txtMinimumOperatingTemperature.Text = sValue
         Else
-            txtMinimumOperatingTemperature.Text = sLength
+            txtMinimumOperatingTemperature.Text = sOtherValue
         End If
 
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
         If cboTempUnits.Text = "Celsius" Then
-            txtMachineShopAmbientTemperature.Text = sTemperature
+            txtMachineShopAmbientTemperature.Text = sValue
         Else
-            txtMachineShopAmbientTemperature.Text = sLength
+            txtMachineShopAmbientTemperature.Text = sOtherValue
         End If
 
-        ' Each length line holds mm first, then inches. Here sLength takes the first field and
-        ' sTemperature the second.
-        Input(iFile, sLength)
-        Input(iFile, sTemperature)
+        ' Each length line holds mm first, then inches. Here sOtherValue takes the first field and
+        ' sValue the second.
+        Input(iFile, sOtherValue)
+        Input(iFile, sValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtMaxHousingDia.Text = sLength
+            txtMaxHousingDia.Text = sOtherValue
         Else
-            txtMaxHousingDia.Text = sTemperature
+            txtMaxHousingDia.Text = sValue
         End If
         ' The entered value and the scale for the current linear unit are captured together. An
         ' empty box makes CDbl fail and ends the load here.
         dblEnteredMaxHousingDiameter = CDbl(txtMaxHousingDia.Text)
         dblEnteredMaxHousingDiameterScale = GetLinearScale(cboLinearUnits.Text)
 
-        Input(iFile, sLength)
-        Input(iFile, sTemperature)
+        Input(iFile, sOtherValue)
+        Input(iFile, sValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtMinHousingDia.Text = sLength
+            txtMinHousingDia.Text = sOtherValue
         Else
-            txtMinHousingDia.Text = sTemperature
+            txtMinHousingDia.Text = sValue
         End If
         dblEnteredMinHousingDiameter = CDbl(txtMinHousingDia.Text)
         dblEnteredMinHousingDiameterScale = GetLinearScale(cboLinearUnits.Text)
 
-        Input(iFile, sLength)
-        Input(iFile, sTemperature)
+        Input(iFile, sOtherValue)
+        Input(iFile, sValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtMaxShaftDia.Text = sLength
+            txtMaxShaftDia.Text = sOtherValue
         Else
-            txtMaxShaftDia.Text = sTemperature
+            txtMaxShaftDia.Text = sValue
         End If
         dblEnteredMaxShaftDiameter = CDbl(txtMaxShaftDia.Text)
         dblEnteredMaxShaftDiameterScale = GetLinearScale(cboLinearUnits.Text)
 
-        Input(iFile, sLength)
-        Input(iFile, sTemperature)
+        Input(iFile, sOtherValue)
+        Input(iFile, sValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtHousingLength.Text = sLength
+            txtHousingLength.Text = sOtherValue
         Else
-            txtHousingLength.Text = sTemperature
+            txtHousingLength.Text = sValue
         End If
         dblEnteredHousingLength = CDbl(txtHousingLength.Text)
         dblEnteredHousingLengthScale = GetLinearScale(cboLinearUnits.Text)
@@ -145,49 +144,49 @@ Partial Public Class frmMain
         cboTypeOfInstallation.Text = GetTypeOfInstallationString2(CInt(Val(sTypeOfInstallation)))
 
         ' The load line holds the metric figure first, then the imperial one.
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
 
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtLoadOnBearing.Text = sTemperature
+            txtLoadOnBearing.Text = sValue
         Else
-            txtLoadOnBearing.Text = sLength
+            txtLoadOnBearing.Text = sOtherValue
         End If
 
-        Input(iFile, sTemperature)
-        txtShaftSpeed.Text = sTemperature
+        Input(iFile, sValue)
+        txtShaftSpeed.Text = sValue
 
-        Input(iFile, sTemperature)
-        txtNumberOfKeepers.Text = sTemperature
+        Input(iFile, sValue)
+        txtNumberOfKeepers.Text = sValue
 
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtTotalWidthOfKeepers.Text = sTemperature
+            txtTotalWidthOfKeepers.Text = sValue
         Else
-            txtTotalWidthOfKeepers.Text = sLength
+            txtTotalWidthOfKeepers.Text = sOtherValue
         End If
         dblEnteredTotalWidthOfKeepers = CDbl(txtTotalWidthOfKeepers.Text)
         dblEnteredTotalWidthOfKeepersScale = GetLinearScale(cboLinearUnits.Text)
 
-        Input(iFile, sTemperature)
-        cboBondingAgent.Text = GetBondingAgentString(CInt(Val(sTemperature)))
+        Input(iFile, sValue)
+        cboBondingAgent.Text = GetBondingAgentString(CInt(Val(sValue)))
         Interactive = True
         cboBondingAgent_SelectedIndexChanged(Nothing, Nothing)
         Interactive = False
 
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtBondAgentFilmThk.Text = sTemperature
+            txtBondAgentFilmThk.Text = sValue
         Else
-            txtBondAgentFilmThk.Text = sLength
+            txtBondAgentFilmThk.Text = sOtherValue
         End If
         dblEnteredBondAgentFilmThk = CDbl(txtBondAgentFilmThk.Text)
         dblEnteredBondAgentFilmThkScale = GetLinearScale(cboLinearUnits.Text)
 
-        Input(iFile, sTemperature)
-        If Val(sTemperature) = 1 Then
+        Input(iFile, sValue)
+        If Val(sValue) = 1 Then
             rbCompositeCustom.Checked = True
         Else
             rbCompositeStandard.Checked = True
@@ -196,29 +195,29 @@ Partial Public Class frmMain
         rbCompositeCustom_CheckedChanged(Nothing, Nothing)
         Interactive = False
 
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtGM2401Thk.Text = sTemperature
+            txtGM2401Thk.Text = sValue
         Else
-            txtGM2401Thk.Text = sLength
+            txtGM2401Thk.Text = sOtherValue
         End If
         dblEnteredGM2401Thk = CDbl(txtGM2401Thk.Text)
         dblEnteredGM2401ThkScale = GetLinearScale(cboLinearUnits.Text)
 
-        Input(iFile, sTemperature)
-        txtRequiredDryStartTime.Text = sTemperature
+        Input(iFile, sValue)
+        txtRequiredDryStartTime.Text = sValue
 
-        Input(iFile, sTemperature)
-        cboTypeOfStaxl.Text = GetTypeOfSTAXLString(CInt(Val(sTemperature)))
+        Input(iFile, sValue)
+        cboTypeOfStaxl.Text = GetTypeOfSTAXLString(CInt(Val(sValue)))
 
-        Input(iFile, sTemperature)
-        cboGroovedBearingStyle.Text = GetGroovedBearingStyleString2(CInt(Val(sTemperature)))
+        Input(iFile, sValue)
+        cboGroovedBearingStyle.Text = GetGroovedBearingStyleString2(CInt(Val(sValue)))
 
-        Input(iFile, sTemperature)
+        Input(iFile, sValue)
         ' 2 selects the stock bearing; any other value, including 0 from unreadable text, selects
         ' the pintle bearing.
-        If Val(sTemperature) = 2 Then
+        If Val(sValue) = 2 Then
             rbRudderStockBearing.Checked = True
         Else
             rbRudderPintleBearing.Checked = True
@@ -226,25 +225,25 @@ Partial Public Class frmMain
 
         ' The eight job-detail lines are quoted on save, so a comma inside them stays within one
         ' field.
-        Input(iFile, sTemperature)
-        tbi1ElreriaDistributor = sTemperature
-        Input(iFile, sTemperature)
-        tbi2Customer = sTemperature
-        Input(iFile, sTemperature)
-        tbi3ProjectReference = sTemperature
-        Input(iFile, sTemperature)
-        tbi4CalculatedBy = sTemperature
-        Input(iFile, sTemperature)
-        tbi5CheckedBy = sTemperature
-        Input(iFile, sTemperature)
-        tbi6Comments = sTemperature
-        Input(iFile, sTemperature)
-        tbi7DrawingNumber = sTemperature
-        Input(iFile, sTemperature)
-        tbi8MRPNumber = sTemperature
+        Input(iFile, sValue)
+        tbi1ElreriaDistributor = sValue
+        Input(iFile, sValue)
+        tbi2Customer = sValue
+        Input(iFile, sValue)
+        tbi3ProjectReference = sValue
+        Input(iFile, sValue)
+        tbi4CalculatedBy = sValue
+        Input(iFile, sValue)
+        tbi5CheckedBy = sValue
+        Input(iFile, sValue)
+        tbi6Comments = sValue
+        Input(iFile, sValue)
+        tbi7DrawingNumber = sValue
+        Input(iFile, sValue)
+        tbi8MRPNumber = sValue
 
-        Input(iFile, sTemperature)
-        If Val(sTemperature) = 1 Then
+        Input(iFile, sValue)
+        If Val(sValue) = 1 Then
             rbPumpUserDefindedClearance.Checked = True
         Else
             rbPumpElreriaMiniumClearance.Checked = True
@@ -253,12 +252,12 @@ Partial Public Class frmMain
         rbPumpUserDefindedClearance_CheckedChanged(Nothing, Nothing)
         Interactive = False
 
-        Input(iFile, sTemperature)
-        Input(iFile, sLength)
+        Input(iFile, sValue)
+        Input(iFile, sOtherValue)
         If cboLinearUnits.Text = "Metric (mm)" Then
-            txtAllowanceForStackUpTolerance.Text = sTemperature
+            txtAllowanceForStackUpTolerance.Text = sValue
         Else
-            txtAllowanceForStackUpTolerance.Text = sLength
+            txtAllowanceForStackUpTolerance.Text = sOtherValue
         End If
         dblAllowanceForStackUpTolerance = CDbl(txtAllowanceForStackUpTolerance.Text)
         dblAllowanceForStackUpToleranceScale = GetLinearScale(cboLinearUnits.Text)

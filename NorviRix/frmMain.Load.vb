@@ -7,11 +7,7 @@ Imports Microsoft.Win32
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    'Make sure the CollectUnknownValues runs before processing in SizeBarTextBox_TextChanged()
-
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim iniReg As New INI()
-
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' If the title lacks that prefix, the whole title is kept.
         strVersion = Replace(Me.Text, "NorviRix, ", "")
 

@@ -400,9 +400,9 @@ Partial Public Class frmMain
     ''' </summary>
     Friend Sub cboTypeOfInstallation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTypeOfInstallation.SelectedIndexChanged
 
-        Dim bSizingFlag As Boolean
-        Dim sError As String
-        sError = ""
+        Dim HasError As Boolean
+        Dim strErrorMessage As String
+        strErrorMessage = ""
 
         Dim intTypeOfServiceID As Integer = GetTypeOfServiceID2(Me.cboTypeOfService.Text)
         Dim intGradeOfElreriaID As Integer = GetGradeOfElreriaSizingID2(Me.cboGradeOfElreria.Text)
@@ -421,7 +421,7 @@ Partial Public Class frmMain
             txtMinHousingDia.Enabled = False
             chkMinHousingDiameter.Checked = True
 
-            If Interactive Then RunSizing(True, bSizingFlag, sError)
+            If Interactive Then RunSizing(True, HasError, strErrorMessage)
 
         Else
             txtMaxHousingDia.Enabled = True
@@ -588,7 +588,7 @@ Partial Public Class frmMain
                 ' housing diameter box is ticked.
                 chkMinHousingDiameter.Checked = True
 
-                If Interactive Then RunSizing(True, bSizingFlag, sError)
+                If Interactive Then RunSizing(True, HasError, strErrorMessage)
 
             Case 6 ' New Built Construction Interference Bonded Vertical Bearings w/ Flange (G18-22 Clearance)
 

@@ -141,17 +141,17 @@ Partial Public Class frmMain
   End Sub
 
   Private Sub tsbR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbR.Click
-    Dim bRunMaterialMatch As Boolean
-    Dim strRunMaterialMatchProductName As String
+    Dim HasError As Boolean
+    Dim strErrorMessage As String
 
-    bRunMaterialMatch = False
-    strRunMaterialMatchProductName = ""
+    HasError = False
+    strErrorMessage = ""
 
     RunSTAXLMatcher = True
 
-    ' Results are shown only if sizing succeeds and bRunMaterialMatch is still False. Any other
+    ' Results are shown only if sizing succeeds and HasError is still False. Any other
     ' outcome returns to Input Data.
-    If RunSizing(False, bRunMaterialMatch, strRunMaterialMatchProductName) = True And bRunMaterialMatch = False Then
+    If RunSizing(False, HasError, strErrorMessage) = True And HasError = False Then
       tsbR.Checked = True
       lblHeader.Text = "Results"
       lblHeader.ForeColor = Color.DarkGreen
@@ -179,18 +179,18 @@ Partial Public Class frmMain
   End Sub
 
   Private Sub tsbT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbT.Click
-    Dim bRunMaterialMatch As Boolean
-    Dim strRunMaterialMatchProductName As String
+    Dim HasError As Boolean
+    Dim strErrorMessage As String
 
-    bRunMaterialMatch = False
-    strRunMaterialMatchProductName = ""
+    HasError = False
+    strErrorMessage = ""
 
     RunSTAXLMatcher = True
 
     ' For bonded installations the order dialog is shown modally before sizing runs.
     If cboTypeOfInstallation.Text = "Bonded" Then frmOrderOfMBRun.ShowDialog()
 
-    If RunSizing(False, bRunMaterialMatch, strRunMaterialMatchProductName) = True And bRunMaterialMatch = False Then
+    If RunSizing(False, HasError, strErrorMessage) = True And HasError = False Then
       tsbT.Checked = True
       lblHeader.Text = "Temperature Chart"
       lblHeader.ForeColor = Color.Red

@@ -1,6 +1,5 @@
 Imports System.Runtime.InteropServices
 Imports System.Math
-Imports ElreriaBearings.Elreria
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -117,7 +116,7 @@ Partial Public Class frmMain
         ' not Interactive is on.
         SettingTempChartDefaults = chkAutomaticTemperature.Checked
         If Interactive Then
-            Dim lngRudderBearingLocation As Integer = GetTypeOfServiceID2(cboTypeOfService.Text)
+            Dim intTypeOfServiceID As Integer = GetTypeOfServiceID2(cboTypeOfService.Text)
             ' The installation type and bonding agent choices are captured before the grade
             ' handler is rerun and written back after it, so they survive whatever that handler
             ' does to those lists. The service type is read before the call for the same reason.
@@ -131,7 +130,7 @@ Partial Public Class frmMain
 
             ' The rudder bearing choice applies only to type-of-service IDs 3 and 4 with automatic
             ' temperature on.
-            If (lngRudderBearingLocation = 3 And chkAutomaticTemperature.Checked) Or (lngRudderBearingLocation = 4 And chkAutomaticTemperature.Checked) Then
+            If (intTypeOfServiceID = 3 And chkAutomaticTemperature.Checked) Or (intTypeOfServiceID = 4 And chkAutomaticTemperature.Checked) Then
                 grpRudderBearingDefaultTemperature.Enabled = True
                 rbRudderPintleBearing.Enabled = True
                 rbRudderStockBearing.Enabled = True
@@ -331,13 +330,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub chkMinHousingDiameter_CheckedChanged(sender As Object, e As EventArgs) Handles chkMinHousingDiameter.CheckedChanged
-        Dim Cancel As Boolean
-        Dim Message As String
-        Message = ""
+        Dim HasError As Boolean
+        Dim strErrorMessage As String
+        strErrorMessage = ""
         ' Sizing reruns only when the box becomes checked; unchecking runs nothing.
         If Not Interactive Then Exit Sub
         If chkMinHousingDiameter.Checked Then
-            RunSizing(True, Cancel, Message)
+            RunSizing(True, HasError, strErrorMessage)
         End If
     End Sub
 
@@ -422,10 +421,10 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub txtMaxShaftDia_TextChanged(sender As Object, e As EventArgs) Handles txtMaxShaftDia.TextChanged
-        Dim Cancel As Boolean
-        Dim Message As String
+        Dim HasError As Boolean
+        Dim strErrorMessage As String
 
-        Message = ""
+        strErrorMessage = ""
         If Not Interactive Then Exit Sub
 
         Dim intTypeOfInstallationID As Integer = GetTypeOfInstallationID2(cboTypeOfInstallation.Text)
@@ -433,7 +432,7 @@ Partial Public Class frmMain
         ' Sizing follows every edit only when the minimum housing diameter box is checked or the
         ' installation type is 5.
         If chkMinHousingDiameter.Checked Or intTypeOfInstallationID = 5 Then
-            RunSizing(True, Cancel, Message)
+            RunSizing(True, HasError, strErrorMessage)
         End If
 
         'NOTE: The Check Mark for Min Housing Dia must be unchecked when Max Shaft Dia is edited and losing its focus

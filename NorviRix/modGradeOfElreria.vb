@@ -69,7 +69,7 @@ Module modGradeOfElreria
     ''' text. If that text is empty, the first item is used, and an error on an empty list is
     ''' ignored.
     ''' </summary>
-    Friend Sub LoadGradeOfElreria2(ByRef frmIn As frmMain, ByVal SelectedTypeOfService As Integer)
+    Friend Sub LoadGradeOfElreria2(ByRef frmIn As frmMain, ByVal SelectedTypeOfServiceID As Integer)
         Dim strTempGradeOfElreria As String
         Dim Ix As Integer
         Dim obj As clsGradeOfElreria
@@ -78,7 +78,7 @@ Module modGradeOfElreria
         frmIn.cboGradeOfElreria.Items.Clear()
         For Ix = 1 To collGradeOfElreria.Count
             obj = CType(collGradeOfElreria(Ix), clsGradeOfElreria)
-            If obj.gotTypeOfServiceID = SelectedTypeOfService Then
+            If obj.gotTypeOfServiceID = SelectedTypeOfServiceID Then
                 frmIn.cboGradeOfElreria.Items.Add(obj.gotGradeOfElreria)
             End If
         Next

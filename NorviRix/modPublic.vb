@@ -259,8 +259,8 @@ Module modPublic
     ''' True only when the text contains "Celsius" in any case; everything else counts as
     ''' non-Celsius.
     ''' </summary>
-    Friend Function isMetricTemperature(ByVal strLinearUnits As String) As Boolean
-        If InStr(strLinearUnits, "Celsius", vbTextCompare) > 0 Then
+    Friend Function isMetricTemperature(ByVal strTempUnits As String) As Boolean
+        If InStr(strTempUnits, "Celsius", vbTextCompare) > 0 Then
             Return True
         Else
             Return False

@@ -8,11 +8,11 @@ Module modTypeOfLubrication
 	Friend Sub LoadTypeOfLubrication2(ByRef frmIn As frmMain, SelectedGradeOfElreria As String, SelectedTypeOfService As String)
 		' Description: This sub loads the type of lubrication combobox.
 		Dim objTypeOfLubrication As clsTypeOfLubrication
-		Dim static_OldValue As String
+		Dim strTempTypeOfLubrication As String
 		Dim i As Integer
 		
 		'Save the old value
-		static_OldValue = frmIn.cboTypeOfLubrication.Text
+		strTempTypeOfLubrication = frmIn.cboTypeOfLubrication.Text
 		
 		'Remove all items from the box
 		frmIn.cboTypeOfLubrication.Items.Clear()
@@ -30,7 +30,7 @@ Module modTypeOfLubrication
 		End With 
 		
         'Set the Current value
-        SetComboValue(frmIn.cboTypeOfLubrication, static_OldValue)
+        SetComboValue(frmIn.cboTypeOfLubrication, strTempTypeOfLubrication)
 		
 		'Make sure that something was selected in the Type Of Lubrication combo box
 		On Error Resume Next
@@ -69,7 +69,7 @@ Module modTypeOfLubrication
 	End Function
 	Friend Function GetTypeOfLubricationString2(ByVal intTypeOfLubrication As Integer) As String
 		' Description: This function returns the type of lubrication name based on the ID passed
-		Dim objTypeofLubrication As clsTypeOfLubrication
+		Dim objTypeOfLubrication As clsTypeOfLubrication
 		Dim i As Integer
 		
 		' Returns an empty string when no entry has this ID.
@@ -78,15 +78,15 @@ Module modTypeOfLubrication
         'Search the Type Of Lubrication Collection for the given ID
         With modXML.collTypeOfLubrication
             For i = 1 To .Count
-                objTypeofLubrication = CType(modXML.collTypeOfLubrication.Item(i), clsTypeOfLubrication)
-                If objTypeofLubrication.tolSizingID = intTypeOfLubrication Then
-                    GetTypeOfLubricationString2 = objTypeofLubrication.tolTypeOfLubrication
+                objTypeOfLubrication = CType(modXML.collTypeOfLubrication.Item(i), clsTypeOfLubrication)
+                If objTypeOfLubrication.tolSizingID = intTypeOfLubrication Then
+                    GetTypeOfLubricationString2 = objTypeOfLubrication.tolTypeOfLubrication
                     Exit For
                 End If
             Next
         End With
         
 		'Set the reference to nothing
-		objTypeofLubrication = Nothing
+		objTypeOfLubrication = Nothing
 	End Function
 End Module

@@ -8,11 +8,11 @@ Module modTypeOfService
 	Friend Sub LoadTypeOfService2(ByRef frmIn As frmMain)
 		' Description: This sub loads the type of service combobox.
 		Dim objTypeOfService As clsTypeOfService
-		Dim static_OldValue As String
+		Dim strTempTypeOfService As String
 		Dim i As Integer
 		
 		'Save the old value
-		static_OldValue = frmIn.cboTypeOfService.Text
+		strTempTypeOfService = frmIn.cboTypeOfService.Text
 		
 		'Remove all items from the box
 		frmIn.cboTypeOfService.Items.Clear()
@@ -26,7 +26,7 @@ Module modTypeOfService
 		End With 
 		
 		'Set the current value
-		frmIn.cboTypeOfService.Text = static_OldValue
+		frmIn.cboTypeOfService.Text = strTempTypeOfService
 		
 		'Make sure that something was selected in the Type Of Service combo box
 		On Error Resume Next
@@ -118,7 +118,7 @@ Module modTypeOfService
     ''' <summary>
     ''' Matches on record ID, not sizing ID. Returns "" when no entry matches.
     ''' </summary>
-    Friend Function GetTypeOfServiceStringFromRecID(ByVal intTypeOfService As Integer) As String
+    Friend Function GetTypeOfServiceStringFromRecID(ByVal intTypeOfServiceRecID As Integer) As String
         ' Description: This function returns the type of service name based on the record ID passed
         Dim objTypeOfService As clsTypeOfService
         Dim i As Integer
@@ -129,7 +129,7 @@ Module modTypeOfService
         With modXML.collTypeOfService
             For i = 1 To .Count
                 objTypeOfService = CType(modXML.collTypeOfService.Item(i), clsTypeOfService)
-                If objTypeOfService.tosServiceRecID = intTypeOfService Then
+                If objTypeOfService.tosServiceRecID = intTypeOfServiceRecID Then
                     GetTypeOfServiceStringFromRecID = objTypeOfService.tosTypeOfService
                     Exit For
                 End If

@@ -48,7 +48,7 @@ Module modXML
         Dim TypeOfLubricationClass As clsTypeOfLubrication
         Dim TypeOfInstallationClass As clsTypeOfInstallation
         Dim GroovedBearingStyleClass As clsGroovedBearingStyle
-        Dim ThermalCoeffConst As clsThermalCoefficients
+        Dim ThermalCoefficientsClass As clsThermalCoefficients
 
         ' Each call replaces all six collections, so a reload discards earlier data rather than
         ' appending to it.
@@ -173,43 +173,43 @@ Module modXML
 
 
                     Case "F1"
-                        ThermalCoeffConst = New clsThermalCoefficients
+                        ThermalCoefficientsClass = New clsThermalCoefficients
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoGradeOfElreria = EncryptClass.b(XRTXML.Value, "TCGOT")
+                        ThermalCoefficientsClass.tcoGradeOfElreria = EncryptClass.b(XRTXML.Value, "TCGOT")
 
                     Case "F2"
                         XRTXML.MoveToNextAttribute()
                         ' CBool accepts "True"/"False" or a number, where zero gives False.
-                        ThermalCoeffConst.tcoMetric = CBool(XRTXML.Value)
+                        ThermalCoefficientsClass.tcoMetric = CBool(XRTXML.Value)
 
                     Case "F3"
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoMinimumTemp = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
+                        ThermalCoefficientsClass.tcoMinimumTemp = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
 
                     Case "F4"
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoMaximumTemperature = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
+                        ThermalCoefficientsClass.tcoMaximumTemperature = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
 
                     Case "F5"
                         XRTXML.MoveToNextAttribute()
-                        ThermalCoeffConst.tcoThermalCoefficient = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
+                        ThermalCoefficientsClass.tcoThermalCoefficient = CDbl(EncryptClass.b(XRTXML.Value, "TCGOT"))
 
                     Case "F6"
                         XRTXML.MoveToNextAttribute()
                         ' UCase makes the temperature type match regardless of case.
                         Select Case UCase(EncryptClass.b(XRTXML.Value, "TCGOT"))
                             Case "COLD"
-                                ThermalCoeffConst.tcoTemperatureType = NorviRix.modXML.e_TemperatureType.Cold
+                                ThermalCoefficientsClass.tcoTemperatureType = NorviRix.modXML.e_TemperatureType.Cold
                             Case "LOW"
-                                ThermalCoeffConst.tcoTemperatureType = NorviRix.modXML.e_TemperatureType.Low
+                                ThermalCoefficientsClass.tcoTemperatureType = NorviRix.modXML.e_TemperatureType.Low
                             Case "HIGH"
-                                ThermalCoeffConst.tcoTemperatureType = NorviRix.modXML.e_TemperatureType.High
+                                ThermalCoefficientsClass.tcoTemperatureType = NorviRix.modXML.e_TemperatureType.High
                             Case Else
                                 ' Unrecognised text becomes -1, outside the enum's 0 to 2 range,
                                 ' so callers can tell it apart from Cold, Low and High.
-                                ThermalCoeffConst.tcoTemperatureType = -1
+                                ThermalCoefficientsClass.tcoTemperatureType = -1
                         End Select
-                        collThermalCoefficients.Add(ThermalCoeffConst)
+                        collThermalCoefficients.Add(ThermalCoefficientsClass)
 
                     Case "G1"
                         XRTXML.MoveToNextAttribute()

@@ -18,7 +18,7 @@ Public Class FieldTests
 
     Public Sub New()
         NorviRix.My.MySettings.Default.DataFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Elreria Data File.thormat")
-        Handler("Form1_Load")
+        Handler("frmMain_Load")
         LoadDataFile(frm)
         Watcher.Start()
     End Sub

@@ -48,7 +48,7 @@ Public Class PrintTests
     Private Shared Function SizedForm(ByVal View As String) As frmMain
         Settings()("DataFile") = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Elreria Data File.thormat")
         Dim frm As New frmMain
-        Handler(frm, "Form1_Load")
+        Handler(frm, "frmMain_Load")
         GetType(frmMain).Assembly.GetType("NorviRix.modXML").GetMethod("LoadDataFile", F).Invoke(Nothing, New Object() {frm})
         For n = 0 To 7
             GetType(frmMain).Assembly.GetType("NorviRix.modPublic").GetField(EntryFields(n), F).SetValue(Nothing, Entries(n))
