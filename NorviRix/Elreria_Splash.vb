@@ -2,8 +2,6 @@ Public NotInheritable Class Elreria_Splash
 
     Private Sub Elreria_Splash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If My.Application.Info.Title <> "" Then
-        End If
         ' The version label shows the main form's caption in place of the designer text.
         Me.Version.Text = frmMain.Text
         Me.Copyright.Text = My.Application.Info.Copyright

@@ -1,9 +1,7 @@
 Module modFileManagement
     Public Function GetPathFromFileName(ByVal strPathName As String) As String
-        Dim strReturn As String
         ' Keeps the trailing backslash; input without one returns an empty string.
-        strReturn = Left(strPathName, InStrRev(strPathName, "\", -1, CompareMethod.Text))
-        Return strReturn
+        Return Left(strPathName, InStrRev(strPathName, "\", -1, CompareMethod.Text))
     End Function
 
     ''' <summary>
