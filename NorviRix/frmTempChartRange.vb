@@ -26,7 +26,7 @@ Public Class frmTempChartRange
         If OptionTempCustom.Checked Then
             PrireZo.modPublic.tmpcMachinedBearingOD.SetM(Val(txtMachinedBearingOD.Text) * DimScale)
             PrireZo.modPublic.tmpcMachinedBearingID.SetM(Val(txtMachinedBearingID.Text) * DimScale)
-            PrireZo.modPublic.tmpcMachedBearingLength.SetM(Val(txtMachinedBearingLength.Text) * DimScale)
+            PrireZo.modPublic.tmpcMachinedBearingLength.SetM(Val(txtMachinedBearingLength.Text) * DimScale)
         End If
         My.Settings.Save()
         Me.Close()

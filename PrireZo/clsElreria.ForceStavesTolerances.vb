@@ -2,10 +2,10 @@ Partial Public Class clsElreria
 
     Public Function MiniWall() As Single
 
-        Dim HousWallThick As New clsDimension
+        Dim MinWallThick As New clsDimension
         Dim TempMaxShaftDia As Single = 0
 
-        HousWallThick.Clear()
+        MinWallThick.Clear()
 
         ' For custom composite grade 5, the effective shaft grows by a GM2401 layer on each side.
         ' Example: 4 + 2 × 0.1 = 4.2.
@@ -20,40 +20,40 @@ Partial Public Class clsElreria
         If StylOfGroov.GetValue > 1 And Not (GradOfThor.GetValue = 5) Then
             Select Case TempMaxShaftDia
                 Case Is >= 16.5
-                    HousWallThick.Seti(((0.042 * TempMaxShaftDia) + 0.47))
+                    MinWallThick.Seti(((0.042 * TempMaxShaftDia) + 0.47))
                 Case Is >= 10
-                    HousWallThick.Seti((0.0512 * TempMaxShaftDia + 0.32))
+                    MinWallThick.Seti((0.0512 * TempMaxShaftDia + 0.32))
                 Case Is >= 5.5
-                    HousWallThick.Seti((0.0675 * TempMaxShaftDia + 0.14))
+                    MinWallThick.Seti((0.0675 * TempMaxShaftDia + 0.14))
                 Case Is >= 3
-                    HousWallThick.Seti(0.125 * (TempMaxShaftDia - 1))
+                    MinWallThick.Seti(0.125 * (TempMaxShaftDia - 1))
                 Case Else
-                    HousWallThick.Seti(0.25)
+                    MinWallThick.Seti(0.25)
             End Select
         ElseIf GradOfThor.GetValue = 5 Then
             Select Case TempMaxShaftDia
                 Case Is >= 16.5
-                    HousWallThick.Seti(IIf(CompositeCustom, 0.0426 * TempMaxShaftDia + 0.17 + GM2401ThickNess.Geti, 2.2982 * (0.0426 * TempMaxShaftDia + 0.17)))
+                    MinWallThick.Seti(IIf(CompositeCustom, 0.0426 * TempMaxShaftDia + 0.17 + GM2401ThickNess.Geti, 2.2982 * (0.0426 * TempMaxShaftDia + 0.17)))
                 Case Is >= 9
-                    HousWallThick.Seti(IIf(CompositeCustom, 0.0491 * TempMaxShaftDia + 0.065 + GM2401ThickNess.Geti, 2.3437 * (0.0491 * TempMaxShaftDia + 0.065)))
+                    MinWallThick.Seti(IIf(CompositeCustom, 0.0491 * TempMaxShaftDia + 0.065 + GM2401ThickNess.Geti, 2.3437 * (0.0491 * TempMaxShaftDia + 0.065)))
                 Case Is >= 3
                     ' IIf evaluates both branches whatever CompositeCustom is, so GM2401ThickNess
                     ' must be set even for non-custom grade 5. Non-custom results are the plain
                     ' formula times roughly 2.3 to 2.4. Custom results add one GM2401 thickness.
-                    HousWallThick.Seti(IIf(CompositeCustom, 0.0625 * (TempMaxShaftDia - 1) + GM2401ThickNess.Geti, 2.4375 * (0.0625 * (TempMaxShaftDia - 1))))
+                    MinWallThick.Seti(IIf(CompositeCustom, 0.0625 * (TempMaxShaftDia - 1) + GM2401ThickNess.Geti, 2.4375 * (0.0625 * (TempMaxShaftDia - 1))))
                 Case Else
-                    HousWallThick.Seti(IIf(CompositeCustom, 0.125 + GM2401ThickNess.Geti, 0.3125))
+                    MinWallThick.Seti(IIf(CompositeCustom, 0.125 + GM2401ThickNess.Geti, 0.3125))
             End Select
         Else
             Select Case TempMaxShaftDia
                 Case Is >= 16.5
-                    HousWallThick.Seti(0.0426 * TempMaxShaftDia + 0.17)
+                    MinWallThick.Seti(0.0426 * TempMaxShaftDia + 0.17)
                 Case Is >= 9
-                    HousWallThick.Seti(0.0491 * TempMaxShaftDia + 0.065)
+                    MinWallThick.Seti(0.0491 * TempMaxShaftDia + 0.065)
                 Case Is >= 3
-                    HousWallThick.Seti(0.0625 * (TempMaxShaftDia - 1))
+                    MinWallThick.Seti(0.0625 * (TempMaxShaftDia - 1))
                 Case Else
-                    HousWallThick.Seti(0.125)
+                    MinWallThick.Seti(0.125)
             End Select
         End If
 
@@ -63,31 +63,31 @@ Partial Public Class clsElreria
         If GradOfThor.GetValue = 7 Then
             ThorPlasParameter()
             If StylOfGroov.GetValue = 1 Then
-                HousWallThick.SetM(NewThorPlas.tplMinWallThickness.GetM)
-                If HousWallThick.GetM < 2.5 Then
-                    HousWallThick.SetM(2.5)
+                MinWallThick.SetM(NewThorPlas.tplMinWallThickness.GetM)
+                If MinWallThick.GetM < 2.5 Then
+                    MinWallThick.SetM(2.5)
                 End If
             Else
-                HousWallThick.SetM(NewThorPlas.tplMinWallThickness.GetM + NewThorPlas.tplGrooveRadius.GetM)
-                If HousWallThick.GetM < 2.5 + NewThorPlas.tplGrooveRadius.GetM Then
-                    HousWallThick.SetM(2.5 + NewThorPlas.tplGrooveRadius.GetM)
+                MinWallThick.SetM(NewThorPlas.tplMinWallThickness.GetM + NewThorPlas.tplGrooveRadius.GetM)
+                If MinWallThick.GetM < 2.5 + NewThorPlas.tplGrooveRadius.GetM Then
+                    MinWallThick.SetM(2.5 + NewThorPlas.tplGrooveRadius.GetM)
                 End If
             End If
         End If
 
         ' This 0.02 allowance applies after the grade 7 override too. Only grade 5 is exempt.
         If GradOfThor.GetValue <> 5 Then
-            HousWallThick.Seti(HousWallThick.Geti + 0.02)
+            MinWallThick.Seti(MinWallThick.Geti + 0.02)
         End If
 
         '   Stave Liner Check 
         If TypeOfInst.GetValue = 4 Then
             ' Stave liners replace every value above, including the 0.02 allowance. Keep this step
             ' last so it wins. TypeOfStaxl must be a valid row of StaxlWidth.
-            HousWallThick.SetM(1.2 * StaxlWidth(TypeOfStaxl.GetValue, 1))
+            MinWallThick.SetM(1.2 * StaxlWidth(TypeOfStaxl.GetValue, 1))
         End If
 
-        MiniWall = HousWallThick.Geti
+        MiniWall = MinWallThick.Geti
 
     End Function
 
@@ -111,9 +111,9 @@ Partial Public Class clsElreria
 
     Private Sub Calc09()
 
-        ' Calc01a1 supplies the wall added to the housing diameter for the stave circumference and
-        ' the circumferential interference.
-        Dim TempMiniWall As Object = Calc01a1()
+        ' Calc01a1 supplies the interference added to the housing diameter for the stave
+        ' circumference and the circumferential interference.
+        Dim InterAmt As Object = Calc01a1()
 
         NoStavFullCirc.SetValue(0)
         MachBearInDia.Clear()
@@ -123,9 +123,9 @@ Partial Public Class clsElreria
                 '  since there are a keeper plate at the sid, deduct these from housing ID
                 ' NoOfKeep will not be the same as number of stave.
                 'then VBA rounds up to next largest integer
-                NoStavFullCirc.SetValue(NoOfKeep.GetValue * Int(((MaxHousDia.Geti + TempMiniWall) * 3.14 / NoOfKeep.GetValue - (WidthOfKeep.Geti / NoOfKeep.GetValue)) / ChordWidth(TypeOfStaxl.GetValue) + 0.99))
+                NoStavFullCirc.SetValue(NoOfKeep.GetValue * Int(((MaxHousDia.Geti + InterAmt) * 3.14 / NoOfKeep.GetValue - (WidthOfKeep.Geti / NoOfKeep.GetValue)) / ChordWidth(TypeOfStaxl.GetValue) + 0.99))
             Else
-                NoStavFullCirc.SetValue(Int((MaxHousDia.Geti + TempMiniWall) * 3.14 / ChordWidth(TypeOfStaxl.GetValue) + 0.99))
+                NoStavFullCirc.SetValue(Int((MaxHousDia.Geti + InterAmt) * 3.14 / ChordWidth(TypeOfStaxl.GetValue) + 0.99))
             End If
             StaxlCordLen.SetM(StaxlCordLenlist(TypeOfStaxl.GetValue))
             StaxlMoldedThick.SetM(StaxlMoldedThickList(TypeOfStaxl.GetValue))
@@ -133,7 +133,7 @@ Partial Public Class clsElreria
             StaxlLen.SetM(1000) ' standard length 1000mm
             StaxlStaveName = TypeOfStaxlList(TypeOfStaxl.GetValue)
             ' Circumferencial Interference
-            CircInter.Seti(3.14 * TempMiniWall)
+            CircInter.Seti(3.14 * InterAmt)
             'bore machine
             MachBearInDia.Seti(BearInDia.Geti - BoreClosAmt.Geti)
         ElseIf TypeOfInst.GetValue = 5 Or TypeOfInst.GetValue = 6 Then

@@ -162,14 +162,14 @@ Partial Public Class clsElreria
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function Calc03b() As Single
-        Dim Coefficients As Single
+        Dim ExpFactor As Single
 
 
-        Coefficients = AverageTherExpCo() * (MaxOperTemp.GetC() - InstAmbTemp.GetC())
+        ExpFactor = AverageTherExpCo() * (MaxOperTemp.GetC() - InstAmbTemp.GetC())
         If StylOfGroov.GetValue = 1 Then
             ' Plain style compounds the strain as (1 + c) ^ 1.5 - 1. For example, c = 0.01 on
             ' length 10 gives about 0.1504 instead of a linear 0.1.
-            AxiTherExp.Seti(CSng(HousLen.Geti * ((1 + Coefficients) ^ 1.5 - 1)))
+            AxiTherExp.Seti(CSng(HousLen.Geti * ((1 + ExpFactor) ^ 1.5 - 1)))
         Else
             If GradOfThor.GetValue = 5 And CompositeCustom Then
                 AxiTherExp.Seti(HousLen.Geti * HighCompositeTherExp * (MaxOperTemp.GetC - InstAmbTemp.GetC))
@@ -229,7 +229,7 @@ Partial Public Class clsElreria
     ''' calculates the depth of the groove
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub Calc06(ByVal MyformalWallthick As clsDimension)
+    Private Sub Calc06(ByVal WallThick As clsDimension)
         Dim GrooveRow As Integer
         Dim GrooveRowMax As Integer
 
@@ -317,12 +317,12 @@ Partial Public Class clsElreria
                         GrooveRow = 8
                 End Select
 
-                NoOfGroov.SetValue(NewVerticalTurbine.TurbineGrooveImpreial(GrooveRow, 1))
-                WidthOfGroov.Seti(NewVerticalTurbine.TurbineGrooveImpreial(GrooveRow, 2))
+                NoOfGroov.SetValue(NewVerticalTurbine.TurbineGrooveImperial(GrooveRow, 1))
+                WidthOfGroov.Seti(NewVerticalTurbine.TurbineGrooveImperial(GrooveRow, 2))
                 WidthOfGroov.SetM(NewVerticalTurbine.TurbineGrooveMetric(GrooveRow, 2))
-                DepthOfGroov.Seti(NewVerticalTurbine.TurbineGrooveImpreial(GrooveRow, 3))
+                DepthOfGroov.Seti(NewVerticalTurbine.TurbineGrooveImperial(GrooveRow, 3))
                 DepthOfGroov.SetM(NewVerticalTurbine.TurbineGrooveMetric(GrooveRow, 3))
-                FilletOfGroov.Seti(NewVerticalTurbine.TurbineGrooveImpreial(GrooveRow, 4))
+                FilletOfGroov.Seti(NewVerticalTurbine.TurbineGrooveImperial(GrooveRow, 4))
                 FilletOfGroov.SetM(NewVerticalTurbine.TurbineGrooveMetric(GrooveRow, 4))
                 NoOfGroov.SetValue(Calc06a())
             End If
@@ -378,12 +378,12 @@ Partial Public Class clsElreria
                 Else
                     ' Regular composite depth must stay 2 mm below half the wall. At row 1 it
                     ' falls back to a quarter of the wall.
-                    Do While DepthOfGroov.Geti >= Round(MyformalWallthick.Geti / 2 - 0.07874, 4)
+                    Do While DepthOfGroov.Geti >= Round(WallThick.Geti / 2 - 0.07874, 4)
                         If GrooveRowMax = 1 Then
                             DepthOfGroov.SetM(0)
-                            DepthOfGroov.SetM(MyformalWallthick.GetM() / 4)
+                            DepthOfGroov.SetM(WallThick.GetM() / 4)
                             DepthOfGroov.Seti(0)
-                            DepthOfGroov.Seti(MyformalWallthick.Geti() / 4)
+                            DepthOfGroov.Seti(WallThick.Geti() / 4)
                             Exit Do
                         Else
                             GrooveRowMax = GrooveRowMax - 1
@@ -395,15 +395,15 @@ Partial Public Class clsElreria
             Else
                 ' Other grades need depth below half the wall. At row 1 the inch depth stays at
                 ' the table value, while the metric depth is capped at half the wall.
-                Do While DepthOfGroov.Geti >= Round(MyformalWallthick.Geti / 2, 4)
+                Do While DepthOfGroov.Geti >= Round(WallThick.Geti / 2, 4)
                     If GrooveRowMax = 1 Then
                         DepthOfGroov.SetM(0)
                         DepthOfGroov.Seti(0)
                         DepthOfGroov.Seti(NWDGroovI(GrooveRowMax, 3))
-                        If MyformalWallthick.GetM() >= (2 * NWDGroovM(GrooveRowMax, 3)) Then
+                        If WallThick.GetM() >= (2 * NWDGroovM(GrooveRowMax, 3)) Then
                             DepthOfGroov.SetM(NWDGroovM(GrooveRowMax, 3))
                         Else
-                            DepthOfGroov.SetM(MyformalWallthick.GetM() / 2)
+                            DepthOfGroov.SetM(WallThick.GetM() / 2)
                         End If
                         Exit Do
                     Else
@@ -582,7 +582,7 @@ Partial Public Class clsElreria
     ''' <remarks></remarks>
     Private Function Calc07a() As Boolean
         Dim MinThorSystemThermalExpan As Single
-        Dim Equation1 As Single
+        Dim NormalInterFit As Single
         Calc07a = False
 
         NewAmtOfInter.Clear()
@@ -603,29 +603,29 @@ Partial Public Class clsElreria
             MinThorSystemThermalExpan = CSng(GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 1))
         End If
 
-        ' Equation1 is a fit against housing diameter: linear below 1.5, otherwise a curve chosen
-        ' by grade.
+        ' NormalInterFit is a fit against housing diameter: linear below 1.5, otherwise a curve
+        ' chosen by grade.
         If MaxHousDia.Geti < 1.5 Then
-            Equation1 = CSng(0.001 + 0.00275 * MaxHousDia.Geti)
+            NormalInterFit = CSng(0.001 + 0.00275 * MaxHousDia.Geti)
         Else
             Select Case GradOfThor.GetValue()
                 Case 1, 2
                     If MaxHousDia.Geti() < 80 Then
-                        Equation1 = CSng(0.005387 + 0.0023742 * MaxHousDia.Geti() - 1.1603000000000002E-05 * MaxHousDia.Geti() ^ 2 + 6.1925E-08 * MaxHousDia.Geti() ^ 3)
+                        NormalInterFit = CSng(0.005387 + 0.0023742 * MaxHousDia.Geti() - 1.1603000000000002E-05 * MaxHousDia.Geti() ^ 2 + 6.1925E-08 * MaxHousDia.Geti() ^ 3)
                     Else
-                        Equation1 = CSng(0.02638 + 0.0016060000000000002 * MaxHousDia.Geti() - 0.0000001125 * MaxHousDia.Geti() ^ 2)
+                        NormalInterFit = CSng(0.02638 + 0.0016060000000000002 * MaxHousDia.Geti() - 0.0000001125 * MaxHousDia.Geti() ^ 2)
                     End If
                 Case 3
-                    Equation1 = CSng(0.0025 + (MaxHousDia.Geti() - 1) ^ (0.53 - 0.13 / MaxHousDia.Geti()) / 250 + 0.0008 * MaxHousDia.Geti())
+                    NormalInterFit = CSng(0.0025 + (MaxHousDia.Geti() - 1) ^ (0.53 - 0.13 / MaxHousDia.Geti()) / 250 + 0.0008 * MaxHousDia.Geti())
                 Case Else
-                    Equation1 = CSng(0.0025 + (MaxHousDia.Geti() - 1) ^ (0.53 - 0.13 / MaxHousDia.Geti()) / 250)
+                    NormalInterFit = CSng(0.0025 + (MaxHousDia.Geti() - 1) ^ (0.53 - 0.13 / MaxHousDia.Geti()) / 250)
             End Select
         End If
 
-        ' Design temperature is ambient minus (interference minus Equation1) over (diameter times
-        ' coefficient). For example, 0.02 interference, 0.012 Equation1, diameter 4 and
+        ' Design temperature is ambient minus (interference minus NormalInterFit) over (diameter
+        ' times coefficient). For example, 0.02 interference, 0.012 NormalInterFit, diameter 4 and
         ' coefficient 0.0001 give 0.008 / 0.0004 = 20 C below ambient.
-        MinDesignTemp.SetC(InstAmbTemp.GetC() - (NewAmtOfInter.Geti() - Equation1) / (MaxHousDia.Geti * MinThorSystemThermalExpan))
+        MinDesignTemp.SetC(InstAmbTemp.GetC() - (NewAmtOfInter.Geti() - NormalInterFit) / (MaxHousDia.Geti * MinThorSystemThermalExpan))
         ' Passing needs a design temperature above -50 C and a gap of under 12.5 between its
         ' magnitude and the minimum operating temperature's magnitude. Each failure adds 3 to
         ' ReCalcInProgress.

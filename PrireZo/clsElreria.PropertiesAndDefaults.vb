@@ -163,7 +163,7 @@ Partial Public Class clsElreria
     ''' carrier diameter to the housing.
     ''' </summary>
     Public Sub DovetailDataCustom()
-        Dim TotalSlotWidth As New clsDimension
+        Dim FlatsIncrease As New clsDimension
 
         ' Must run first. The lower branch reads the width across flats, stave count, series
         ' number and carrier inside diameter that the standard routine leaves behind.
@@ -197,10 +197,10 @@ Partial Public Class clsElreria
                 DovetailStaveCarrierInsideDia.Seti(DovetailWidthAcrossFlats.Geti - DovetailStaveThickness.Geti)
             End If
         Else
-            TotalSlotWidth.Clear()
+            FlatsIncrease.Clear()
             ' Taken before the flats width is overwritten further down. After that point the
             ' difference from the standard layout could no longer be found.
-            TotalSlotWidth.Seti(MaxHousDia.Geti - DovetailWidthAcrossFlats.Geti)
+            FlatsIncrease.Seti(MaxHousDia.Geti - DovetailWidthAcrossFlats.Geti)
             ' With a zero standard flats width the stave count keeps its standard value and no
             ' division by zero is done. The ratio must use the old flats width, so this step has
             ' to stay ahead of the reassignment below.
@@ -216,7 +216,7 @@ Partial Public Class clsElreria
                 ' Moves the standard carrier bore out by the same amount the housing exceeds the
                 ' standard flats width. For example, a 2 inch larger housing gives a 2 inch larger
                 ' carrier bore.
-                DovetailStaveCarrierInsideDia.Seti(DovetailStaveCarrierInsideDia.Geti + TotalSlotWidth.Geti)
+                DovetailStaveCarrierInsideDia.Seti(DovetailStaveCarrierInsideDia.Geti + FlatsIncrease.Geti)
             Else
                 DovetailStaveName = DovetailStaveNameList((DovetailSizeNoOfStave.GetValue)) + Space(5) + "(Modified Thickness)"
                 ' Same as the modified case above 36 inches: bore equals flats width less the

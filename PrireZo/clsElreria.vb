@@ -89,11 +89,11 @@ Partial Public Class clsElreria
     ''' <summary>
     ''' Index 1 to 21 as cleared in Calculate.
     ''' </summary>
-    Public Function getWarningsSet(ByVal x As Integer) As Boolean
-        getWarningsSet = WarningsSet(x)
+    Public Function getWarningsSet(ByVal WarningNo As Integer) As Boolean
+        getWarningsSet = WarningsSet(WarningNo)
     End Function
-    Public Function getWarnings(ByVal x As Integer) As String
-        Return Warnings(x)
+    Public Function getWarnings(ByVal WarningNo As Integer) As String
+        Return Warnings(WarningNo)
     End Function
     '  *************************************************************
 

@@ -108,60 +108,60 @@ Public Class clsSpeed
     ''' </summary>
     Private Function FormatNumber(ByVal DimScale As Object) As String
         Dim ndx As Integer
-        Dim Shnd As String
-        Dim ShndLen As Integer
-        Dim ndxDot As Integer
+        Dim strTemp As String
+        Dim DecLen As Integer
+        Dim DecPoint As Integer
 
         If DimScale = 1 Then
             ' Str puts a leading space before positive numbers and always uses "." as the
             ' separator, hence Trim and the "." search below.
-            Shnd = Trim(Str(Math.Round(mvarM, mvarMLen)))
-            ShndLen = mvarMLen
+            strTemp = Trim(Str(Math.Round(mvarM, mvarMLen)))
+            DecLen = mvarMLen
         Else
-            Shnd = Trim(Str(Math.Round(mvarI, mvarILen)))
-            ShndLen = mvarILen
+            strTemp = Trim(Str(Math.Round(mvarI, mvarILen)))
+            DecLen = mvarILen
         End If
 
-        ndxDot = InStr(1, Shnd, ".", vbTextCompare)
-        ndx = Len(Shnd) - ndxDot
-        If ndxDot = 0 Then
-            If Len(Shnd) = 0 Then
-                Shnd = "0."
+        DecPoint = InStr(1, strTemp, ".", vbTextCompare)
+        ndx = Len(strTemp) - DecPoint
+        If DecPoint = 0 Then
+            If Len(strTemp) = 0 Then
+                strTemp = "0."
             Else
-                If ShndLen <> 0 Then
+                If DecLen <> 0 Then
                     ' With zero decimals no point is added, so 12 prints as "12". With 2 decimals
                     ' it becomes "12.00".
-                    Shnd = Shnd & "."
+                    strTemp = strTemp & "."
                 End If
                 ndx = 0
             End If
         End If
 
         If ndx = 2 Then
-            If ShndLen = 3 Then
-                Shnd = Shnd & "0"
+            If DecLen = 3 Then
+                strTemp = strTemp & "0"
             End If
         ElseIf ndx = 1 Then
-            If ShndLen = 2 Then
-                Shnd = Shnd & "0"
-            ElseIf ShndLen = 3 Then
-                Shnd = Shnd & "00"
+            If DecLen = 2 Then
+                strTemp = strTemp & "0"
+            ElseIf DecLen = 3 Then
+                strTemp = strTemp & "00"
             End If
         ElseIf ndx = 0 Then
-            If ShndLen = 1 Then
-                Shnd = Shnd & "0"
-            ElseIf ShndLen = 2 Then
-                Shnd = Shnd & "00"
-            ElseIf ShndLen = 3 Then
-                Shnd = Shnd & "000"
+            If DecLen = 1 Then
+                strTemp = strTemp & "0"
+            ElseIf DecLen = 2 Then
+                strTemp = strTemp & "00"
+            ElseIf DecLen = 3 Then
+                strTemp = strTemp & "000"
             End If
         End If
         ' Str drops the zero before the point, so 0.5 gives ".5". With 2 decimals this ends as
         ' "0.50".
-        If ndxDot = 1 Then
-            Shnd = "0" & Shnd
+        If DecPoint = 1 Then
+            strTemp = "0" & strTemp
         End If
-        FormatNumber = Shnd
+        FormatNumber = strTemp
     End Function
 
 End Class

@@ -54,18 +54,18 @@ Public Class clsThorPlas
     ''' normal.
     ''' </summary>
     Private Sub IncreasedInterferenceLowPress()
-        Dim bob As New clsDimension
-        Dim intdashdia As Single = tplShaftDia.Geti
-        If intdashdia <= 3 Then
-            bob.SetM(0.05 + 0.00397 * tplHousDia.GetM)
-        ElseIf intdashdia <= 9 Then
-            bob.SetM(0.125 + 0.002984 * tplHousDia.GetM)
-        ElseIf intdashdia <= 16 Then
-            bob.SetM(0.1574 + 0.002843 * tplHousDia.GetM)
-        ElseIf intdashdia > 16 Then
-            bob.SetM(0.5 + 0.002 * tplHousDia.GetM)
+        Dim IncreasedInter As New clsDimension
+        Dim sngShaftDiaI As Single = tplShaftDia.Geti
+        If sngShaftDiaI <= 3 Then
+            IncreasedInter.SetM(0.05 + 0.00397 * tplHousDia.GetM)
+        ElseIf sngShaftDiaI <= 9 Then
+            IncreasedInter.SetM(0.125 + 0.002984 * tplHousDia.GetM)
+        ElseIf sngShaftDiaI <= 16 Then
+            IncreasedInter.SetM(0.1574 + 0.002843 * tplHousDia.GetM)
+        ElseIf sngShaftDiaI > 16 Then
+            IncreasedInter.SetM(0.5 + 0.002 * tplHousDia.GetM)
         End If
-        tplIncreasedInterLowPress.SetM(bob.GetM)
+        tplIncreasedInterLowPress.SetM(IncreasedInter.GetM)
         tplNormInterLowPress.SetM(0.05 + 0.002 * tplHousDia.GetM)
     End Sub
     ''' <summary>
@@ -80,16 +80,16 @@ Public Class clsThorPlas
     ''' In the high band the middle branch has no constant term, unlike the others.
     ''' </summary>
     Private Sub IncreasedInterferenceHighPress()
-        Dim bob As New clsDimension
-        Dim intdashdia As Single = tplShaftDia.Geti
-        If intdashdia <= 3 Then
-            bob.SetM(0.05 + 0.00647 * tplHousDia.GetM)
-        ElseIf intdashdia <= 9 Then
-            bob.SetM(0.007125 * tplHousDia.GetM)
-        ElseIf intdashdia > 9 Then
-            bob.SetM(0.6 + 0.0045 * tplHousDia.GetM)
+        Dim IncreasedInter As New clsDimension
+        Dim sngShaftDiaI As Single = tplShaftDia.Geti
+        If sngShaftDiaI <= 3 Then
+            IncreasedInter.SetM(0.05 + 0.00647 * tplHousDia.GetM)
+        ElseIf sngShaftDiaI <= 9 Then
+            IncreasedInter.SetM(0.007125 * tplHousDia.GetM)
+        ElseIf sngShaftDiaI > 9 Then
+            IncreasedInter.SetM(0.6 + 0.0045 * tplHousDia.GetM)
         End If
-        tplIncreasedInterHighPress.SetM(bob.GetM)
+        tplIncreasedInterHighPress.SetM(IncreasedInter.GetM)
         tplNormInterHighPress.SetM(0.05 + 0.0045 * tplHousDia.GetM)
     End Sub
     ''' <summary>
@@ -284,16 +284,16 @@ Public Class clsThorPlas
 
         tplGrooveDepth.SetM(0)
         tplGrooveRadius.SetM(0)
-        Dim dblShhtdia As Single = tplShaftDia.GetM
-        If dblShhtdia <= 30 Then
+        Dim sngShaftDiaM As Single = tplShaftDia.GetM
+        If sngShaftDiaM <= 30 Then
             tplGrooveRadius.SetM(3)
-        ElseIf dblShhtdia <= 50 Then
+        ElseIf sngShaftDiaM <= 50 Then
             tplGrooveRadius.SetM(3)
-        ElseIf dblShhtdia <= 80 Then
+        ElseIf sngShaftDiaM <= 80 Then
             tplGrooveRadius.SetM(3)
-        ElseIf dblShhtdia <= 120 Then
+        ElseIf sngShaftDiaM <= 120 Then
             tplGrooveRadius.SetM(4)
-        ElseIf dblShhtdia <= 200 Then
+        ElseIf sngShaftDiaM <= 200 Then
             tplGrooveRadius.SetM(4)
         Else
             tplGrooveRadius.SetM(4)
@@ -315,20 +315,20 @@ Public Class clsThorPlas
     End Sub
     Private Sub NumberOfGrooves()
         ' Rounding to one decimal first means 30.04 counts as 30 and gets 3 grooves.
-        Dim dblShafidia As Double = Math.Round(tplShaftDia.GetM, 1)
-        If dblShafidia <= 30 Then
+        Dim dblShaftDiaM As Double = Math.Round(tplShaftDia.GetM, 1)
+        If dblShaftDiaM <= 30 Then
             tplNumberOfGrooves = 3
-        ElseIf dblShafidia <= 50 Then
+        ElseIf dblShaftDiaM <= 50 Then
             tplNumberOfGrooves = 4
-        ElseIf dblShafidia <= 80 Then
+        ElseIf dblShaftDiaM <= 80 Then
             tplNumberOfGrooves = 6
-        ElseIf dblShafidia <= 120 Then
+        ElseIf dblShaftDiaM <= 120 Then
             tplNumberOfGrooves = 6
-        ElseIf dblShafidia <= 160 Then
+        ElseIf dblShaftDiaM <= 160 Then
             tplNumberOfGrooves = 8
-        ElseIf dblShafidia <= 200 Then
+        ElseIf dblShaftDiaM <= 200 Then
             tplNumberOfGrooves = 10
-        ElseIf dblShafidia <= 300 Then
+        ElseIf dblShaftDiaM <= 300 Then
             tplNumberOfGrooves = 10
         Else
             tplNumberOfGrooves = 10
@@ -338,38 +338,38 @@ Public Class clsThorPlas
     Private Sub MaximumWallThickness()
         ' Piecewise in the shaft's Geti value, and the pieces meet. At 3 the line and the cubic
         ' both give about 0.211, and at 16 the cubic gives about 0.770 against the constant 0.768.
-        Dim intdashdia As Single = tplShaftDia.Geti
-        If intdashdia <= 3 Then
+        Dim sngShaftDiaI As Single = tplShaftDia.Geti
+        If sngShaftDiaI <= 3 Then
             tplMaxWallThickness.Seti(0.03 * tplShaftDia.Geti + 0.12)
-        ElseIf intdashdia <= 16 Then
+        ElseIf sngShaftDiaI <= 16 Then
             tplMaxWallThickness.Seti(-0.0002261 * tplShaftDia.Geti ^ 3 + 0.0047532 * tplShaftDia.Geti ^ 2 + 0.02345 * tplShaftDia.Geti + 0.104)
-        ElseIf intdashdia > 16 Then
+        ElseIf sngShaftDiaI > 16 Then
             tplMaxWallThickness.Seti(0.768)
         End If
     End Sub
     Private Sub MinimumWallThickness()
         ' At 2 the cubic gives 0.1092 against the step value 0.109. At 18 it gives 0.5778, where
         ' the line starts at 0.578 and adds 0.03211 per unit.
-        Dim intdashdia As Single = tplShaftDia.Geti
-        If intdashdia <= 1 Then
+        Dim sngShaftDiaI As Single = tplShaftDia.Geti
+        If sngShaftDiaI <= 1 Then
             tplMinWallThickness.Seti(0.1)
-        ElseIf intdashdia <= 2 Then
+        ElseIf sngShaftDiaI <= 2 Then
             tplMinWallThickness.Seti(0.109)
-        ElseIf intdashdia <= 18 Then
+        ElseIf sngShaftDiaI <= 18 Then
             tplMinWallThickness.Seti(-0.000068924 * tplShaftDia.Geti ^ 3 + 0.0019718 * tplShaftDia.Geti ^ 2 + 0.014939 * tplShaftDia.Geti + 0.072)
-        ElseIf intdashdia > 18 Then
+        ElseIf sngShaftDiaI > 18 Then
             tplMinWallThickness.Seti(0.03211 * (tplShaftDia.Geti - 18) + 0.578)
         End If
     End Sub
     Private Sub IdealWallThickness()
         ' At 1 the cubic gives 0.1121 against 0.112. At 16 it gives 0.6604, where the line starts
         ' at 0.66 and adds 0.03211 per unit.
-        Dim intdashdia As Single = tplShaftDia.Geti
-        If intdashdia <= 1 Then
+        Dim sngShaftDiaI As Single = tplShaftDia.Geti
+        If sngShaftDiaI <= 1 Then
             tplidealWallThickness.Seti(0.112)
-        ElseIf intdashdia <= 16 Then
+        ElseIf sngShaftDiaI <= 16 Then
             tplidealWallThickness.Seti(-0.00016232 * tplShaftDia.Geti ^ 3 + 0.0039114 * tplShaftDia.Geti ^ 2 + 0.014369 * tplShaftDia.Geti + 0.094)
-        ElseIf intdashdia > 16 Then
+        ElseIf sngShaftDiaI > 16 Then
             tplidealWallThickness.Seti(0.03211 * (tplShaftDia.Geti - 16) + 0.66)
         End If
         tplidealWallThickness.Seti(tplidealWallThickness.Geti)

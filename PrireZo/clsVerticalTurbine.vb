@@ -9,9 +9,9 @@ Public Class clsVerticalTurbine
     ''' <summary>
     ''' No return type is declared, so this returns Object holding a boxed Single.
     ''' </summary>
-    Public Function TurbineGrooveImpreial(ByVal i As Integer, ByVal J As Integer)
+    Public Function TurbineGrooveImperial(ByVal i As Integer, ByVal J As Integer)
 
-        TurbineGrooveImpreial = TurbineNWDRGroovI(i, J)
+        TurbineGrooveImperial = TurbineNWDRGroovI(i, J)
     End Function
     Public Function TurbineGrooveMetric(ByVal i As Integer, ByVal J As Integer)
 

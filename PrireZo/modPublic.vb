@@ -120,7 +120,7 @@ Public Module modPublic
     Public Const out25DiametricAbsorptionAllowance As Integer = 25
     Public Const out26AxialThermalExpansion As Integer = 26
     Public Const out27AxialAbsorptionAllowance As Integer = 27
-    Public Const out28PressFitFource As Integer = 28
+    Public Const out28PressFitForce As Integer = 28
     Public Const out29OutsideDiameterAfterDryIce As Integer = 29
     Public Const out30OutsideDiameterAfterNitrogen As Integer = 30
     Public Const out31IsWallOk As Integer = 31
@@ -170,12 +170,12 @@ Public Module modPublic
     Public strOutputValues(55) As String
     Public tmpcMachinedBearingID As New clsDimension
     Public tmpcMachinedBearingOD As New clsDimension
-    Public tmpcMachedBearingLength As New clsDimension
+    Public tmpcMachinedBearingLength As New clsDimension
     Public tmpcMachinedBearingIDPrint As New clsDimension
     Public tmpcMachinedBearingODPrint As New clsDimension
-    Public tmpcMachedBearingLengthPrint As New clsDimension
-    Public tmpcMachedBearingWall As New clsDimension
-    Public tmpcMachedBearingWallPrint As New clsDimension
+    Public tmpcMachinedBearingLengthPrint As New clsDimension
+    Public tmpcMachinedBearingWall As New clsDimension
+    Public tmpcMachinedBearingWallPrint As New clsDimension
     Public tmpcInstallClearPrint As New clsDimension
     Public isMetric As Boolean
     Public intTemperatureChartType As Integer

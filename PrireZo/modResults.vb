@@ -12,8 +12,8 @@ Module modResults
     ''' These two temperature objects are shared by every chart method, so each call overwrites the
     ''' values the previous one left.
     ''' </summary>
-    Dim InterValTempOne As New clsTemperature
-    Dim InterValTempTwo As New clsTemperature
+    Dim LabelTemp As New clsTemperature
+    Dim RowTemp As New clsTemperature
     Dim MyTemChartPrinter As New clsTmpChartPrinter
 
     ''' <summary>
@@ -222,7 +222,7 @@ Module modResults
                                 Exit Sub
                             ' Zero speed has to be caught before the formula below. With n = 0 the
                             ' speed base is 0, Math.Pow(0, negative) returns PositiveInfinity, and
-                            ' the 0.8 × MaxWeRqd test could then never trip.
+                            ' the 0.8 × MaxDryStartTime test could then never trip.
                             ElseIf .BearRpm.GetValue = 0 Then
                                 strErrorMessage = "Shaft speed input currently is zero. Please provide designed shaft speed."
                                 HasError = True
@@ -234,26 +234,26 @@ Module modResults
                                 If ShowMessages Then MsgBox(strErrorMessage, MsgBoxStyle.Critical, "Warning")
                                 Exit Sub
                             Else
-                                Dim MaxWeRqd As Single
-                                Dim VfactorRqd As Single
-                                ' VfactorRqd is the bearing pressure in units of 0.07, and it only
+                                Dim MaxDryStartTime As Single
+                                Dim PressFactor As Single
+                                ' PressFactor is the bearing pressure in units of 0.07, and it only
                                 ' scales the speed term once it exceeds 1. The speed term is
                                 ' π·D·n/60000, which is m/s for D in mm and n in rpm. For D = 100,
                                 ' n = 1000 and a pressure at or below 0.07, the speed is 5.233 and
                                 ' the exponent is -(0.15 + 1.133) = -1.283. That gives 16.06 ×
-                                ' 55.6 × 0.1197 ≈ 107 for MaxWeRqd.
-                                VfactorRqd = .PressOnBear.GetM / 0.07
-                                If VfactorRqd <= 1 Then
-                                    MaxWeRqd = 16.06 * Math.Pow(.MaxShaftDia.GetM, 0.8725) * Math.Pow(((3.14 * .MaxShaftDia.GetM * .BearRpm.GetValue) / 60000), -(0.0015 * .MaxShaftDia.GetM + 1.133))
+                                ' 55.6 × 0.1197 ≈ 107 for MaxDryStartTime.
+                                PressFactor = .PressOnBear.GetM / 0.07
+                                If PressFactor <= 1 Then
+                                    MaxDryStartTime = 16.06 * Math.Pow(.MaxShaftDia.GetM, 0.8725) * Math.Pow(((3.14 * .MaxShaftDia.GetM * .BearRpm.GetValue) / 60000), -(0.0015 * .MaxShaftDia.GetM + 1.133))
                                 Else
-                                    MaxWeRqd = 16.06 * Math.Pow(.MaxShaftDia.GetM, 0.8725) * Math.Pow(((3.14 * .MaxShaftDia.GetM * .BearRpm.GetValue) / 60000 * VfactorRqd), -(0.0015 * .MaxShaftDia.GetM + 1.133))
+                                    MaxDryStartTime = 16.06 * Math.Pow(.MaxShaftDia.GetM, 0.8725) * Math.Pow(((3.14 * .MaxShaftDia.GetM * .BearRpm.GetValue) / 60000 * PressFactor), -(0.0015 * .MaxShaftDia.GetM + 1.133))
                                 End If
 
                                 ' The dry start is rejected once DurationDryStart reaches 80% of
-                                ' MaxWeRqd (about 85.6 for the 107 above). It is also rejected
-                                ' once DiaTherExpDryStart reaches 1.25 × DiaRunClear, for example
-                                ' 0.50 against a clearance of 0.40.
-                                If .DurationDryStart.GetValue >= 0.8 * MaxWeRqd Or .DiaTherExpDryStart.GetM >= 1.25 * .DiaRunClear.GetM Then
+                                ' MaxDryStartTime (about 85.6 for the 107 above). It is also
+                                ' rejected once DiaTherExpDryStart reaches 1.25 × DiaRunClear, for
+                                ' example 0.50 against a clearance of 0.40.
+                                If .DurationDryStart.GetValue >= 0.8 * MaxDryStartTime Or .DiaTherExpDryStart.GetM >= 1.25 * .DiaRunClear.GetM Then
                                     strErrorMessage = "Dry start time, Speed, or Pressure is too high. Please reduce its value or contact CYMEBEX for dry start design."
                                     HasError = True
                                     If ShowMessages Then MsgBox(strErrorMessage, MsgBoxStyle.Critical, "Warning")
@@ -915,47 +915,47 @@ Module modResults
         dgvIN.Item(10, 1).Value = "Wall Thk."
         dgvIN.Item(11, 1).Value = "MIC"
 
-        Dim StaddingTemp As Integer
-        StaddingTemp = modPublic.TempChartRangeStartValue - 5
+        Dim RowTempOffset As Integer
+        RowTempOffset = modPublic.TempChartRangeStartValue - 5
 
-        ' Row r shows temperature t = r + StaddingTemp + 2. Since StaddingTemp is
+        ' Row r shows temperature t = r + RowTempOffset + 2. Since RowTempOffset is
         ' TempChartRangeStartValue - 5, row 3 is the start value itself. Below 21 a row shows t,
         ' rows with t = 21 and t = 23 stay blank, t = 22 shows 21, and above 23 a row shows t - 2.
         ' With a start of 0, rows 3 to 23 read 0 to 20, row 24 is blank, row 25 reads 21, row 26
         ' is blank, row 27 reads 22 and row 35 ends at 30, so 21 stands alone between two empty
         ' rows.
         For ColNo = 3 To dgvIN.RowCount - 1
-            If ColNo + (StaddingTemp) + 2 = 21 Or ColNo + (StaddingTemp) + 2 = 23 Then
+            If ColNo + (RowTempOffset) + 2 = 21 Or ColNo + (RowTempOffset) + 2 = 23 Then
                 dgvIN.Item(0, ColNo).Value = ""
             End If
-            If ColNo + (StaddingTemp) + 2 < 21 Then
-                InterValTempOne.SetC(ColNo + StaddingTemp + 2)
-                dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+            If ColNo + (RowTempOffset) + 2 < 21 Then
+                LabelTemp.SetC(ColNo + RowTempOffset + 2)
+                dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
             End If
-            If ColNo + (StaddingTemp) + 2 = 22 Then
-                InterValTempOne.SetC(ColNo + StaddingTemp + 1)
-                dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+            If ColNo + (RowTempOffset) + 2 = 22 Then
+                LabelTemp.SetC(ColNo + RowTempOffset + 1)
+                dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
             End If
-            If ColNo + (StaddingTemp) + 2 > 23 Then
-                InterValTempOne.SetC(ColNo + StaddingTemp)
-                dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+            If ColNo + (RowTempOffset) + 2 > 23 Then
+                LabelTemp.SetC(ColNo + RowTempOffset)
+                dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
             End If
         Next
         For ColNo = 3 To dgvIN.RowCount - 1
-            If ColNo + (StaddingTemp) + 2 = 21 Or ColNo + (StaddingTemp) + 2 = 23 Then
+            If ColNo + (RowTempOffset) + 2 = 21 Or ColNo + (RowTempOffset) + 2 = 23 Then
                 dgvIN.Item(1, ColNo).Value = ""
             End If
-            If ColNo + (StaddingTemp) + 2 < 21 Then
-                InterValTempOne.SetC(ColNo + StaddingTemp + 2)
-                dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+            If ColNo + (RowTempOffset) + 2 < 21 Then
+                LabelTemp.SetC(ColNo + RowTempOffset + 2)
+                dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
             End If
-            If ColNo + (StaddingTemp) + 2 = 22 Then
-                InterValTempOne.SetC(ColNo + StaddingTemp + 1)
-                dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+            If ColNo + (RowTempOffset) + 2 = 22 Then
+                LabelTemp.SetC(ColNo + RowTempOffset + 1)
+                dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
             End If
-            If ColNo + (StaddingTemp) + 2 > 23 Then
-                InterValTempOne.SetC(ColNo + StaddingTemp)
-                dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+            If ColNo + (RowTempOffset) + 2 > 23 Then
+                LabelTemp.SetC(ColNo + RowTempOffset)
+                dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
             End If
         Next
         ' With OptionTempAuto the chart uses the values just computed in BearingData. Otherwise it
@@ -965,7 +965,7 @@ Module modResults
                 Select Case .TypeOfInst.GetValue
                     Case 1, 2
                         For ColNo = 3 To dgvIN.RowCount - 1
-                            If ColNo + (StaddingTemp) + 2 = 21 Or ColNo + (StaddingTemp) + 2 = 23 Then
+                            If ColNo + (RowTempOffset) + 2 = 21 Or ColNo + (RowTempOffset) + 2 = 23 Then
                                 For ColNo02 = 2 To 11
                                     dgvIN.Item(ColNo02, ColNo).Value = ""
                                 Next ColNo02
@@ -973,12 +973,12 @@ Module modResults
                                 ' The row temperature is read back from column 0 of the same row,
                                 ' so the column 0 loop above must run first. The two blank rows
                                 ' are caught by the test above before this read is reached.
-                                InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
-                                .BearOutDiaPrint.SetM(.TemperatureConverter2(.BearOutDia.GetM, InterValTempTwo.GetC, False))
-                                .BearInDiaPrint.SetM(.TemperatureConverter2(.BearInDia.GetM, InterValTempTwo.GetC, False))
-                                .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, InterValTempTwo.GetC, False))
-                                .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, False))
-                                .MinInstDiaClearPrint.SetM((.MinInstDiaClear.GetM - ((2 * (.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, True) - .BearWallthick.GetM)))))
+                                RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
+                                .BearOutDiaPrint.SetM(.TemperatureConverter2(.BearOutDia.GetM, RowTemp.GetC, False))
+                                .BearInDiaPrint.SetM(.TemperatureConverter2(.BearInDia.GetM, RowTemp.GetC, False))
+                                .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, RowTemp.GetC, False))
+                                .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, False))
+                                .MinInstDiaClearPrint.SetM((.MinInstDiaClear.GetM - ((2 * (.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, True) - .BearWallthick.GetM)))))
                                 dgvIN.Item(2, ColNo).Value = .BearOutDiaPrint.FormatNumber(1)
                                 dgvIN.Item(3, ColNo).Value = .BearInDiaPrint.FormatNumber(1)
                                 dgvIN.Item(4, ColNo).Value = .CalcMachBearLenPrint.FormatNumber(1)
@@ -1005,18 +1005,18 @@ Module modResults
                     ' Stave installations chart no OD, so columns 2 and 7 stay empty.
                     Case 4, 5, 6
                         For ColNo = 3 To dgvIN.RowCount - 1
-                            If ColNo + (StaddingTemp) + 2 = 21 Or ColNo + (StaddingTemp) + 2 = 23 Then
+                            If ColNo + (RowTempOffset) + 2 = 21 Or ColNo + (RowTempOffset) + 2 = 23 Then
                                 For ColNo02 = 2 To 11
                                     dgvIN.Item(ColNo02, ColNo).Value = ""
                                 Next ColNo02
                             Else
-                                InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
+                                RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
 
                                 ' As in the table, the stave ID shrinks by twice the wall growth
                                 ' at each row temperature, and MIC is that ID less MaxShaftDia.
-                                .BearInDiaPrint.SetM(.MachBearInDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, False) - .BearWallthick.GetM)))
-                                .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, InterValTempTwo.GetC, False))
-                                .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, False))
+                                .BearInDiaPrint.SetM(.MachBearInDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, False) - .BearWallthick.GetM)))
+                                .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, RowTemp.GetC, False))
+                                .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, False))
                                 .MinInstDiaClearPrint.SetM(.BearInDiaPrint.GetM - .MaxShaftDia.GetM)
                                 dgvIN.Item(3, ColNo).Value = .BearInDiaPrint.FormatNumber(1)
                                 dgvIN.Item(4, ColNo).Value = .CalcMachBearLenPrint.FormatNumber(1)
@@ -1034,29 +1034,29 @@ Module modResults
         Else
             ' The manual wall is half of OD minus ID on the Geti scale. An OD of 5.000 and an ID
             ' of 4.500 give 0.250.
-            tmpcMachedBearingWall.Seti((tmpcMachinedBearingOD.Geti - tmpcMachinedBearingID.Geti) / 2)
+            tmpcMachinedBearingWall.Seti((tmpcMachinedBearingOD.Geti - tmpcMachinedBearingID.Geti) / 2)
             Select Case BearingData.TypeOfInst.GetValue
                 Case 1, 2
                     For ColNo = 3 To dgvIN.RowCount - 1
-                        If ColNo + (StaddingTemp) + 2 = 21 Or ColNo + (StaddingTemp) + 2 = 23 Then
+                        If ColNo + (RowTempOffset) + 2 = 21 Or ColNo + (RowTempOffset) + 2 = 23 Then
                             For ColNo02 = 3 To 11
                                 dgvIN.Item(ColNo02, ColNo).Value = ""
                             Next ColNo02
                         Else
-                            InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
-                            tmpcMachinedBearingODPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingOD.GetM, InterValTempTwo.GetC, False))
-                            tmpcMachinedBearingIDPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingID.GetM, InterValTempTwo.GetC, False))
-                            tmpcMachedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingLength.GetM, InterValTempTwo.GetC, False))
-                            tmpcMachedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, False))
+                            RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
+                            tmpcMachinedBearingODPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingOD.GetM, RowTemp.GetC, False))
+                            tmpcMachinedBearingIDPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingID.GetM, RowTemp.GetC, False))
+                            tmpcMachinedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingLength.GetM, RowTemp.GetC, False))
+                            tmpcMachinedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, False))
                             dgvIN.Item(2, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(1)
                             dgvIN.Item(3, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(1)
-                            dgvIN.Item(4, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(1)
-                            dgvIN.Item(5, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(1)
+                            dgvIN.Item(4, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(1)
+                            dgvIN.Item(5, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(1)
 
                             dgvIN.Item(7, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(0)
                             dgvIN.Item(8, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(0)
-                            dgvIN.Item(9, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(0)
-                            dgvIN.Item(10, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(0)
+                            dgvIN.Item(9, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(0)
+                            dgvIN.Item(10, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(0)
                         End If
                     Next ColNo
                 Case 3
@@ -1070,25 +1070,25 @@ Module modResults
                     End If
                 Case 4, 5, 6
                     For ColNo = 3 To dgvIN.RowCount - 1
-                        If ColNo + (StaddingTemp) + 2 = 21 Or ColNo + (StaddingTemp) + 2 = 23 Then
+                        If ColNo + (RowTempOffset) + 2 = 21 Or ColNo + (RowTempOffset) + 2 = 23 Then
                             For ColNo02 = 3 To 11
                                 dgvIN.Item(ColNo02, ColNo).Value = ""
                             Next ColNo02
                         Else
-                            InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
-                            tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingID.GetM - (2 * (BearingData.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, False) - tmpcMachedBearingWall.GetM)))
-                            tmpcMachedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingLength.GetM, InterValTempTwo.GetC, False))
-                            tmpcMachedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, False))
+                            RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
+                            tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingID.GetM - (2 * (BearingData.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, False) - tmpcMachinedBearingWall.GetM)))
+                            tmpcMachinedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingLength.GetM, RowTemp.GetC, False))
+                            tmpcMachinedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, False))
                             ' The manual stave MIC is the row's ID less MaxShaftDia.
                             tmpcInstallClearPrint.SetM(tmpcMachinedBearingIDPrint.GetM - BearingData.MaxShaftDia.GetM)
                             dgvIN.Item(3, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(1)
-                            dgvIN.Item(4, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(1)
-                            dgvIN.Item(5, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(1)
+                            dgvIN.Item(4, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(1)
+                            dgvIN.Item(5, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(1)
                             dgvIN.Item(6, ColNo).Value = tmpcInstallClearPrint.FormatNumber(1)
 
                             dgvIN.Item(8, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(0)
-                            dgvIN.Item(9, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(0)
-                            dgvIN.Item(10, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(0)
+                            dgvIN.Item(9, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(0)
+                            dgvIN.Item(10, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(0)
                             dgvIN.Item(11, ColNo).Value = tmpcInstallClearPrint.FormatNumber(0)
                         End If
                     Next ColNo
@@ -1107,14 +1107,14 @@ L0:
         Dim ColNo As Integer
         Dim ColNo02 As Integer
 
-        Dim StaddingTemp As Integer
-        Dim NonIntTemp02 As Single
+        Dim RowTempOffset As Integer
+        Dim ShopTempFraction As Single
 
-        StaddingTemp = modPublic.TempChartRangeStartValue - 5
+        RowTempOffset = modPublic.TempChartRangeStartValue - 5
         ' This is the tenths part of the shop temperature, added to every row so the chart passes
         ' through that temperature exactly. For 23.4 it is 0.4. Int rounds down, so for -3.4 it is
         ' |-3.4 - (-4)| = 0.6, and -4 + 0.6 gives back -3.4.
-        NonIntTemp02 = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
+        ShopTempFraction = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
         With BearingData
             'ambient temp column
             For ColNo = 3 To dgvIN.RowCount - 1
@@ -1123,43 +1123,43 @@ L0:
                 ' and every shown value carries the same fraction. With a shop temperature of 23.4
                 ' and a start of 0, row 25 shows 22.4, row 26 is blank, row 27 shows 23.4, row 28
                 ' is blank and row 29 shows 24.4.
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Then
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Then
                     dgvIN.Item(0, ColNo).Value = "" 'if the temperature is the exact value of machined shop temp, automatically shows the company ambient temperature on the charts
-                ElseIf ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                ElseIf ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                     dgvIN.Item(0, ColNo).Value = ""
                 End If
 
-                If ColNo + (StaddingTemp) + 2 < Int(.MachShopAmbTemp.GetC) Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 2 + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 < Int(.MachShopAmbTemp.GetC) Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 2 + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 1 + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 1 + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
-                If ColNo + (StaddingTemp) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
             Next
 
             For ColNo = 3 To dgvIN.RowCount - 1
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Then
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Then
                     dgvIN.Item(1, ColNo).Value = "" 'if the temperature is the exact value of installation temp, automatically shows the company ambient temperature on the charts
-                ElseIf ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                ElseIf ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                     dgvIN.Item(1, ColNo).Value = ""
                 End If
-                If ColNo + (StaddingTemp) + 2 < Int(.MachShopAmbTemp.GetC) Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 2 + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 < Int(.MachShopAmbTemp.GetC) Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 2 + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 1 + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 1 + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
-                If ColNo + (StaddingTemp) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
             Next
 
@@ -1167,18 +1167,18 @@ L0:
 
                 'temperature at bond temperature automatically compensate dimension at Install Ambient Temperature
                 For ColNo = 3 To dgvIN.RowCount - 1
-                    If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                    If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                         For ColNo02 = 2 To 11
                             dgvIN.Item(ColNo02, ColNo).Value = ""
                         Next ColNo02
                     Else
-                        InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
+                        RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
                         ' The bonded OD is printed unchanged at every temperature, and only the
                         ' ID, wall, length and MIC move.
                         .BearOutDiaPrint.SetM(.BearOutDia.GetM)
-                        .BearInDiaPrint.SetM(.BearInDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, True) - .BearWallthick.GetM)))
-                        .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, InterValTempTwo.GetC, False))
-                        .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, True))
+                        .BearInDiaPrint.SetM(.BearInDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, True) - .BearWallthick.GetM)))
+                        .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, RowTemp.GetC, False))
+                        .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, True))
                         .MinInstDiaClearPrint.SetM(.BearInDiaPrint.GetM - .MaxShaftDia.GetM)
                         dgvIN.Item(2, ColNo).Value = .BearOutDiaPrint.FormatNumber(1)
                         dgvIN.Item(3, ColNo).Value = .BearInDiaPrint.FormatNumber(1)
@@ -1195,27 +1195,27 @@ L0:
                 Next ColNo
             Else
                 For ColNo = 3 To dgvIN.RowCount - 1
-                    If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                    If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                         For ColNo02 = 2 To 11
                             dgvIN.Item(ColNo02, ColNo).Value = ""
                         Next ColNo02
                     Else
-                        InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
+                        RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
                         tmpcMachinedBearingODPrint.SetM(tmpcMachinedBearingOD.GetM)
-                        tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingID.GetM - (2 * (.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, True) - tmpcMachedBearingWall.GetM)))
-                        tmpcMachedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingLength.GetM, InterValTempTwo.GetC, False))
-                        tmpcMachedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, True))
+                        tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingID.GetM - (2 * (.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, True) - tmpcMachinedBearingWall.GetM)))
+                        tmpcMachinedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingLength.GetM, RowTemp.GetC, False))
+                        tmpcMachinedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, True))
                         tmpcInstallClearPrint.SetM(tmpcMachinedBearingIDPrint.GetM - .MaxShaftDia.GetM)
                         dgvIN.Item(2, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(1)
                         dgvIN.Item(3, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(1)
-                        dgvIN.Item(4, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(1)
-                        dgvIN.Item(5, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(1)
+                        dgvIN.Item(4, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(1)
+                        dgvIN.Item(5, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(1)
                         dgvIN.Item(6, ColNo).Value = tmpcInstallClearPrint.FormatNumber(1)
 
                         dgvIN.Item(7, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(0)
                         dgvIN.Item(8, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(0)
-                        dgvIN.Item(9, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(0)
-                        dgvIN.Item(10, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(0)
+                        dgvIN.Item(9, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(0)
+                        dgvIN.Item(10, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(0)
                         dgvIN.Item(11, ColNo).Value = tmpcInstallClearPrint.FormatNumber(0)
                     End If
                 Next ColNo
@@ -1231,52 +1231,52 @@ L0:
         Dim ColNo As Integer
         Dim ColNo02 As Integer
 
-        Dim StaddingTemp As Integer
-        Dim NonIntTemp02 As Single
-        StaddingTemp = modPublic.TempChartRangeStartValue - 5
-        NonIntTemp02 = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
+        Dim RowTempOffset As Integer
+        Dim ShopTempFraction As Single
+        RowTempOffset = modPublic.TempChartRangeStartValue - 5
+        ShopTempFraction = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
         With BearingData
 
             'ambient temp column
             For ColNo = 3 To dgvIN.RowCount - 1
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Then
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Then
                     dgvIN.Item(0, ColNo).Value = "Bonded at" 'if the temperature is the exact value of machined shop temp, automatically shows the company ambient temperature on the charts
-                ElseIf ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                ElseIf ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                     dgvIN.Item(0, ColNo).Value = ""
                 End If
 
-                If ColNo + (StaddingTemp) + 2 < Int(.MachShopAmbTemp.GetC) Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 2 + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 < Int(.MachShopAmbTemp.GetC) Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 2 + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 1 + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 1 + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
-                If ColNo + (StaddingTemp) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
             Next
 
             For ColNo = 3 To dgvIN.RowCount - 1
 
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Then
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Then
                     dgvIN.Item(1, ColNo).Value = "" 'if the temperature is the exact value of installation temp, automatically shows the company ambient temperature on the charts
-                ElseIf ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                ElseIf ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                     dgvIN.Item(1, ColNo).Value = ""
                 End If
-                If ColNo + (StaddingTemp) + 2 < Int(.MachShopAmbTemp.GetC) Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 2 + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 < Int(.MachShopAmbTemp.GetC) Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 2 + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 1 + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 1 + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
-                If ColNo + (StaddingTemp) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
             Next
         End With
@@ -1285,23 +1285,23 @@ L0:
 
             With BearingData
                 For ColNo = 3 To dgvIN.RowCount - 1
-                    If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                    If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                         For ColNo02 = 2 To 11
                             dgvIN.Item(ColNo02, ColNo).Value = ""
                         Next ColNo02
                     Else
-                        InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
+                        RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
                         ' InstAmbTemp is switched to MachShopAmbTemp only around the OD conversion
                         ' and set to 21 straight after. Once any row has been computed,
                         ' InstAmbTemp holds 21 on return whatever it held before the chart was
                         ' built.
                         .InstAmbTemp.SetC(.MachShopAmbTemp.GetC)
-                        .BearOutDiaPrint.SetM(.TemperatureConverter2(.BearOutDia.GetM, InterValTempTwo.GetC, False))
+                        .BearOutDiaPrint.SetM(.TemperatureConverter2(.BearOutDia.GetM, RowTemp.GetC, False))
                         .InstAmbTemp.SetC(21)
-                        .BearInDiaPrint.SetM(.BearInDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, True) - .BearWallthick.GetM)))
+                        .BearInDiaPrint.SetM(.BearInDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, True) - .BearWallthick.GetM)))
 
-                        .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, InterValTempTwo.GetC, False))
-                        .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, True))
+                        .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, RowTemp.GetC, False))
+                        .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, True))
                         .MinInstDiaClearPrint.SetM(.BearInDiaPrint.GetM - .MaxShaftDia.GetM)
                         dgvIN.Item(2, ColNo).Value = .BearOutDiaPrint.FormatNumber(1)
                         dgvIN.Item(3, ColNo).Value = .BearInDiaPrint.FormatNumber(1)
@@ -1320,29 +1320,29 @@ L0:
         Else
             With BearingData
                 For ColNo = 3 To dgvIN.RowCount - 1
-                    If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                    If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                         For ColNo02 = 2 To 11
                             dgvIN.Item(ColNo02, ColNo).Value = ""
                         Next ColNo02
                     Else
-                        InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
+                        RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
                         .InstAmbTemp.SetC(.MachShopAmbTemp.GetC)
-                        tmpcMachinedBearingODPrint.SetM(.TemperatureConverter2(tmpcMachinedBearingOD.GetM, InterValTempTwo.GetC, False))
+                        tmpcMachinedBearingODPrint.SetM(.TemperatureConverter2(tmpcMachinedBearingOD.GetM, RowTemp.GetC, False))
                         .InstAmbTemp.SetC(21)
-                        tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingID.GetM - (2 * (.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, True) - tmpcMachedBearingWall.GetM)))
-                        tmpcMachedBearingLengthPrint.SetM(.TemperatureConverter2(tmpcMachedBearingLength.GetM, InterValTempTwo.GetC, False))
-                        tmpcMachedBearingWallPrint.SetM(.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, True))
+                        tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingID.GetM - (2 * (.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, True) - tmpcMachinedBearingWall.GetM)))
+                        tmpcMachinedBearingLengthPrint.SetM(.TemperatureConverter2(tmpcMachinedBearingLength.GetM, RowTemp.GetC, False))
+                        tmpcMachinedBearingWallPrint.SetM(.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, True))
                         tmpcInstallClearPrint.SetM(tmpcMachinedBearingIDPrint.GetM - .MaxShaftDia.GetM)
                         dgvIN.Item(2, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(1)
                         dgvIN.Item(3, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(1)
-                        dgvIN.Item(4, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(1)
-                        dgvIN.Item(5, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(1)
+                        dgvIN.Item(4, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(1)
+                        dgvIN.Item(5, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(1)
                         dgvIN.Item(6, ColNo).Value = tmpcInstallClearPrint.FormatNumber(1)
 
                         dgvIN.Item(7, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(0)
                         dgvIN.Item(8, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(0)
-                        dgvIN.Item(9, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(0)
-                        dgvIN.Item(10, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(0)
+                        dgvIN.Item(9, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(0)
+                        dgvIN.Item(10, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(0)
                         dgvIN.Item(11, ColNo).Value = tmpcInstallClearPrint.FormatNumber(0)
                     End If
                 Next ColNo
@@ -1357,51 +1357,51 @@ L0:
     Private Sub TempChartBond3(ByRef dgvIN As DataGridView)
         Dim ColNo As Integer
         Dim ColNo02 As Integer
-        Dim StaddingTemp As Integer
-        Dim NonIntTemp02 As Single
-        StaddingTemp = modPublic.TempChartRangeStartValue - 5
-        NonIntTemp02 = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
+        Dim RowTempOffset As Integer
+        Dim ShopTempFraction As Single
+        RowTempOffset = modPublic.TempChartRangeStartValue - 5
+        ShopTempFraction = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
 
         With BearingData
             'ambient temp column
             For ColNo = 3 To dgvIN.RowCount - 1
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Then
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Then
                     dgvIN.Item(0, ColNo).Value = "Bonded at" 'if the temperature is the exact value of machined shop temp, automatically shows the company ambient temperature on the charts
-                ElseIf ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                ElseIf ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                     dgvIN.Item(0, ColNo).Value = ""
                 End If
 
-                If ColNo + (StaddingTemp) + 2 < Int(.MachShopAmbTemp.GetC) Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 2 + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 < Int(.MachShopAmbTemp.GetC) Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 2 + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 1 + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 1 + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
-                If ColNo + (StaddingTemp) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + NonIntTemp02)
-                    dgvIN.Item(0, ColNo).Value = InterValTempOne.GetC
+                If ColNo + (RowTempOffset) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + ShopTempFraction)
+                    dgvIN.Item(0, ColNo).Value = LabelTemp.GetC
                 End If
             Next
 
             For ColNo = 3 To dgvIN.RowCount - 1
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Then
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Then
                     dgvIN.Item(1, ColNo).Value = "" 'if the temperature is the exact value of installation temp, automatically shows the company ambient temperature on the charts
-                ElseIf ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                ElseIf ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                     dgvIN.Item(1, ColNo).Value = ""
                 End If
-                If ColNo + (StaddingTemp) + 2 < Int(.MachShopAmbTemp.GetC) Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 2 + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 < Int(.MachShopAmbTemp.GetC) Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 2 + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
-                If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + 1 + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 1 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + 1 + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
-                If ColNo + (StaddingTemp) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
-                    InterValTempOne.SetC(ColNo + StaddingTemp + NonIntTemp02)
-                    dgvIN.Item(1, ColNo).Value = InterValTempOne.GetF
+                If ColNo + (RowTempOffset) + 2 > Int(.MachShopAmbTemp.GetC) + 2 Then
+                    LabelTemp.SetC(ColNo + RowTempOffset + ShopTempFraction)
+                    dgvIN.Item(1, ColNo).Value = LabelTemp.GetF
                 End If
             Next
         End With
@@ -1409,26 +1409,26 @@ L0:
             'temperature at bond temperature automatically compensate dimension at Install Ambient Temperature
             With BearingData
                 For ColNo = 3 To dgvIN.RowCount - 1
-                    If ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (StaddingTemp) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
+                    If ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) Or ColNo + (RowTempOffset) + 2 = Int(.MachShopAmbTemp.GetC) + 2 Then
                         For ColNo02 = 2 To 11
                             dgvIN.Item(ColNo02, ColNo).Value = ""
                         Next ColNo02
                     ElseIf (IsNumeric(dgvIN.Item(0, ColNo).Value)) Then
-                        InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
+                        RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
                         ' InstAmbTemp is switched to MachShopAmbTemp only for the OD conversion,
                         ' and the next lines set it to 21. After the loop it holds 21 if any row
                         ' was computed.
                         .InstAmbTemp.SetC(.MachShopAmbTemp.GetC)
-                        .BearOutDiaPrint.SetM(.TemperatureConverter2(.BearOutDia.GetM, InterValTempTwo.GetC, False))
+                        .BearOutDiaPrint.SetM(.TemperatureConverter2(.BearOutDia.GetM, RowTemp.GetC, False))
                         .InstAmbTemp.SetC(21)
 
                         ' The ID here is the converted OD less twice the wall converted with the
                         ' False flag, while the wall column uses the True flag. MIC is built from
                         ' the unconverted OD.
-                        .BearInDiaPrint.SetM(.BearOutDiaPrint.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, False))))
-                        .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, InterValTempTwo.GetC, False))
-                        .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, True))
-                        .MinInstDiaClearPrint.SetM((.BearOutDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, InterValTempTwo.GetC, True)))) - .MaxShaftDia.GetM)
+                        .BearInDiaPrint.SetM(.BearOutDiaPrint.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, False))))
+                        .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, RowTemp.GetC, False))
+                        .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, True))
+                        .MinInstDiaClearPrint.SetM((.BearOutDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, RowTemp.GetC, True)))) - .MaxShaftDia.GetM)
                         dgvIN.Item(2, ColNo).Value = .BearOutDiaPrint.FormatNumber(1)
                         dgvIN.Item(3, ColNo).Value = .BearInDiaPrint.FormatNumber(1)
                         dgvIN.Item(4, ColNo).Value = .CalcMachBearLenPrint.FormatNumber(1)
@@ -1449,30 +1449,30 @@ L0:
             ' Rows whose column 0 is not numeric are left untouched in this loop, in the same way
             ' as the automatic branch above.
             For ColNo = 3 To dgvIN.RowCount - 1
-                If ColNo + (StaddingTemp) + 2 = Int(BearingData.MachShopAmbTemp.GetC) Or ColNo + (StaddingTemp) + 2 = Int(BearingData.MachShopAmbTemp.GetC) + 2 Then
+                If ColNo + (RowTempOffset) + 2 = Int(BearingData.MachShopAmbTemp.GetC) Or ColNo + (RowTempOffset) + 2 = Int(BearingData.MachShopAmbTemp.GetC) + 2 Then
                     For ColNo02 = 2 To 11
                         dgvIN.Item(ColNo02, ColNo).Value = ""
                     Next ColNo02
                 ElseIf (IsNumeric(dgvIN.Item(0, ColNo).Value)) Then
-                    InterValTempTwo.SetC(dgvIN.Item(0, ColNo).Value)
+                    RowTemp.SetC(dgvIN.Item(0, ColNo).Value)
                     BearingData.InstAmbTemp.SetC(BearingData.MachShopAmbTemp.GetC)
 
-                    tmpcMachinedBearingODPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingOD.GetM, InterValTempTwo.GetC, False))
+                    tmpcMachinedBearingODPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingOD.GetM, RowTemp.GetC, False))
                     BearingData.InstAmbTemp.SetC(21)
-                    tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingODPrint.GetM - (2 * (BearingData.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, False))))
-                    tmpcMachedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingLength.GetM, InterValTempTwo.GetC, False))
-                    tmpcMachedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, True))
-                    tmpcInstallClearPrint.SetM((tmpcMachinedBearingOD.GetM - (2 * (BearingData.TemperatureConverter2(tmpcMachedBearingWall.GetM, InterValTempTwo.GetC, True)))) - BearingData.MaxShaftDia.GetM)
+                    tmpcMachinedBearingIDPrint.SetM(tmpcMachinedBearingODPrint.GetM - (2 * (BearingData.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, False))))
+                    tmpcMachinedBearingLengthPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingLength.GetM, RowTemp.GetC, False))
+                    tmpcMachinedBearingWallPrint.SetM(BearingData.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, True))
+                    tmpcInstallClearPrint.SetM((tmpcMachinedBearingOD.GetM - (2 * (BearingData.TemperatureConverter2(tmpcMachinedBearingWall.GetM, RowTemp.GetC, True)))) - BearingData.MaxShaftDia.GetM)
                     dgvIN.Item(2, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(1)
                     dgvIN.Item(3, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(1)
-                    dgvIN.Item(4, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(1)
-                    dgvIN.Item(5, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(1)
+                    dgvIN.Item(4, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(1)
+                    dgvIN.Item(5, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(1)
                     dgvIN.Item(6, ColNo).Value = tmpcInstallClearPrint.FormatNumber(1)
 
                     dgvIN.Item(7, ColNo).Value = tmpcMachinedBearingODPrint.FormatNumber(0)
                     dgvIN.Item(8, ColNo).Value = tmpcMachinedBearingIDPrint.FormatNumber(0)
-                    dgvIN.Item(9, ColNo).Value = tmpcMachedBearingLengthPrint.FormatNumber(0)
-                    dgvIN.Item(10, ColNo).Value = tmpcMachedBearingWallPrint.FormatNumber(0)
+                    dgvIN.Item(9, ColNo).Value = tmpcMachinedBearingLengthPrint.FormatNumber(0)
+                    dgvIN.Item(10, ColNo).Value = tmpcMachinedBearingWallPrint.FormatNumber(0)
                     dgvIN.Item(11, ColNo).Value = tmpcInstallClearPrint.FormatNumber(0)
                 End If
             Next ColNo
