@@ -174,7 +174,7 @@ Partial Public Class clsElreria
             If GradOfThor.GetValue = 5 And CompositeCustom Then
                 AxiTherExp.Seti(HousLen.Geti * HighCompositeTherExp * (MaxOperTemp.GetC - InstAmbTemp.GetC))
             Else
-                AxiTherExp.Seti(HousLen.Geti * GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 2) * (MaxOperTemp.GetC - InstAmbTemp.GetC))
+                AxiTherExp.Seti(HousLen.Geti * GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.High) * (MaxOperTemp.GetC - InstAmbTemp.GetC))
             End If
         End If
 
@@ -454,7 +454,7 @@ Partial Public Class clsElreria
         HighStaxlWidth = 0
 
         ' This defaults to True and is overwritten only when Calc07a runs.
-        strOutputValues(31) = CStr(True)
+        strOutputValues(out31IsWallOk) = CStr(True)
         'Weak Data Warnings - IOH, OOH, THT, GL2342
         If GradOfThor.GetValue = 5 Then
             If TypeOfInst.GetValue() = 1 Or TypeOfInst.GetValue() = 2 Then
@@ -600,7 +600,7 @@ Partial Public Class clsElreria
         If GradOfThor.GetValue = 5 And CompositeCustom Then
             MinThorSystemThermalExpan = LowCompositeTherExp
         Else
-            MinThorSystemThermalExpan = CSng(GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 1))
+            MinThorSystemThermalExpan = CSng(GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.Low))
         End If
 
         ' NormalInterFit is a fit against housing diameter: linear below 1.5, otherwise a curve
@@ -665,7 +665,7 @@ Partial Public Class clsElreria
             Case Else
         End Select
 
-        strOutputValues(31) = CStr(Calc07a)
+        strOutputValues(out31IsWallOk) = CStr(Calc07a)
     End Function
 
     ''' <summary>

@@ -27,7 +27,7 @@ Partial Public Class clsElreria
                     If InstAmbTemp.GetC() < 30 Then 'if temp is less than standard
                         ' The two segments compound as a product. For ambient 20 and WorkTemp 50
                         ' this gives (1 + a(50)·20)·(1 + a1·10)·DimValue.
-                        TemperatureConverter2 = ((1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))) * (1 + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (30 - InstAmbTemp.GetC())))) * DimValue
+                        TemperatureConverter2 = ((1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))) * (1 + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (30 - InstAmbTemp.GetC())))) * DimValue
                     Else
                         TemperatureConverter2 = (1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - InstAmbTemp.GetC()))) * DimValue
                     End If
@@ -50,7 +50,7 @@ Partial Public Class clsElreria
                         TemperatureConverter2 = (1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - InstAmbTemp.GetC()))) * DimValue
                     Else
                         If InstAmbTemp.GetC() < 30 Then 'if temp is less than standard
-                            TemperatureConverter2 = ((1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))) * (1 + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (30 - InstAmbTemp.GetC())))) * DimValue
+                            TemperatureConverter2 = ((1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))) * (1 + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (30 - InstAmbTemp.GetC())))) * DimValue
                         Else
                             TemperatureConverter2 = (1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - InstAmbTemp.GetC()))) * DimValue
                         End If
@@ -61,7 +61,7 @@ Partial Public Class clsElreria
                     TemperatureConverter2 = (1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - InstAmbTemp.GetC()))) * DimValue
                 Else
                     If InstAmbTemp.GetC() < 30 Then 'if temp is less than standard
-                        TemperatureConverter2 = ((1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))) * (1 + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (30 - InstAmbTemp.GetC())))) * DimValue
+                        TemperatureConverter2 = ((1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))) * (1 + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (30 - InstAmbTemp.GetC())))) * DimValue
                     Else
                         TemperatureConverter2 = (1 + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - InstAmbTemp.GetC()))) * DimValue
                     End If
@@ -80,7 +80,7 @@ Partial Public Class clsElreria
                         Else
                             ' Here the two segment strains are summed, not multiplied as in the
                             ' free-expansion branch, so their results differ slightly above 30 °C.
-                            ExpFactor = (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (30 - InstAmbTemp.GetC())) + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))
+                            ExpFactor = (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (30 - InstAmbTemp.GetC())) + (GetThermalCoefficientByTemperature(GradOfThor.GetValue(), WorkTemp) * (WorkTemp - 30))
                         End If
                     Case 5 ' custom composite
                         If CompositeCustom = True Then
@@ -91,16 +91,16 @@ Partial Public Class clsElreria
                             End If
                         Else
                             If WorkTemp <= 30 Then
-                                ExpFactor = GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (WorkTemp - InstAmbTemp.GetC())
+                                ExpFactor = GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (WorkTemp - InstAmbTemp.GetC())
                             Else
-                                ExpFactor = (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (30 - InstAmbTemp.GetC())) + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 2) * (WorkTemp - 30)) 'Running temperature
+                                ExpFactor = (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (30 - InstAmbTemp.GetC())) + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.High) * (WorkTemp - 30)) 'Running temperature
                             End If
                         End If
                     Case Else
                         If WorkTemp <= 30 Then
-                            ExpFactor = GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (WorkTemp - InstAmbTemp.GetC())
+                            ExpFactor = GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (WorkTemp - InstAmbTemp.GetC())
                         Else
-                            ExpFactor = (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 1) * (30 - InstAmbTemp.GetC())) + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), 2) * (WorkTemp - 30)) 'Running temperature
+                            ExpFactor = (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.Low) * (30 - InstAmbTemp.GetC())) + (GetThermalCoefficientByTemperatureType(GradOfThor.GetValue(), e_TemperatureType.High) * (WorkTemp - 30)) 'Running temperature
                         End If
                 End Select
                 ' A zero shaft diameter would divide by zero, so the free-expansion result is kept

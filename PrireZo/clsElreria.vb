@@ -218,10 +218,10 @@ Partial Public Class clsElreria
             ' Thickness-weighted coefficient of the GM2401 layer and the rest of the wall; index 1
             ' is the range up to 30 C, index 2 above it. Wall 0.5 with a 0.1 layer gives (0.1*a6 +
             ' 0.4*a8)/0.5.
-            LowCompositeTherExp = (GM2401ThickNess.Geti * GetThermalCoefficientByTemperatureType(6, 1) + _
-                (ActuMinWallThick.Geti - GM2401ThickNess.Geti) * GetThermalCoefficientByTemperatureType(8, 1)) / ActuMinWallThick.Geti
-            HighCompositeTherExp = (GM2401ThickNess.Geti * GetThermalCoefficientByTemperatureType(6, 2) + _
-                (ActuMinWallThick.Geti - GM2401ThickNess.Geti) * GetThermalCoefficientByTemperatureType(8, 2)) / ActuMinWallThick.Geti
+            LowCompositeTherExp = (GM2401ThickNess.Geti * GetThermalCoefficientByTemperatureType(6, e_TemperatureType.Low) + _
+                (ActuMinWallThick.Geti - GM2401ThickNess.Geti) * GetThermalCoefficientByTemperatureType(8, e_TemperatureType.Low)) / ActuMinWallThick.Geti
+            HighCompositeTherExp = (GM2401ThickNess.Geti * GetThermalCoefficientByTemperatureType(6, e_TemperatureType.High) + _
+                (ActuMinWallThick.Geti - GM2401ThickNess.Geti) * GetThermalCoefficientByTemperatureType(8, e_TemperatureType.High)) / ActuMinWallThick.Geti
 
             ' This text has no WarningsSet flag, so it is appended only while Warning lacks it.
             If GradOfThor.GetValue = 7 And MaxOperTemp.GetC < 70 Then
@@ -395,7 +395,7 @@ Partial Public Class clsElreria
             ' 0.0001, 20 C down to 0 C and housing 10 give 0.02.
             AddInter.Seti(LowCompositeTherExp * (InstAmbTemp.GetC - nMinOperTemp) * MaxHousDia.Geti)
         Else
-            AddInter.Seti(GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 1) _
+            AddInter.Seti(GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.Low) _
                 * (InstAmbTemp.GetC - nMinOperTemp) * MaxHousDia.Geti)
         End If
 
@@ -616,12 +616,12 @@ Partial Public Class clsElreria
             DiaTherExpDryStart.SetM((0.8057 * MaxShaftDia.GetM ^ 2 + 428.91 * MaxShaftDia.GetM) _
                 * (3.1416 * BearRpm.GetValue / 60000) _
                 * DurationDryStart.GetValue ^ (1.7863 / MaxShaftDia.GetM ^ 0.105) _
-                * GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 2) / 1000)
+                * GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.High) / 1000)
         Else
             DiaTherExpDryStart.SetM((0.8057 * MaxShaftDia.GetM ^ 2 + 428.91 * MaxShaftDia.GetM) _
                 * PressFactor * (3.1416 * BearRpm.GetValue / 60000) _
                 * DurationDryStart.GetValue ^ (1.7863 / MaxShaftDia.GetM ^ 0.105) _
-                * GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 2) / 1000)
+                * GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.High) / 1000)
         End If
 
         Return DiaTherExpDryStart.Geti
@@ -638,15 +638,15 @@ Partial Public Class clsElreria
             AvgTherExp = 0
         ElseIf MaxOperTemp.GetC <= 30 Then
             AvgTherExp = IIf(GradOfThor.GetValue = 5 And CompositeCustom, LowCompositeTherExp, _
-                GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 1))
+                GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.Low))
         ElseIf GradOfThor.GetValue = 5 And CompositeCustom Then
             ' Weighted by the part of the span below and above 30 C, e.g. install 20 and max 50
             ' give (low*10 + high*20)/30.
             AvgTherExp = (LowCompositeTherExp * (30 - InstAmbTemp.GetC) + HighCompositeTherExp * (MaxOperTemp.GetC - 30)) _
                 / (MaxOperTemp.GetC - InstAmbTemp.GetC)
         Else
-            AvgTherExp = (GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 1) * (30 - InstAmbTemp.GetC) _
-                + GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), 2) * (MaxOperTemp.GetC - 30)) _
+            AvgTherExp = (GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.Low) * (30 - InstAmbTemp.GetC) _
+                + GetThermalCoefficientByTemperatureType(CInt(GradOfThor.GetValue), e_TemperatureType.High) * (MaxOperTemp.GetC - 30)) _
                 / (MaxOperTemp.GetC - InstAmbTemp.GetC)
         End If
 

@@ -102,8 +102,8 @@ Public Class clsThorPlas
         Dim bearingpressure As New clsPressure
         Select Case tplTypeOfService
             Case 1, 2 'piston
-                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), 0.55, tplBearingPressure.GetM))
-                If bearingpressure.GetM < 2 Then
+                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), SternTubeBrgPress, tplBearingPressure.GetM))
+                If bearingpressure.GetM < ThorPlasBrgPressLow Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         ' When the actual wall is thinner than ideal, the value is interpolated
                         ' linearly from the normal value at the ideal wall to the increased value
@@ -116,7 +116,7 @@ Public Class clsThorPlas
                         ' step.
                         tplInterference.SetM(0.05 + 0.002 * tplHousDia.GetM)
                     End If
-                ElseIf bearingpressure.GetM < 10 Then
+                ElseIf bearingpressure.GetM < ThorPlasBrgPressMiddle Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterMiddlePress.GetM + (tplIncreasedInterMiddlePress.GetM - tplNormInterMiddlePress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
@@ -134,8 +134,8 @@ Public Class clsThorPlas
             Case 3, 4 ' Rotating
                 ' Rotating and reciprocating services have no low band, so pressures under 2 fall
                 ' into the middle band.
-                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), 5, tplBearingPressure.GetM))
-                If bearingpressure.GetM < 10 Then
+                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), ThorPlasRudderPress, tplBearingPressure.GetM))
+                If bearingpressure.GetM < ThorPlasBrgPressMiddle Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterMiddlePress.GetM + (tplIncreasedInterMiddlePress.GetM - tplNormInterMiddlePress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
@@ -149,14 +149,14 @@ Public Class clsThorPlas
                     End If
                 End If
             Case 5, 6 'Oscillating
-                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), 0.07, tplBearingPressure.GetM))
-                If bearingpressure.GetM < 2 Then
+                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), PumpBrgPress, tplBearingPressure.GetM))
+                If bearingpressure.GetM < ThorPlasBrgPressLow Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterLowPress.GetM + (tplIncreasedInterLowPress.GetM - tplNormInterLowPress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
                         tplInterference.SetM(0.05 + 0.002 * tplHousDia.GetM)
                     End If
-                ElseIf bearingpressure.GetM < 10 Then
+                ElseIf bearingpressure.GetM < ThorPlasBrgPressMiddle Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterMiddlePress.GetM + (tplIncreasedInterMiddlePress.GetM - tplNormInterMiddlePress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
@@ -171,7 +171,7 @@ Public Class clsThorPlas
                 End If
             Case 7 'Reciprocating
                 bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), 31, tplBearingPressure.GetM))
-                If bearingpressure.GetM < 10 Then
+                If bearingpressure.GetM < ThorPlasBrgPressMiddle Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterMiddlePress.GetM + (tplIncreasedInterMiddlePress.GetM - tplNormInterMiddlePress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
@@ -185,14 +185,14 @@ Public Class clsThorPlas
                     End If
                 End If
             Case 8 'Bushing
-                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), 0.5, tplBearingPressure.GetM))
-                If bearingpressure.GetM < 2 Then
+                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), FullRotationPress, tplBearingPressure.GetM))
+                If bearingpressure.GetM < ThorPlasBrgPressLow Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterLowPress.GetM + (tplIncreasedInterLowPress.GetM - tplNormInterLowPress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
                         tplInterference.SetM(0.05 + 0.002 * tplHousDia.GetM)
                     End If
-                ElseIf bearingpressure.GetM < 10 Then
+                ElseIf bearingpressure.GetM < ThorPlasBrgPressMiddle Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterMiddlePress.GetM + (tplIncreasedInterMiddlePress.GetM - tplNormInterMiddlePress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
@@ -207,14 +207,14 @@ Public Class clsThorPlas
                 End If
             ' Identical to case 8.
             Case 9 'Bushing
-                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), 0.5, tplBearingPressure.GetM))
-                If bearingpressure.GetM < 2 Then
+                bearingpressure.SetM(IIf((tplBearingPressure.GetM = 0), VerticalTurbinePress, tplBearingPressure.GetM))
+                If bearingpressure.GetM < ThorPlasBrgPressLow Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterLowPress.GetM + (tplIncreasedInterLowPress.GetM - tplNormInterLowPress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
                         tplInterference.SetM(0.05 + 0.002 * tplHousDia.GetM)
                     End If
-                ElseIf bearingpressure.GetM < 10 Then
+                ElseIf bearingpressure.GetM < ThorPlasBrgPressMiddle Then
                     If tplActualWallThickness.GetM < tplidealWallThickness.GetM Then
                         tplInterference.SetM(tplNormInterMiddlePress.GetM + (tplIncreasedInterMiddlePress.GetM - tplNormInterMiddlePress.GetM) * (tplActualWallThickness.GetM - tplidealWallThickness.GetM) / (tplMinWallThickness.GetM - tplidealWallThickness.GetM))
                     Else
@@ -380,17 +380,17 @@ Public Class clsThorPlas
     Private Sub ThorPlasDefaultPress()
         Select Case tplTypeOfService
             Case 1, 2 'piston
-                tplDefaultPress.SetM(0.55)
+                tplDefaultPress.SetM(SternTubeBrgPress)
             Case 3, 4 ' Rotating
                 tplDefaultPress.SetM(5.5)
             Case 5, 6 'Oscillating
-                tplDefaultPress.SetM(0.07)
+                tplDefaultPress.SetM(PumpBrgPress)
             Case 7 'Reciprocating
                 tplDefaultPress.SetM(31)
             Case 8
-                tplDefaultPress.SetM(0.5)
+                tplDefaultPress.SetM(FullRotationPress)
             Case 9
-                tplDefaultPress.SetM(0.5)
+                tplDefaultPress.SetM(VerticalTurbinePress)
             Case Else
                 Exit Sub
         End Select

@@ -275,12 +275,12 @@ Module modResults
                             Case 3, 4 'radial, thrust bearing
                                 Select Case .GradOfThor.GetValue
                                     Case 1, 2
-                                        If .PressOnBear.GetM > 10 Then
+                                        If .PressOnBear.GetM > RudderSXLBrgPress Then
                                             strErrorMessage = "Please check Material Approval of Classification Society for Bearing Pressure Limitation"
                                             If ShowMessages Then MsgBox(strErrorMessage, MsgBoxStyle.Critical, "Warning")
                                         End If
                                     Case 3
-                                        If .PressOnBear.GetM > 5.5 Then
+                                        If .PressOnBear.GetM > RudderXLBrgPress Then
                                             strErrorMessage = "Please check Material Approval of Classification Society for Bearing Pressure Limitation"
                                             If ShowMessages Then MsgBox(strErrorMessage, MsgBoxStyle.Critical, "Warning")
                                         End If
@@ -291,7 +291,7 @@ Module modResults
                                     If ShowMessages Then MsgBox(strErrorMessage, MsgBoxStyle.Critical, "Warning")
                                 End If
                             Case 9 'vertical turbine
-                                If .PressOnBear.GetM > 0.5 Then
+                                If .PressOnBear.GetM > VerticalTurbinePress Then
                                     strErrorMessage = "Standard Designed Pressure for Vertical Turbine is 0.5 MPa or Less"
                                     If ShowMessages Then MsgBox(strErrorMessage, MsgBoxStyle.Critical, "Warning")
                                 End If
@@ -466,80 +466,80 @@ Module modResults
                             If isDebug Then MsgBox("Start ID & OD")
                             Select Case .TypeOfInst.GetValue
                                 Case 4, 5, 6 'staxl, dovetail customized
-                                    strOutputValues(1) = .MachBearInDia.FormatNumber(.DimScale)
+                                    strOutputValues(out1MachBearID) = .MachBearInDia.FormatNumber(.DimScale)
                                     ' For stave installations the shop ID is the machined ID less
                                     ' twice the wall growth. A wall of 20 that converts to 20.05
                                     ' moves the ID down by 0.10.
                                     .BearInDiaPrint.SetM(.MachBearInDia.GetM - (2 * (.TemperatureConverter2(.BearWallthick.GetM, .MachShopAmbTemp.GetC, False) - .BearWallthick.GetM)))
-                                    strOutputValues(19) = .BearInDiaPrint.FormatNumber(.DimScale) & IIf(.DimScale = 1, " mm", " in")
-                                    strOutputValues(2) = .MachBearInDiaTol.ForPrint(.DimScale)
+                                    strOutputValues(out19MachBearID2) = .BearInDiaPrint.FormatNumber(.DimScale) & IIf(.DimScale = 1, " mm", " in")
+                                    strOutputValues(out2MachBearIDTol) = .MachBearInDiaTol.ForPrint(.DimScale)
 
                                 Case 3 'bonding
-                                    strOutputValues(1) = .BearInDia.FormatNumber(.DimScale)
+                                    strOutputValues(out1MachBearID) = .BearInDia.FormatNumber(.DimScale)
                                     ' The ID is the OD less twice the converted wall, using the
                                     ' True flag that the bonded wall also uses below. It is set
                                     ' once from the GetM values and once from the Geti values.
                                     .BearInDiaPrint.SetM(.BearOutDia.GetM - (2 * .TemperatureConverter2(.BearWallthick.GetM, .MachShopAmbTemp.GetC, True)))
                                     .BearInDiaPrint.Seti(.BearOutDia.Geti - (2 * .TemperatureConverter2(.BearWallthick.Geti, .MachShopAmbTemp.GetC, True)))
-                                    strOutputValues(19) = .BearInDiaPrint.FormatNumber(.DimScale)
-                                    strOutputValues(2) = .BearInDiaTol.ForPrint(.DimScale)
+                                    strOutputValues(out19MachBearID2) = .BearInDiaPrint.FormatNumber(.DimScale)
+                                    strOutputValues(out2MachBearIDTol) = .BearInDiaTol.ForPrint(.DimScale)
 
-                                    strOutputValues(3) = .BearOutDia.FormatNumber(.DimScale)
+                                    strOutputValues(out3BearOD) = .BearOutDia.FormatNumber(.DimScale)
                                     .BearOutDiaPrint.SetM(.BearOutDia.GetM)
-                                    strOutputValues(20) = .BearOutDiaPrint.GetM
-                                    strOutputValues(4) = .BearOutDiaTol.ForPrint(.DimScale)
+                                    strOutputValues(out20BearOD2) = .BearOutDiaPrint.GetM
+                                    strOutputValues(out4BearODTol) = .BearOutDiaTol.ForPrint(.DimScale)
 
                                 Case 1, 2 'petrobas, techline
-                                    strOutputValues(1) = .BearInDia.FormatNumber(.DimScale)
+                                    strOutputValues(out1MachBearID) = .BearInDia.FormatNumber(.DimScale)
                                     .BearInDiaPrint.SetM(.TemperatureConverter2(.BearInDia.GetM, .MachShopAmbTemp.GetC, False))
-                                    strOutputValues(19) = .BearInDiaPrint.FormatNumber(.DimScale)
+                                    strOutputValues(out19MachBearID2) = .BearInDiaPrint.FormatNumber(.DimScale)
                                     ' For TypeOfInst 1 and 2, exactly one tolerance is printed.
                                     ' The ID tolerance (slot 2) appears when BearInDia.Geti ≤ 13
                                     ' and the grade is not 7, and the wall tolerance (slot 9)
                                     ' appears in every other case.
                                     If (.BearInDia.Geti <= 13 And .GradOfThor.GetValue <> 7) Then
-                                        strOutputValues(2) = .BearInDiaTol.ForPrint(.DimScale)
+                                        strOutputValues(out2MachBearIDTol) = .BearInDiaTol.ForPrint(.DimScale)
                                     End If
 
-                                    strOutputValues(3) = .BearOutDia.FormatNumber(.DimScale)
+                                    strOutputValues(out3BearOD) = .BearOutDia.FormatNumber(.DimScale)
                                     .BearOutDiaPrint.SetM(.TemperatureConverter2(.BearOutDia.GetM, .MachShopAmbTemp.GetC, False))
-                                    strOutputValues(20) = .BearOutDiaPrint.FormatNumber(.DimScale)
-                                    strOutputValues(4) = .BearOutDiaTol.ForPrint(.DimScale)
+                                    strOutputValues(out20BearOD2) = .BearOutDiaPrint.FormatNumber(.DimScale)
+                                    strOutputValues(out4BearODTol) = .BearOutDiaTol.ForPrint(.DimScale)
                             End Select
 
                             If isDebug Then MsgBox("Start Min Inst Dia Clear")
-                            strOutputValues(5) = .MinInstDiaClear.DoScreenPrint(.DimScale)
+                            strOutputValues(out5MinInstDiaClear) = .MinInstDiaClear.DoScreenPrint(.DimScale)
 
 
                             If isDebug Then MsgBox("Start Machined Bearing Length")
-                            strOutputValues(6) = .CalcMachBearLen.GetM
+                            strOutputValues(out6CalcMachBearLen) = .CalcMachBearLen.GetM
                             .CalcMachBearLenPrint.SetM(.TemperatureConverter2(.CalcMachBearLen.GetM, .MachShopAmbTemp.GetC, False))
-                            strOutputValues(21) = .CalcMachBearLenPrint.GetM
+                            strOutputValues(out21CalcMachBearLen2) = .CalcMachBearLenPrint.GetM
 
                             If isDebug Then MsgBox("Start Machined Bearing Length Tolerance")
-                            strOutputValues(7) = .MachLenBearTol.ForPrint(.DimScale)
+                            strOutputValues(out7MachLenBearTol) = .MachLenBearTol.ForPrint(.DimScale)
 
 
                             If isDebug Then MsgBox("Start Wall Thickness")
-                            strOutputValues(8) = .BearWallthick.FormatNumber(.DimScale)
+                            strOutputValues(out8BearWallthick) = .BearWallthick.FormatNumber(.DimScale)
                             Select Case .TypeOfInst.GetValue 'different wall tol depend on the type of installation
                                 Case 1, 2
                                     .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, .MachShopAmbTemp.GetC, False))
-                                    strOutputValues(22) = .BearWallThickPrint.FormatNumber(.DimScale)
+                                    strOutputValues(out22BearWallthick2) = .BearWallThickPrint.FormatNumber(.DimScale)
                                     ' This is the complement of the ID tolerance test above, so
                                     ' slots 2 and 9 are never both filled for types 1 and 2.
                                     If (.BearInDia.Geti > 13 Or .GradOfThor.GetValue = 7) Then
-                                        strOutputValues(9) = .BearWallThickTol.ForPrint(.DimScale)
+                                        strOutputValues(out9BearWallThickTol) = .BearWallThickTol.ForPrint(.DimScale)
                                     End If
 
                                 Case 3 'bonding
                                     .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, .MachShopAmbTemp.GetC, True))
-                                    strOutputValues(22) = .BearWallThickPrint.FormatNumber(.DimScale)
-                                    strOutputValues(9) = .BearWallThickTol.ForPrint(.DimScale)
+                                    strOutputValues(out22BearWallthick2) = .BearWallThickPrint.FormatNumber(.DimScale)
+                                    strOutputValues(out9BearWallThickTol) = .BearWallThickTol.ForPrint(.DimScale)
 
                                 Case 4, 5, 6
                                     .BearWallThickPrint.SetM(.TemperatureConverter2(.BearWallthick.GetM, .MachShopAmbTemp.GetC, False))
-                                    strOutputValues(22) = .BearWallThickPrint.FormatNumber(.DimScale)
+                                    strOutputValues(out22BearWallthick2) = .BearWallThickPrint.FormatNumber(.DimScale)
 
                             End Select
 
@@ -548,40 +548,40 @@ Module modResults
                                 If isDebug Then MsgBox("Start GM-2401")
                                 .CompositeRegularIDPrint.SetM(.TemperatureConverter2(.CompositeRegularID.GetM, .MachShopAmbTemp.GetC, False))
                                 .GM2401ThickNessPrint.SetM(.TemperatureConverter2(.GM2401ThickNess.GetM, .MachShopAmbTemp.GetC, False))
-                                strOutputValues(55) = .GM2401ThickNessPrint.GetM
+                                strOutputValues(out55GM2401Thickness2) = .GM2401ThickNessPrint.GetM
                             End If
                             ' Interference, bore closure factor and closure amount apply only to
                             ' TypeOfInst 1 and 2, and circumferential interference only to 4.
                             If .TypeOfInst.GetValue < 3 Then
                                 If isDebug Then MsgBox("Start Amount of interference")
-                                strOutputValues(10) = .AmtOfInter.DoScreenPrint(.DimScale)
+                                strOutputValues(out10AmtOfInter) = .AmtOfInter.DoScreenPrint(.DimScale)
                                 If isDebug Then MsgBox("Start Bore Closure fact and amt")
-                                strOutputValues(11) = .BorClosFact.DoScreenPrint()
-                                strOutputValues(12) = .BoreClosAmt.DoScreenPrint(.DimScale)
+                                strOutputValues(out11BorClosFact) = .BorClosFact.DoScreenPrint()
+                                strOutputValues(out12BoreClosAmt) = .BoreClosAmt.DoScreenPrint(.DimScale)
                             End If
 
                             If .TypeOfInst.GetValue = 4 Then
-                                strOutputValues(38) = .CircInter.DoScreenPrint(.DimScale)
+                                strOutputValues(out38CircInter) = .CircInter.DoScreenPrint(.DimScale)
                             End If
                             'all
                             If isDebug Then MsgBox("Start Running Clearance")
-                            strOutputValues(23) = .DiaRunClear.DoScreenPrint(.DimScale)
+                            strOutputValues(out23DiametricRunningClearance) = .DiaRunClear.DoScreenPrint(.DimScale)
                             If isDebug Then MsgBox("Start Diametric Thermal Expansion")
-                            strOutputValues(24) = (.DiaTherExp.DoScreenPrint(.DimScale))
+                            strOutputValues(out24DiametricThermalExpansion) = (.DiaTherExp.DoScreenPrint(.DimScale))
 
                             ' Lubrication code 2 is the one left out, so for it slots 25 and 27
                             ' keep their earlier contents.
                             If (.TypeOfLube.GetValue = 1 Or .TypeOfLube.GetValue = 3 Or .TypeOfLube.GetValue = 4 Or .TypeOfLube.GetValue = 5) Then 'water, oil, dry, sea water
                                 If isDebug Then MsgBox("Start Diametric Absorption Allowance")
-                                strOutputValues(25) = (.DiaWatSwell.DoScreenPrint(.DimScale))
+                                strOutputValues(out25DiametricAbsorptionAllowance) = (.DiaWatSwell.DoScreenPrint(.DimScale))
                             End If
 
                             If isDebug Then MsgBox("Start Axial Thermal Expansion")
-                            strOutputValues(26) = (.AxiTherExp.DoScreenPrint(.DimScale))
+                            strOutputValues(out26AxialThermalExpansion) = (.AxiTherExp.DoScreenPrint(.DimScale))
 
                             If (.TypeOfLube.GetValue = 1 Or .TypeOfLube.GetValue = 3 Or .TypeOfLube.GetValue = 4 Or .TypeOfLube.GetValue = 5) Then 'water, oil, dry, sea water
                                 If isDebug Then MsgBox("Start Axial Absorption Allowance")
-                                strOutputValues(27) = (.AxiWatSwell.DoScreenPrint(.DimScale))
+                                strOutputValues(out27AxialAbsorptionAllowance) = (.AxiWatSwell.DoScreenPrint(.DimScale))
                             End If
 
                             If .getWarningsSet(3) Then
@@ -592,31 +592,31 @@ Module modResults
 
                             If .TypeOfInst.GetValue = 2 Then
                                 If isDebug Then MsgBox("Press Fit Fource")
-                                strOutputValues(28) = .PressFitForc.DoScreenPrint(.DimScale)
+                                strOutputValues(out28PressFitForce) = .PressFitForc.DoScreenPrint(.DimScale)
                             End If
                             If .TypeOfInst.GetValue = 3 Then
                                 If isDebug Then MsgBox("Start QTY of Adh")
-                                strOutputValues(46) = .RecQtyOfAdh.DoScreenPrint
+                                strOutputValues(out46RecommendedQuantityOfAdhesive) = .RecQtyOfAdh.DoScreenPrint
                             End If
 
                             If .TypeOfInst.GetValue = 4 Then 'staxl
-                                strOutputValues(34) = .TypeOfStaxl.DoScreenPrint
-                                strOutputValues(35) = .NoStavFullCirc.DoScreenPrint
+                                strOutputValues(out34TypeOfSTAXL) = .TypeOfStaxl.DoScreenPrint
+                                strOutputValues(out35NoOfSTAXL) = .NoStavFullCirc.DoScreenPrint
 
-                                strOutputValues(36) = .StaxlMoldedThick.DoScreenPrint(.DimScale)
-                                strOutputValues(37) = .StaxlCordLen.DoScreenPrint(.DimScale)
+                                strOutputValues(out36MoldedThicknesOfStaves) = .StaxlMoldedThick.DoScreenPrint(.DimScale)
+                                strOutputValues(out37OutsideCordLengthOfStaves) = .StaxlCordLen.DoScreenPrint(.DimScale)
 
                                 .StaxlLen.DoScreenPrint(.DimScale)
 
                             End If
 
                             If .TypeOfInst.GetValue = 5 Or BearingData.TypeOfInst.GetValue = 6 Then 'dovetail
-                                strOutputValues(40) = .DovetailStaveName
-                                strOutputValues(41) = .DovetailSizeNoOfStave.DoScreenPrint
-                                strOutputValues(42) = .DovetailNoSlotTotal.DoScreenPrint
-                                strOutputValues(43) = .DovetailWidthAcrossFlats.DoScreenPrint(.DimScale)
-                                strOutputValues(44) = .DovetailStaveCarrierInsideDia.DoScreenPrint(.DimScale)
-                                strOutputValues(45) = .DovetailWidthOfSlot.DoScreenPrint(.DimScale)
+                                strOutputValues(out40NameOfDovetailStave) = .DovetailStaveName
+                                strOutputValues(out41DovetailStaveSeriesNumber) = .DovetailSizeNoOfStave.DoScreenPrint
+                                strOutputValues(out42NumberOfStavesRequired) = .DovetailNoSlotTotal.DoScreenPrint
+                                strOutputValues(out43WidthAcrossFlats) = .DovetailWidthAcrossFlats.DoScreenPrint(.DimScale)
+                                strOutputValues(out44InsideDiameterOfCarrier) = .DovetailStaveCarrierInsideDia.DoScreenPrint(.DimScale)
+                                strOutputValues(out45WidthOfSlotInCarrier) = .DovetailWidthOfSlot.DoScreenPrint(.DimScale)
                             End If
 
                             'all
@@ -632,22 +632,22 @@ Module modResults
 
                                         If .GradOfThor.GetValue = 7 Then
                                             'number of groove, depth of groove, radius, outside edge radius
-                                            strOutputValues(13) = .NoOfGroov.GetValue
-                                            strOutputValues(14) = .NewThorPlas.tplGrooveDepth.DoScreenPrint(.DimScale)
-                                            strOutputValues(15) = .NewThorPlas.tplGrooveRadius.DoScreenPrint(.DimScale)
-                                            strOutputValues(16) = .NewThorPlas.tplRadiusEdgeGroove.DoScreenPrint(.DimScale)
+                                            strOutputValues(out13NoOfGroov) = .NoOfGroov.GetValue
+                                            strOutputValues(out14tplGrooveDepth) = .NewThorPlas.tplGrooveDepth.DoScreenPrint(.DimScale)
+                                            strOutputValues(out15tplGrooveRadius) = .NewThorPlas.tplGrooveRadius.DoScreenPrint(.DimScale)
+                                            strOutputValues(out16tplRadiusEdgeGroove) = .NewThorPlas.tplRadiusEdgeGroove.DoScreenPrint(.DimScale)
                                             ' The fixed arguments 25 here and 2 for pressure and
                                             ' velocity give a second copy that does not follow
                                             ' DimScale, kept in slots 47 to 53.
-                                            strOutputValues(49) = .NewThorPlas.tplGrooveDepth.DoScreenPrint(25)
-                                            strOutputValues(50) = .NewThorPlas.tplGrooveRadius.DoScreenPrint(25)
-                                            strOutputValues(51) = .NewThorPlas.tplRadiusEdgeGroove.DoScreenPrint(25)
+                                            strOutputValues(out49tplGrooveDepthIn) = .NewThorPlas.tplGrooveDepth.DoScreenPrint(25)
+                                            strOutputValues(out50tplGrooveRadiusIn) = .NewThorPlas.tplGrooveRadius.DoScreenPrint(25)
+                                            strOutputValues(out51tplRadiusEdgeGrooveIn) = .NewThorPlas.tplRadiusEdgeGroove.DoScreenPrint(25)
                                         Else
-                                            strOutputValues(13) = .NoOfGroov.GetValue
-                                            strOutputValues(17) = .WidthOfGroov.DoScreenPrint(.DimScale)
-                                            strOutputValues(18) = .DepthOfGroov.DoScreenPrint(.DimScale)
-                                            strOutputValues(52) = .WidthOfGroov.DoScreenPrint(25)
-                                            strOutputValues(53) = .DepthOfGroov.DoScreenPrint(25)
+                                            strOutputValues(out13NoOfGroov) = .NoOfGroov.GetValue
+                                            strOutputValues(out17WidthOfGroov) = .WidthOfGroov.DoScreenPrint(.DimScale)
+                                            strOutputValues(out18DepthOfGroov) = .DepthOfGroov.DoScreenPrint(.DimScale)
+                                            strOutputValues(out52WidthOfGroovIn) = .WidthOfGroov.DoScreenPrint(25)
+                                            strOutputValues(out53DepthOfGroovIn) = .DepthOfGroov.DoScreenPrint(25)
                                             If .TypeOfServ.GetValue = 9 Then
                                                 .FilletOfGroov.DoScreenPrint(.DimScale)
                                             End If
@@ -662,18 +662,18 @@ Module modResults
                             If .BearLoad.GetK > 0 Or .BearRpm.GetValue > 0 Then
                                 If .BearLoad.GetK > 0 Then
                                     If isDebug Then MsgBox("Pressure on Bearing")
-                                    strOutputValues(32) = .PressOnBear.DoScreenPrint(.DimScale)
-                                    strOutputValues(47) = .PressOnBear.DoScreenPrint(2)
+                                    strOutputValues(out32PressureOnBearing) = .PressOnBear.DoScreenPrint(.DimScale)
+                                    strOutputValues(out47PressureOnBearingPSI) = .PressOnBear.DoScreenPrint(2)
                                 End If
                                 If .BearRpm.GetValue > 0 Then
-                                    strOutputValues(33) = (.PeriVel.DoScreenPrint(.DimScale))
-                                    strOutputValues(48) = (.PeriVel.DoScreenPrint(2))
+                                    strOutputValues(out33PeripheralVelocity) = (.PeriVel.DoScreenPrint(.DimScale))
+                                    strOutputValues(out48PeripheralVelocityFTpMin) = (.PeriVel.DoScreenPrint(2))
                                 End If
                             End If
 
                             If isDebug Then MsgBox("Dry ice and Nitrohen")
-                            strOutputValues(29) = .DryIce.DoScreenPrint(.DimScale)
-                            strOutputValues(30) = .Nitrogen.DoScreenPrint(.DimScale)
+                            strOutputValues(out29OutsideDiameterAfterDryIce) = .DryIce.DoScreenPrint(.DimScale)
+                            strOutputValues(out30OutsideDiameterAfterNitrogen) = .Nitrogen.DoScreenPrint(.DimScale)
 
                             'for PETROBASE, dry ice is put in the mold when casting polymer,the minimum quantity required is 15% of total weight
                             'dry ice is then removed leaving voids which will allow water absorbed(more surface area)
