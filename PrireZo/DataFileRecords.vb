@@ -49,7 +49,6 @@ Public Class clsTypeOfLubrication
 End Class
 
 Public Class clsTypeOfService
-    ' Added Syacc Description
     Public tosServiceRecID As Integer
     Public tosTypeOfService As String
     Public tosSyaccDescription As String

@@ -6,15 +6,6 @@ Imports System.Math
 
 Partial Public Class clsElreria
 
-#Region " Public Fields "
-
-#End Region
-
-#Region " Private Fields "
-
-
-#End Region
-
 #Region " Public Methods "
 
     ''' <summary>
@@ -735,9 +726,6 @@ Partial Public Class clsElreria
 
 #End Region
 
-#Region " Private Methods "
-
-#End Region
 
 
 End Class

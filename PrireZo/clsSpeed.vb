@@ -25,8 +25,8 @@ Public Class clsSpeed
     Public Sub SetDecLenI(ByVal ILen As Integer)
         mvarILen = ILen
     End Sub
-    Public Function SetText() As String
-        SetText = mvarText
+    Public Function GetText() As String
+        GetText = mvarText
     End Function
 
     Public Sub SetText(ByVal vData As String)

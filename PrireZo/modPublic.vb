@@ -80,10 +80,6 @@ Public Module modPublic
     Public Const ThorPlasPVGrease As Single = 10
     Public Const ThorPlasPVWater As Single = 147
 
-#Region "Dimension Tolerances"
-
-#End Region
-
 #Region "Field Constants for Output and Results"
     Public intTypeOfStaxl As Integer
 #End Region

@@ -21,8 +21,6 @@ Module modResults
     ''' write strErrorMessage. FrmTempChartRange is not read here.
     ''' </summary>
     Public Sub GetResults(ByRef FrmTempChartRange As Object, ByRef dgvIn As DataGridView, ByRef HasError As Boolean, ByVal ShowMessagesIn As Boolean, ByRef strErrorMessage As String)
-        Dim TempMetal_lng As Single
-
         ' HasError starts False on every call, but strErrorMessage is never cleared. On a run with
         ' no failing check it keeps the caller's text, or the last advisory text written below.
         HasError = False
@@ -461,8 +459,6 @@ Module modResults
                                 Call TemperatureChart(dgvIn)
                             End If
 
-                            TempMetal_lng = .TempScale
-
                             If isDebug Then MsgBox("Start ID & OD")
                             Select Case .TypeOfInst.GetValue
                                 Case 4, 5, 6 'staxl, dovetail customized
@@ -701,7 +697,6 @@ Module modResults
     ''' and a tip is shown when ShowMessages is True.
     ''' </summary>
     Friend Function StaxlMatcher(ByRef HasError As Boolean, ShowMessages As Boolean, ByRef strErrorMessage As String) As Integer
-        Dim StaxlType As Integer
         Dim ModuleSize As Integer
         StaxlMatcher = 0
         HasError = False
@@ -1114,7 +1109,7 @@ L0:
         ' This is the tenths part of the shop temperature, added to every row so the chart passes
         ' through that temperature exactly. For 23.4 it is 0.4. Int rounds down, so for -3.4 it is
         ' |-3.4 - (-4)| = 0.6, and -4 + 0.6 gives back -3.4.
-        ShopTempFraction = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
+        ShopTempFraction = Math.Abs(Math.Round(BearingData.MachShopAmbTemp.GetC, 1) - Int(BearingData.MachShopAmbTemp.GetC))
         With BearingData
             'ambient temp column
             For ColNo = 3 To dgvIN.RowCount - 1
@@ -1234,7 +1229,7 @@ L0:
         Dim RowTempOffset As Integer
         Dim ShopTempFraction As Single
         RowTempOffset = modPublic.TempChartRangeStartValue - 5
-        ShopTempFraction = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
+        ShopTempFraction = Math.Abs(Math.Round(BearingData.MachShopAmbTemp.GetC, 1) - Int(BearingData.MachShopAmbTemp.GetC))
         With BearingData
 
             'ambient temp column
@@ -1360,7 +1355,7 @@ L0:
         Dim RowTempOffset As Integer
         Dim ShopTempFraction As Single
         RowTempOffset = modPublic.TempChartRangeStartValue - 5
-        ShopTempFraction = Math.Abs(Math.Round(CDbl(BearingData.MachShopAmbTemp.GetC), 1) - Int(BearingData.MachShopAmbTemp.GetC))
+        ShopTempFraction = Math.Abs(Math.Round(BearingData.MachShopAmbTemp.GetC, 1) - Int(BearingData.MachShopAmbTemp.GetC))
 
         With BearingData
             'ambient temp column
